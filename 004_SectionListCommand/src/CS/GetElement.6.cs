@@ -1,0 +1,9 @@
+using Autodesk.Revit.DB;
+using Autodesk.Revit.DB.Structure;
+
+namespace SectionListCommand.CS
+{
+    internal partial class GetElement
+    {
+    }
+}

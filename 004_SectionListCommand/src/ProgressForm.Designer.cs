@@ -1,0 +1,3467 @@
+using Autodesk.Revit.DB;
+using SectionListCommand.CS;
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
+
+namespace SectionListCommand;
+
+public class ProgressForm : Form
+{
+	private IContainer components;
+
+	internal Label GuageLbl2;
+
+	internal ProgressBar Guage;
+
+	public ProgressForm()
+	{
+		InitializeComponent();
+		SuspendLayout();
+		Init();
+		ResumeLayout(performLayout: false);
+	}
+
+	private void ProgressForm_Load(object sender, EventArgs e)
+	{
+		base.Tag = "Init";
+	}
+
+	private void Form_Activated(object sender, EventArgs e)
+	{
+		if (base.Tag.ToString() == "Init")
+		{
+			base.TopMost = true;
+			base.Tag = "Conv";
+			if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+			{
+				Text = "<断面表自動作図プログラム(SLM for Revit)>";
+			}
+			else
+			{
+				Text = "<レイアウト自動計算>";
+			}
+			Refresh();
+			BringToFront();
+			Guage.Value = 0;
+			GuageLbl2.Text = "";
+			Do_Command();
+			Close();
+		}
+	}
+
+	private void Form_FormClosing(object sender, FormClosingEventArgs e)
+	{
+	}
+
+	private void Init()
+	{
+		int num = Width - 388;
+		int num2 = Height - 107;
+		base.TopMost = false;
+		MinimumSize = new Size(388 + num, 107 + num2);
+		Size = new Size(388 + num, 107 + num2);
+		Guage.Size = new Size(355, 23);
+		Guage.Location = new System.Drawing.Point(7, 10);
+		GuageLbl2.Location = new System.Drawing.Point(7, 38);
+	}
+
+	private void Do_Command()
+	{
+		Document document = Common.RevitCommandData.Application.ActiveUIDocument.Document;
+		Autodesk.Revit.DB.Transaction transaction = null;
+		transaction = new Autodesk.Revit.DB.Transaction(document);
+		Common.DrawRangeListOld = new List<Common.DrawRangestruct>();
+		Common.DrawRangeListNew = new List<Common.DrawRangestruct>();
+		if (SCNPData.OptionFlag3)
+		{
+			bool flag = false;
+			if (Common.ComandMode == Common.CommandType.Normal)
+			{
+				flag = Common.DrawSetting_AutoDraw.DrawSBB;
+			}
+			else if (Common.ComandMode == Common.CommandType.LayoutDraw)
+			{
+				flag = Common.DrawSetting_SBB.ListFile != Texts.SelectNotDraw;
+			}
+			if (flag)
+			{
+				if (Common.CsvFileNameSBB == null || Common.CsvFileNameSBB == "" || !File.Exists(Common.CsvFileNameSBB))
+				{
+					MessageBox.Show("2次部材断面表CSVファイルを指定してください。", "CSVファイルエラー", MessageBoxButtons.OK, MessageBoxIcon.Information);
+					Common.DrawSetting_SBB.ListFile = Texts.SelectNotDraw;
+				}
+				else
+				{
+					Common.CSV_SBB = new List<Common.KobaStruct_SBB>();
+					Common.ReadSBBDataFromCSV(Common.CsvFileNameSBB, ref Common.CSV_SBB);
+				}
+			}
+			Common.CSVRebar = new List<Common.CSVRebarClass>();
+			if (!Common.RebarPosEven)
+			{
+				if (Common.CsvFileNameRebar_Column != null && !(Common.CsvFileNameRebar_Column == "") && File.Exists(Common.CsvFileNameRebar_Column))
+				{
+					string ErrorString = "";
+					if (!Common.ReadRevarDataFromCSV(Common.CsvFileNameRebar_Column, ref ErrorString, 0))
+					{
+						MessageBox.Show(ErrorString, "CSVファイルエラー", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+					}
+				}
+				if (Common.CsvFileNameRebar_Girder != null && !(Common.CsvFileNameRebar_Girder == "") && File.Exists(Common.CsvFileNameRebar_Girder))
+				{
+					string ErrorString2 = "";
+					if (!Common.ReadRevarDataFromCSV(Common.CsvFileNameRebar_Girder, ref ErrorString2, 1))
+					{
+						MessageBox.Show(ErrorString2, "CSVファイルエラー", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+					}
+				}
+			}
+		}
+		string text = Common.DrawSetting_FGG.ListFile;
+		string text2 = Common.DrawSetting_FBB.ListFile;
+		string text3 = Common.DrawSetting_GGG.ListFile;
+		string text4 = Common.DrawSetting_BBB.ListFile;
+		string text5 = Common.DrawSetting_CCC.ListFile;
+		string text6 = Common.DrawSetting_SGG.ListFile;
+		string text7 = Common.DrawSetting_SBB.ListFile;
+		string text8 = Common.DrawSetting_SCC.ListFile;
+		string text9 = Common.DrawSetting_SLA.ListFile;
+		string text10 = Common.DrawSetting_WWW.ListFile;
+		string text11 = Common.DrawSetting_BWW.ListFile;
+		string text12 = Common.DrawSetting_SSS.ListFile;
+		string text13 = Common.DrawSetting_FF1.ListFile;
+		string text14 = Common.DrawSetting_FF2.ListFile;
+		string text15 = Common.DrawSetting_RCSS.ListFile;
+		string text16 = Common.DrawSetting_HECOS.ListFile;
+		if (!SCNPData.OptionFlag3)
+		{
+			text15 = (text14 = (text13 = Texts.SelectNotDraw));
+		}
+		Common.DeleteIdList = new List<ElementId>();
+		if (Common.ComandMode == Common.CommandType.CalcLayout1 || Common.ComandMode == Common.CommandType.CalcLayout2)
+		{
+			if (Common.ComandMode == Common.CommandType.CalcLayout1)
+			{
+				if (Common.LayoutCalcCategory == Texts.Category_FGG && Common.DrawSetting_FGG.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FBB && Common.DrawSetting_FBB.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_GGG && Common.DrawSetting_GGG.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BBB && Common.DrawSetting_BBB.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_CCC && Common.DrawSetting_CCC.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SGG && Common.DrawSetting_SGG.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SBB && Common.DrawSetting_SBB.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SCC && Common.DrawSetting_SCC.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SLA && Common.DrawSetting_SLA.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_WWW && Common.DrawSetting_WWW.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BWW && Common.DrawSetting_BWW.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SSS && Common.DrawSetting_SSS.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF1 && Common.DrawSetting_FF1.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF2 && Common.DrawSetting_FF2.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_RCSS && Common.DrawSetting_RCSS.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_HECOS && Common.DrawSetting_HECOS.ListFile == Texts.SelectNotDraw)
+				{
+					MessageBox.Show("リスト枠を指定してから再実行してください", "レイアウト符号自動計算");
+					return;
+				}
+			}
+			Common.DrawSetting_FGG.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_FBB.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_GGG.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_BBB.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_CCC.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_SGG.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_SBB.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_SCC.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_SLA.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_WWW.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_BWW.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_FF1.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_FF2.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_RCSS.ListFile = Texts.SelectNotDraw;
+			Common.DrawSetting_HECOS.ListFile = Texts.SelectNotDraw;
+			if (Common.ComandMode == Common.CommandType.CalcLayout1)
+			{
+				if (Common.LayoutCalcCategory == Texts.Category_FGG)
+				{
+					Common.DrawSetting_FGG.ListFile = text;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FBB)
+				{
+					Common.DrawSetting_FBB.ListFile = text2;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_GGG)
+				{
+					Common.DrawSetting_GGG.ListFile = text3;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BBB)
+				{
+					Common.DrawSetting_BBB.ListFile = text4;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_CCC)
+				{
+					Common.DrawSetting_CCC.ListFile = text5;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SGG)
+				{
+					Common.DrawSetting_SGG.ListFile = text6;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SBB)
+				{
+					Common.DrawSetting_SBB.ListFile = text7;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SCC)
+				{
+					Common.DrawSetting_SCC.ListFile = text8;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SLA)
+				{
+					Common.DrawSetting_SLA.ListFile = text9;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_WWW)
+				{
+					Common.DrawSetting_WWW.ListFile = text10;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BWW)
+				{
+					Common.DrawSetting_BWW.ListFile = text11;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SSS)
+				{
+					Common.DrawSetting_SSS.ListFile = text12;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF1)
+				{
+					Common.DrawSetting_FF1.ListFile = text13;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF2)
+				{
+					Common.DrawSetting_FF2.ListFile = text14;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_RCSS)
+				{
+					Common.DrawSetting_RCSS.ListFile = text15;
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_HECOS)
+				{
+					Common.DrawSetting_HECOS.ListFile = text16;
+				}
+			}
+			else
+			{
+				if (Common.LayoutCalcCategory == Texts.Category_FGG)
+				{
+					Common.DrawSetting_FGG.ListFile = text;
+					if (Common.DrawSetting_FGG.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_FGG.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FBB)
+				{
+					Common.DrawSetting_FBB.ListFile = text2;
+					if (Common.DrawSetting_FBB.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_FBB.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_GGG)
+				{
+					Common.DrawSetting_GGG.ListFile = text3;
+					if (Common.DrawSetting_GGG.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_GGG.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BBB)
+				{
+					Common.DrawSetting_BBB.ListFile = text4;
+					if (Common.DrawSetting_BBB.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_BBB.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_CCC)
+				{
+					Common.DrawSetting_CCC.ListFile = text5;
+					if (Common.DrawSetting_CCC.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_CCC.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SGG)
+				{
+					Common.DrawSetting_SGG.ListFile = text6;
+					if (Common.DrawSetting_SGG.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_SGG.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SBB)
+				{
+					Common.DrawSetting_SBB.ListFile = text7;
+					if (Common.DrawSetting_SBB.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_SBB.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SCC)
+				{
+					Common.DrawSetting_SCC.ListFile = text8;
+					if (Common.DrawSetting_SCC.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_SCC.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SLA)
+				{
+					Common.DrawSetting_SLA.ListFile = text9;
+					if (Common.DrawSetting_SLA.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_SLA.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_WWW)
+				{
+					Common.DrawSetting_WWW.ListFile = text10;
+					if (Common.DrawSetting_WWW.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_WWW.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_BWW)
+				{
+					Common.DrawSetting_BWW.ListFile = text11;
+					if (Common.DrawSetting_BWW.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_BWW.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_SSS)
+				{
+					Common.DrawSetting_SSS.ListFile = text12;
+					if (Common.DrawSetting_SSS.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_SSS.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF1)
+				{
+					Common.DrawSetting_FF1.ListFile = text13;
+					if (Common.DrawSetting_FF1.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_FF1.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_FF2)
+				{
+					Common.DrawSetting_FF2.ListFile = text14;
+					if (Common.DrawSetting_FF2.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_FF2.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_RCSS)
+				{
+					Common.DrawSetting_RCSS.ListFile = text15;
+					if (Common.DrawSetting_RCSS.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_RCSS.ListFile = Common.listNames[0];
+					}
+				}
+				if (Common.LayoutCalcCategory == Texts.Category_HECOS)
+				{
+					Common.DrawSetting_HECOS.ListFile = text16;
+					if (Common.DrawSetting_HECOS.ListFile == Texts.SelectNotDraw)
+					{
+						Common.DrawSetting_HECOS.ListFile = Common.listNames[0];
+					}
+				}
+			}
+		}
+		try
+		{
+			transaction.Start("Do_Command");
+			DateTime now = DateTime.Now;
+			if (Common.ComandMode != Common.CommandType.CalcLayout3)
+			{
+				if (Common.ComandMode == Common.CommandType.CalcLayout2)
+				{
+					GetElement.GetLevel(document, 1);
+				}
+				else
+				{
+					GetElement.GetLevel(document, 0);
+				}
+				if (Common.DrawSetting_FGG.ListFile != Texts.SelectNotDraw || Common.DrawSetting_FBB.ListFile != Texts.SelectNotDraw || Common.DrawSetting_GGG.ListFile != Texts.SelectNotDraw || Common.DrawSetting_BBB.ListFile != Texts.SelectNotDraw || Common.DrawSetting_SGG.ListFile != Texts.SelectNotDraw || Common.DrawSetting_SBB.ListFile != Texts.SelectNotDraw || Common.DrawSetting_SSS.ListFile != Texts.SelectNotDraw || Common.DrawSetting_HECOS.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetBeam(document);
+				}
+				if (Common.DrawSetting_CCC.ListFile != Texts.SelectNotDraw || Common.DrawSetting_SCC.ListFile != Texts.SelectNotDraw || Common.DrawSetting_SSS.ListFile != Texts.SelectNotDraw || Common.DrawSetting_RCSS.ListFile != Texts.SelectNotDraw || Common.DrawSetting_FF1.ListFile != Texts.SelectNotDraw || Common.DrawSetting_FF2.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetColumn(document);
+				}
+				if (Common.DrawSetting_WWW.ListFile != Texts.SelectNotDraw || Common.DrawSetting_BWW.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetWall(document);
+				}
+				if (Common.DrawSetting_SLA.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetSlab(document);
+				}
+				if (Common.DrawSetting_SSS.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetBrace(document);
+					GetElement.GetSSS(document);
+				}
+				if (Common.DrawSetting_FF1.ListFile != Texts.SelectNotDraw || Common.DrawSetting_FF2.ListFile != Texts.SelectNotDraw)
+				{
+					GetElement.GetKiso(document);
+				}
+				if (Common.logs.message != null && Common.logs.message.Count > 0)
+				{
+					Common.AddError(Texts.ErrorMessage_Notice, "", Common.REXErrorLevel.Info);
+				}
+			}
+			TimeSpan timeSpan = DateTime.Now - now;
+			if (Common.TestTimer)
+			{
+				string text17 = MainForm2.IntToStr2(timeSpan.Hours) + "時間" + MainForm2.IntToStr2(timeSpan.Minutes) + "分" + MainForm2.IntToStr2(timeSpan.Seconds) + "秒";
+				Common.strGetElem = "部材抽出の所要時間：" + text17;
+			}
+			SectionListCommand.CS.Sheet.ListLoad(document);
+			Common.LoadFamily(document);
+			if (Common.ComandMode == Common.CommandType.LayoutDraw)
+			{
+				CreateSheet(document);
+			}
+			transaction.Commit();
+			List<int> list = new List<int>();
+			DateTime now2 = DateTime.Now;
+			if (Common.DrawFlg_FGG)
+			{
+				DateTime now3 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_FGG, Common.DrawList_FGG, Common.DrawList_FGG_InfoInd, Common.NameList_FGG, Common.SheetList_FGG, Common.Info_FGG, Common.LayoutNumYOKO_FGG, list, Common.Width_FGG, null, Common.SheetRowInfo_FGG, Texts.Category_FGG);
+				TimeSpan timeSpan2 = DateTime.Now - now3;
+				if (Common.TestTimer)
+				{
+					string text18 = MainForm2.IntToStr2(timeSpan2.Hours) + "時間" + MainForm2.IntToStr2(timeSpan2.Minutes) + "分" + MainForm2.IntToStr2(timeSpan2.Seconds) + "秒";
+					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + text18;
+				}
+			}
+			if (Common.DrawFlg_FBB)
+			{
+				DateTime now4 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_FBB, Common.DrawList_FBB, Common.DrawList_FBB_InfoInd, Common.NameList_FBB, Common.SheetList_FBB, Common.Info_FBB, Common.LayoutNumYOKO_FBB, list, Common.Width_FBB, null, Common.SheetRowInfo_FBB, Texts.Category_FBB);
+				TimeSpan timeSpan3 = DateTime.Now - now4;
+				if (Common.TestTimer)
+				{
+					string text19 = MainForm2.IntToStr2(timeSpan3.Hours) + "時間" + MainForm2.IntToStr2(timeSpan3.Minutes) + "分" + MainForm2.IntToStr2(timeSpan3.Seconds) + "秒";
+					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + text19;
+				}
+			}
+			if (Common.DrawFlg_GGG)
+			{
+				DateTime now5 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_GGG, Common.DrawList_GGG, Common.DrawList_GGG_InfoInd, Common.NameList_GGG, Common.SheetList_GGG, Common.Info_GGG, Common.LayoutNumYOKO_GGG, Common.LayoutNumTATE_GGG, Common.Width_GGG, null, Common.SheetRowInfo_GGG, Texts.Category_GGG);
+				TimeSpan timeSpan4 = DateTime.Now - now5;
+				if (Common.TestTimer)
+				{
+					string text20 = MainForm2.IntToStr2(timeSpan4.Hours) + "時間" + MainForm2.IntToStr2(timeSpan4.Minutes) + "分" + MainForm2.IntToStr2(timeSpan4.Seconds) + "秒";
+					Common.strCreateSheet_GGG = "CreateSheet(大梁)：" + text20;
+				}
+			}
+			if (Common.DrawFlg_BBB)
+			{
+				DateTime now6 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_BBB, Common.DrawList_BBB, Common.DrawList_BBB_InfoInd, Common.NameList_BBB, Common.SheetList_BBB, Common.Info_BBB, Common.LayoutNumYOKO_BBB, list, Common.Width_BBB, null, Common.SheetRowInfo_BBB, Texts.Category_BBB);
+				TimeSpan timeSpan5 = DateTime.Now - now6;
+				if (Common.TestTimer)
+				{
+					string text21 = MainForm2.IntToStr2(timeSpan5.Hours) + "時間" + MainForm2.IntToStr2(timeSpan5.Minutes) + "分" + MainForm2.IntToStr2(timeSpan5.Seconds) + "秒";
+					Common.strCreateSheet_BBB = "CreateSheet(小梁)：" + text21;
+				}
+			}
+			if (Common.DrawFlg_CCC)
+			{
+				DateTime now7 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_CCC, Common.DrawList_CCC, Common.DrawList_CCC_InfoInd, Common.NameList_CCC, Common.SheetList_CCC, Common.Info_CCC, Common.LayoutNumYOKO_CCC, Common.LayoutNumTATE_CCC, Common.Width_CCC, null, Common.SheetRowInfo_CCC, Texts.Category_CCC);
+				TimeSpan timeSpan6 = DateTime.Now - now7;
+				if (Common.TestTimer)
+				{
+					string text22 = MainForm2.IntToStr2(timeSpan6.Hours) + "時間" + MainForm2.IntToStr2(timeSpan6.Minutes) + "分" + MainForm2.IntToStr2(timeSpan6.Seconds) + "秒";
+					Common.strCreateSheet_CCC = "CreateSheet(柱)：" + text22;
+				}
+			}
+			if (Common.DrawFlg_SCC)
+			{
+				DateTime now8 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_SCC, Common.DrawList_SCC, Common.DrawList_SCC_InfoInd, Common.NameList_SCC, Common.SheetList_SCC, Common.Info_SCC, Common.LayoutNumYOKO_SCC, list, Common.Width_SCC, null, Common.SheetRowInfo_SCC, Texts.Category_SCC);
+				TimeSpan timeSpan7 = DateTime.Now - now8;
+				if (Common.TestTimer)
+				{
+					string text23 = MainForm2.IntToStr2(timeSpan7.Hours) + "時間" + MainForm2.IntToStr2(timeSpan7.Minutes) + "分" + MainForm2.IntToStr2(timeSpan7.Seconds) + "秒";
+					Common.strCreateSheet_SCC = "CreateSheet(鉄骨柱)：" + text23;
+				}
+			}
+			if (Common.DrawFlg_SGG)
+			{
+				DateTime now9 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_SGG, Common.DrawList_SGG, Common.DrawList_SGG_InfoInd, Common.NameList_SGG, Common.SheetList_SGG, Common.Info_SGG, Common.LayoutNumYOKO_SGG, Common.LayoutNumTATE_SGG, Common.Width_SGG, null, Common.SheetRowInfo_SGG, Texts.Category_SGG);
+				TimeSpan timeSpan8 = DateTime.Now - now9;
+				if (Common.TestTimer)
+				{
+					string text24 = MainForm2.IntToStr2(timeSpan8.Hours) + "時間" + MainForm2.IntToStr2(timeSpan8.Minutes) + "分" + MainForm2.IntToStr2(timeSpan8.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(鉄骨大梁)：" + text24;
+				}
+			}
+			if (Common.DrawFlg_SBB)
+			{
+				DateTime now10 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_SBB, Common.DrawList_SBB, Common.DrawList_SBB_InfoInd, Common.NameList_SBB, Common.SheetList_SBB, Common.Info_SBB, Common.LayoutNumYOKO_SBB, list, Common.Width_SBB, null, Common.SheetRowInfo_SBB, Texts.Category_SBB);
+				TimeSpan timeSpan9 = DateTime.Now - now10;
+				if (Common.TestTimer)
+				{
+					string text25 = MainForm2.IntToStr2(timeSpan9.Hours) + "時間" + MainForm2.IntToStr2(timeSpan9.Minutes) + "分" + MainForm2.IntToStr2(timeSpan9.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(鉄骨小梁)：" + text25;
+				}
+			}
+			if (Common.DrawFlg_SLA)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_SLA, Common.DrawList_SLA, Common.DrawList_SLA_InfoInd, Common.NameList_SLA, Common.SheetList_SLA, Common.Info_SLA, Common.LayoutNumYOKO_SLA, list, Common.Width_SLA, null, Common.SheetRowInfo_SLA, Texts.Category_SLA);
+			}
+			if (Common.DrawFlg_WWW)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_WWW, Common.DrawList_WWW, Common.DrawList_WWW_InfoInd, Common.NameList_WWW, Common.SheetList_WWW, Common.Info_WWW, Common.LayoutNumYOKO_WWW, list, Common.Width_WWW1, Common.Width_WWW2, Common.SheetRowInfo_WWW, Texts.Category_WWW);
+			}
+			if (Common.DrawFlg_BWW)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_BWW, Common.DrawList_BWW, Common.DrawList_BWW_InfoInd, Common.NameList_BWW, Common.SheetList_BWW, Common.Info_BWW, Common.LayoutNumYOKO_BWW, list, Common.Width_BWW, null, Common.SheetRowInfo_BWW, Texts.Category_BWW);
+			}
+			if (Common.DrawFlg_FF1)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_FF1, Common.DrawList_FF1, Common.DrawList_FF1_InfoInd, Common.NameList_FF1, Common.SheetList_FF1, Common.Info_FF1, Common.LayoutNumYOKO_FF1, list, Common.Width_FF1, null, Common.SheetRowInfo_FF1, Texts.Category_FF1);
+			}
+			if (Common.DrawFlg_FF2)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_FF2, Common.DrawList_FF2, Common.DrawList_FF2_InfoInd, Common.NameList_FF2, Common.SheetList_FF2, Common.Info_FF2, Common.LayoutNumYOKO_FF2, list, Common.Width_FF2, null, Common.SheetRowInfo_FF2, Texts.Category_FF2);
+			}
+			if (Common.DrawFlg_RCSS)
+			{
+				DateTime now11 = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_RCSS, Common.DrawList_RCSS, Common.DrawList_RCSS_InfoInd, Common.NameList_RCSS, Common.SheetList_RCSS, Common.Info_RCSS, Common.LayoutNumYOKO_RCSS, Common.LayoutNumTATE_RCSS, Common.Width_RCSS, null, Common.SheetRowInfo_RCSS, Texts.Category_RCSS);
+				TimeSpan timeSpan10 = DateTime.Now - now11;
+				if (Common.TestTimer)
+				{
+					string text26 = MainForm2.IntToStr2(timeSpan10.Hours) + "時間" + MainForm2.IntToStr2(timeSpan10.Minutes) + "分" + MainForm2.IntToStr2(timeSpan10.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(RCSS)：" + text26;
+				}
+			}
+			if (Common.DrawFlg_HECOS)
+			{
+				CreateSheet(transaction, document, Common.DrawSetting_HECOS, Common.DrawList_HECOS, Common.DrawList_HECOS_InfoInd, Common.NameList_HECOS, Common.SheetList_HECOS, Common.Info_HECOS, Common.LayoutNumYOKO_HECOS, Common.LayoutNumTATE_HECOS, Common.Width_HECOS, null, Common.SheetRowInfo_HECOS, Texts.Category_HECOS);
+			}
+			TimeSpan timeSpan11 = DateTime.Now - now2;
+			if (Common.TestTimer)
+			{
+				string text27 = MainForm2.IntToStr2(timeSpan11.Hours) + "時間" + MainForm2.IntToStr2(timeSpan11.Minutes) + "分" + MainForm2.IntToStr2(timeSpan11.Seconds) + "秒";
+				Common.strCreateSheet = "断面表作図の所要時間：" + text27;
+			}
+			if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+			{
+				SectionListCommand.CS.Sheet.DeleteUnnecessaryViewDrafting(document, transaction);
+			}
+			if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+			{
+				transaction.Start("Do_Command");
+				int num = 1;
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FGG, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FBB, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_GGG, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_BBB, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_CCC, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_SGG, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_SBB, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_SCC, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_SLA, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_WWW, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_BWW, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_SSS, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FF1, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FF2, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_RCSS, document);
+				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_HECOS, document);
+				if (SCNPData.OptionFlag3 && Common.ComandMode == Common.CommandType.LayoutDraw)
+				{
+					SectionListCommand.CS.Sheet.SetLayoutSheetNumber(document);
+				}
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FGG, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FBB, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_GGG, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BBB, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_CCC, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SGG, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SBB, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SCC, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SLA, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_WWW, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BWW, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SSS, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF1, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF2, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_RCSS, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_HECOS, document, ref num);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber("", document, ref num, flag2: true);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FGG, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FBB, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_GGG, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_BBB, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_CCC, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_SGG, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_SBB, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_SCC, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_SLA, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_WWW, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_BWW, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_SSS, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FF1, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FF2, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_RCSS, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_HECOS, document, ref Common.DrawSetting_Common.SheetNumber);
+				SectionListCommand.CS.Sheet.SetSheetNumber("", document, ref Common.DrawSetting_Common.SheetNumber, flag2: true);
+				IEnumerable<FamilySymbol> enumerable = from elem in new FilteredElementCollector(document).OfClass(typeof(FamilySymbol)).OfCategory(BuiltInCategory.OST_TitleBlocks)
+					let type = elem as FamilySymbol
+					select type;
+				for (int i = 1; i <= 12; i++)
+				{
+					ViewSheet sheetTemp = ViewSheet.Create(document, enumerable.First().Id);
+					document.Delete(sheetTemp.Id);
+					document.Regenerate();
+				}
+				transaction.Commit();
+			}
+		}
+		catch (Exception ex)
+		{
+			Common.AddError("", string.Format("{0} エラーメッセージ:{1}", Texts.ErrorMessage_Error, ex.Message), Common.REXErrorLevel.Error);
+		}
+		finally
+		{
+			if (transaction.GetStatus() == TransactionStatus.Started)
+			{
+				transaction.Commit();
+			}
+			if (Common.ComandMode != Common.CommandType.CalcLayout1 && Common.ComandMode != Common.CommandType.CalcLayout2 && Common.ComandMode != Common.CommandType.CalcLayout3)
+			{
+				Common.Info_FGG = new List<Common.Infostruct>();
+				Common.Info_FBB = new List<Common.Infostruct>();
+				Common.Info_GGG = new List<Common.Infostruct>();
+				Common.Info_BBB = new List<Common.Infostruct>();
+				Common.Info_CCC = new List<Common.Infostruct>();
+				Common.Info_SGG = new List<Common.Infostruct>();
+				Common.Info_SBB = new List<Common.Infostruct>();
+				Common.Info_SCC = new List<Common.Infostruct>();
+				Common.Info_SLA = new List<Common.Infostruct>();
+				Common.Info_WWW = new List<Common.Infostruct>();
+				Common.Info_BWW = new List<Common.Infostruct>();
+				Common.Info_FF1 = new List<Common.Infostruct>();
+				Common.Info_FF2 = new List<Common.Infostruct>();
+				Common.Info_RCSS = new List<Common.Infostruct>();
+				Common.Info_HECOS = new List<Common.Infostruct>();
+				foreach (Common.Infostruct item in Common.Info_SSS)
+				{
+					Common.Info_SSS_Layout.Add(item);
+				}
+				Common.Info_SSS = new List<Common.Infostruct>();
+			}
+			if (Common.ComandMode != Common.CommandType.Normal)
+			{
+				Common.SheetList_FGG.Clear();
+				Common.SheetList_FBB.Clear();
+				Common.SheetList_GGG.Clear();
+				Common.SheetList_BBB.Clear();
+				Common.SheetList_CCC.Clear();
+				Common.SheetList_SGG.Clear();
+				Common.SheetList_SBB.Clear();
+				Common.SheetList_SCC.Clear();
+				Common.SheetList_SLA.Clear();
+				Common.SheetList_WWW.Clear();
+				Common.SheetList_BWW.Clear();
+				Common.SheetList_SSS.Clear();
+				Common.SheetList_FF1.Clear();
+				Common.SheetList_FF2.Clear();
+				Common.SheetList_RCSS.Clear();
+				Common.SheetList_HECOS.Clear();
+				Common.SheetList_Layout.Clear();
+				Common.DrawSetting_FGG.ListFile = text;
+				Common.DrawSetting_FBB.ListFile = text2;
+				Common.DrawSetting_GGG.ListFile = text3;
+				Common.DrawSetting_BBB.ListFile = text4;
+				Common.DrawSetting_CCC.ListFile = text5;
+				Common.DrawSetting_SGG.ListFile = text6;
+				Common.DrawSetting_SBB.ListFile = text7;
+				Common.DrawSetting_SCC.ListFile = text8;
+				Common.DrawSetting_SLA.ListFile = text9;
+				Common.DrawSetting_WWW.ListFile = text10;
+				Common.DrawSetting_BWW.ListFile = text11;
+				Common.DrawSetting_SSS.ListFile = text12;
+				Common.DrawSetting_FF1.ListFile = text13;
+				Common.DrawSetting_FF2.ListFile = text14;
+				Common.DrawSetting_RCSS.ListFile = text15;
+				Common.DrawSetting_HECOS.ListFile = text16;
+			}
+		}
+	}
+
+	private bool CreateSheet(Autodesk.Revit.DB.Transaction transaction, Document doc, Common.DrawSettingStruct set, ElementId[,] DrawList, int[,] DrawList_InfoInd, List<string> NameList, List<ElementId> SheetList, List<Common.Infostruct> Info, List<int> LayoutNumYOKO, List<int> LayoutNumTATE, double[] WidthList1, double[] WidthList2, Common.SheetRowInfo[] SheetRowInfo, string category)
+	{
+		bool result = true;
+		int[,] N_Width = new int[DrawList.GetUpperBound(0) + 1, DrawList.GetUpperBound(1) + 1];
+		int[,] N_Width_CCC = new int[DrawList.GetUpperBound(0) + 1, DrawList.GetUpperBound(1) + 1];
+		int[,] LayoutNumY = new int[DrawList.GetUpperBound(0) + 1, DrawList.GetUpperBound(1) + 1];
+		int[,] LayoutNumX = new int[DrawList.GetUpperBound(0) + 1, DrawList.GetUpperBound(1) + 1];
+		if (SCNPData.OptionFlag3 && category == Texts.Category_SCC)
+		{
+			N_Width_CCC = new int[Common.DrawList_CCC.GetUpperBound(0) + 1, Common.DrawList_CCC.GetUpperBound(1) + 1];
+		}
+		try
+		{
+			List<Common.DetailSettingStruct> list = new List<Common.DetailSettingStruct>();
+			List<string> list2 = new List<string>();
+			List<string> list3 = new List<string>();
+			if (category == Texts.Category_FGG)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_FGG);
+				list = Common.DetailInfo_FGG;
+				list2 = Common.LayoutFugouNames_FGG;
+				list3 = Common.LayoutFloorNames_FGG;
+			}
+			else if (category == Texts.Category_FBB)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_FBB);
+				list = Common.DetailInfo_FBB;
+				list2 = Common.LayoutFugouNames_FBB;
+				list3 = Common.LayoutFloorNames_FBB;
+			}
+			else if (category == Texts.Category_GGG)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_GGG);
+				list = Common.DetailInfo_GGG;
+				list2 = Common.LayoutFugouNames_GGG;
+				list3 = Common.LayoutFloorNames_GGG;
+			}
+			else if (category == Texts.Category_BBB)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_BBB);
+				list = Common.DetailInfo_BBB;
+				list2 = Common.LayoutFugouNames_BBB;
+				list3 = Common.LayoutFloorNames_BBB;
+			}
+			else if (category == Texts.Category_CCC)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_CCC);
+				list = Common.DetailInfo_CCC;
+				list2 = Common.LayoutFugouNames_CCC;
+				list3 = Common.LayoutFloorNames_CCC;
+			}
+			else if (category == Texts.Category_SGG)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_SGG);
+				list = Common.DetailInfo_SGG;
+				list2 = Common.LayoutFugouNames_SGG;
+				list3 = Common.LayoutFloorNames_SGG;
+			}
+			else if (category == Texts.Category_SBB)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_SBB);
+				list = Common.DetailInfo_SBB;
+				list2 = Common.LayoutFugouNames_SBB;
+				list3 = Common.LayoutFloorNames_SBB;
+			}
+			else if (category == Texts.Category_SCC)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_SCC);
+				list = Common.DetailInfo_SCC;
+				list2 = Common.LayoutFugouNames_SCC;
+				list3 = Common.LayoutFloorNames_SCC;
+			}
+			else if (category == Texts.Category_WWW)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_WWW);
+				list = Common.DetailInfo_WWW;
+				list2 = Common.LayoutFugouNames_WWW;
+				list3 = Common.LayoutFloorNames_WWW;
+			}
+			else if (category == Texts.Category_BWW)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_BWW);
+				list = Common.DetailInfo_BWW;
+				list2 = Common.LayoutFugouNames_BWW;
+				list3 = Common.LayoutFloorNames_BWW;
+			}
+			else if (category == Texts.Category_SLA)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_SLA);
+				list = Common.DetailInfo_SLA;
+				list2 = Common.LayoutFugouNames_SLA;
+				list3 = Common.LayoutFloorNames_SLA;
+			}
+			else if (category == Texts.Category_SSS)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_SSS);
+				list = Common.DetailInfo_SSS;
+				list2 = Common.LayoutFugouNames_SSS;
+				list3 = Common.LayoutFloorNames_SSS;
+			}
+			else if (category == Texts.Category_FF1)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_FF1);
+				list = Common.DetailInfo_FF1;
+				list2 = Common.LayoutFugouNames_FF1;
+				list3 = Common.LayoutFloorNames_FF1;
+			}
+			else if (category == Texts.Category_FF2)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_FF2);
+				list = Common.DetailInfo_FF2;
+				list2 = Common.LayoutFugouNames_FF2;
+				list3 = Common.LayoutFloorNames_FF2;
+			}
+			else if (category == Texts.Category_RCSS)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_RCSS);
+				list = Common.DetailInfo_RCSS;
+				list2 = Common.LayoutFugouNames_RCSS;
+				list3 = Common.LayoutFloorNames_RCSS;
+			}
+			else if (category == Texts.Category_HECOS)
+			{
+				Common.SortDetailInfo(ref Common.DetailInfo_HECOS);
+				list = Common.DetailInfo_HECOS;
+				list2 = Common.LayoutFugouNames_HECOS;
+				list3 = Common.LayoutFloorNames_HECOS;
+			}
+			if (Common.ComandMode == Common.CommandType.Normal && (list == null || (set.LayoutMode == 1 && list.Count == 0)))
+			{
+				Common.AddError(Texts.ErrorMessage_Warning, category + Texts.WarningMessage_NotDraw1, Common.REXErrorLevel.Warning);
+				return true;
+			}
+			if (Common.ComandMode == Common.CommandType.LayoutDraw && SCNPData.OptionFlag3)
+			{
+				if (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_BBB || (category == Texts.Category_SBB && !SCNPData.OptionFlag3))
+				{
+					for (int i = 0; i < list.Count; i++)
+					{
+						for (int j = 0; j < list[i].Row.Count; j++)
+						{
+							for (int k = 0; k < list[i].Row[j].Type_Instance_Name.Count; k++)
+							{
+								if (!(list[i].Row[j].Type_Instance_Name[k] == "自動"))
+								{
+									int num = -1;
+									int num2 = 1;
+									for (int l = 0; l < NameList.Count; l++)
+									{
+										if (NameList[l] == list[i].Column[j * list[i].ColumnCount + k].Name)
+										{
+											num = l;
+											break;
+										}
+									}
+									if (num >= 0 && num2 >= 0)
+									{
+										for (int m = 0; m < Info.Count; m++)
+										{
+											if (Info[m].TypeName == list[i].Row[j].Type_Instance_Name[k])
+											{
+												DrawList[num2, num] = Info[m].eID;
+												DrawList_InfoInd[num2, num] = m;
+												break;
+											}
+										}
+									}
+								}
+							}
+						}
+					}
+				}
+				else
+				{
+					for (int n = 0; n < list.Count; n++)
+					{
+						for (int num3 = 0; num3 < list[n].Row.Count; num3++)
+						{
+							for (int num4 = 0; num4 < list[n].Row[num3].Type_Instance_Name.Count; num4++)
+							{
+								if (!(list[n].Row[num3].Type_Instance_Name[num4] == "自動"))
+								{
+									int num5 = -1;
+									int num6 = -1;
+									for (int num7 = 0; num7 < NameList.Count; num7++)
+									{
+										if (NameList[num7] == list[n].Column[num4].Name)
+										{
+											num5 = num7;
+											break;
+										}
+									}
+									for (int num8 = 1; num8 < SheetRowInfo.Count(); num8++)
+									{
+										if (SheetRowInfo[num8].floorName1 == list[n].Row[num3].Name1)
+										{
+											num6 = num8;
+											break;
+										}
+									}
+									if (num5 >= 0 && num6 >= 0)
+									{
+										for (int num9 = 0; num9 < Info.Count; num9++)
+										{
+											if (Info[num9].TypeName == list[n].Row[num3].Type_Instance_Name[num4])
+											{
+												DrawList[num6, num5] = Info[num9].eID;
+												DrawList_InfoInd[num6, num5] = num9;
+												break;
+											}
+										}
+									}
+								}
+							}
+						}
+					}
+				}
+			}
+			transaction.Start("Do_Command");
+			if (Common.ComandMode != Common.CommandType.Normal || set.LayoutMode != 1)
+			{
+				if (Common.ComandMode != Common.CommandType.LayoutDraw)
+				{
+					result = SectionListCommand.CS.Sheet.Create_Sheet(set.ListFile, 1, category, doc);
+				}
+			}
+			if (!result)
+			{
+				Common.AddError(Texts.ErrorMessage_Error, Texts.ErrorMessage_SheetDelNG, Common.REXErrorLevel.Error);
+				if (transaction.GetStatus() == TransactionStatus.Started)
+				{
+					transaction.Commit();
+				}
+			}
+			else
+			{
+				if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+				{
+					if ((category == Texts.Category_CCC || category == Texts.Category_SCC || category == Texts.Category_GGG || category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_SGG || category == Texts.Category_SBB || (category == Texts.Category_WWW && SCNPData.OptionFlag3) || category == Texts.Category_HECOS || (category == Texts.Category_RCSS && SCNPData.OptionFlag3)) && (set.Dim_Up || set.Dim_Down || set.Dim_Left || set.Dim_Right || (category == Texts.Category_WWW && SCNPData.OptionFlag3)))
+					{
+						SectionListCommand.CS.Sheet.DuplicateDimension(category, doc, set);
+					}
+					if (category == Texts.Category_FF1 || category == Texts.Category_FF2)
+					{
+						SectionListCommand.CS.Sheet.DuplicateDimension(category, doc, set);
+					}
+				}
+				result = true;
+				if (category == Texts.Category_SSS)
+				{
+					result = SectionListCommand.CS.Sheet.Set_Danmen_Size_SSS(category, Info, ref SheetRowInfo, DrawList, DrawList_InfoInd, set, doc);
+				}
+				else if ((Common.ComandMode != Common.CommandType.CalcLayout2 && !SCNPData.OptionFlag3) || SCNPData.OptionFlag3 || SCNPData.OptionFlag4)
+				{
+					if (category == Texts.Category_CCC || category == Texts.Category_SCC || category == Texts.Category_RCSS)
+					{
+						result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Col(category, ref Info, ref SheetRowInfo, ref WidthList1, ref DrawList, ref DrawList_InfoInd, set, doc, ref N_Width, ref LayoutNumY, ref LayoutNumX);
+						if (SCNPData.OptionFlag3 && category == Texts.Category_SCC)
+						{
+							result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Col(Texts.Category_CCC, ref Common.Info_CCC, ref Common.SheetRowInfo_CCC, ref Common.Width_CCC, ref Common.DrawList_CCC, ref Common.DrawList_CCC_InfoInd, Common.DrawSetting_CCC, doc, ref N_Width_CCC, ref LayoutNumY, ref LayoutNumX);
+							Common.Info_SRC.AddRange(Common.Info_CCC.Where((Common.Infostruct vv) => vv.IsSRCColumn()));
+						}
+					}
+					else if (category == Texts.Category_GGG || category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_SGG || category == Texts.Category_HECOS || category == Texts.Category_SBB)
+					{
+						if (SCNPData.OptionFlag3 && category == Texts.Category_SBB)
+						{
+							result = SectionListCommand.CS.Sheet.Set_Danmen_Size_SBB(category, Info, ref SheetRowInfo, ref WidthList1, ref WidthList2, DrawList, DrawList_InfoInd, set, doc, SheetList);
+						}
+						else if (category == Texts.Category_HECOS)
+						{
+							result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Gir(category, Info, ref SheetRowInfo, ref WidthList1, DrawList, DrawList_InfoInd, set, doc);
+						}
+						else
+						{
+							result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Gir(category, Info, ref SheetRowInfo, ref WidthList1, DrawList, DrawList_InfoInd, set, doc);
+						}
+					}
+					else if (category == Texts.Category_FF1 || category == Texts.Category_FF2)
+					{
+						result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Kiso(category, Info, ref SheetRowInfo, ref WidthList1, DrawList, DrawList_InfoInd, set, doc);
+					}
+					else if (Common.ComandMode == Common.CommandType.Normal && SCNPData.OptionFlag3 && (category == Texts.Category_WWW || category == Texts.Category_BWW))
+					{
+						result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Wall_SLM(category, Info, ref SheetRowInfo, ref WidthList1, ref WidthList2, DrawList, DrawList_InfoInd, set, doc, SheetList);
+					}
+					else
+					{
+						result = SectionListCommand.CS.Sheet.Set_Danmen_Size_Wall_Slab(category, Info, ref SheetRowInfo, ref WidthList1, ref WidthList2, DrawList, DrawList_InfoInd, set, doc, SheetList);
+					}
+				}
+				if (Common.ComandMode != Common.CommandType.CalcLayout2 && !result)
+				{
+					Common.AddError(Texts.ErrorMessage_Error, category + Texts.ErrorMessage_CalcDanmenNG, Common.REXErrorLevel.Error);
+					if (transaction.GetStatus() == TransactionStatus.Started)
+					{
+						transaction.Commit();
+					}
+				}
+				else
+				{
+					if (SCNPData.OptionFlag3 || SCNPData.OptionFlag4)
+					{
+						Common.CheckHasDifferentSection(Info, DrawList, DrawList_InfoInd, ref SheetRowInfo);
+					}
+					SectionListCommand.CS.Sheet.ListLayout(ref DrawList, SheetList, ref WidthList1, ref SheetRowInfo, set, category, NameList, doc, ref DrawList_InfoInd, LayoutNumYOKO, LayoutNumTATE);
+					if (SCNPData.OptionFlag3 && category == Texts.Category_SCC)
+					{
+						SectionListCommand.CS.Sheet.ReSetDrawInfo_Col(category, set, N_Width, ref Info, ref DrawList, DrawList_InfoInd, LayoutNumY, LayoutNumX);
+					}
+					if (Common.ComandMode == Common.CommandType.Normal)
+					{
+						result = SectionListCommand.CS.Sheet.Create_ViewDrafting(doc, Info, DrawList, SheetRowInfo, category, transaction, set);
+						if (!result)
+						{
+							Common.AddError(Texts.ErrorMessage_Error, category + Texts.ErrorMessage_ViewDelNG, Common.REXErrorLevel.Error);
+							if (transaction.GetStatus() == TransactionStatus.Started)
+							{
+								transaction.Commit();
+							}
+							return result;
+						}
+					}
+					if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+					{
+						transaction.Commit();
+					}
+					else
+					{
+						transaction.RollBack();
+					}
+					Common.sheetInd = 0;
+					Common.sheetNum = SheetList.Count;
+					if (category == Texts.Category_CCC)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_CCC, SheetList, set, Common.ViewDraftingList_CCC, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Col(category, SheetList, Common.SheetInfo_CCC, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_CCC);
+						}
+					}
+					else if (category == Texts.Category_GGG)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_GGG, SheetList, set, Common.ViewDraftingList_GGG, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_GGG, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_GGG);
+						}
+					}
+					else if (category == Texts.Category_BBB)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_BBB, SheetList, set, Common.ViewDraftingList_BBB, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_BBB, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_BBB);
+						}
+					}
+					else if (category == Texts.Category_FGG)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FGG, SheetList, set, Common.ViewDraftingList_FGG, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_FGG, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_FGG);
+						}
+					}
+					else if (category == Texts.Category_FBB)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FBB, SheetList, set, Common.ViewDraftingList_FBB, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_FBB, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_FBB);
+						}
+					}
+					else if (category == Texts.Category_SCC)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SCC, SheetList, set, Common.ViewDraftingList_SCC, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Col(category, SheetList, Common.SheetInfo_SCC, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SCC);
+						}
+					}
+					else if (category == Texts.Category_SGG)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SGG, SheetList, set, Common.ViewDraftingList_SGG, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_SGG, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SGG);
+						}
+					}
+					else if (category == Texts.Category_SBB)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SBB, SheetList, set, Common.ViewDraftingList_SBB, category, doc);
+						}
+						else if (SCNPData.OptionFlag3)
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_SBB(category, SheetList, Common.SheetInfo_SBB, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SBB);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_SBB, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SBB);
+						}
+					}
+					else if (category == Texts.Category_SLA)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SLA, SheetList, set, Common.ViewDraftingList_SLA, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_SLA, WidthList1, null, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SLA, false, true, true);
+						}
+					}
+					else if (category == Texts.Category_WWW)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_WWW, SheetList, set, Common.ViewDraftingList_WWW, category, doc);
+						}
+						else if (Common.ComandMode == Common.CommandType.Normal && SCNPData.OptionFlag3)
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Wall(category, SheetList, Common.SheetInfo_WWW, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_WWW, false, true, true);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_WWW, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_WWW, false, true, true);
+						}
+					}
+					else if (category == Texts.Category_BWW)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_BWW, SheetList, set, Common.ViewDraftingList_BWW, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_WWW, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_WWW, false, true, true);
+						}
+					}
+					else if (category == Texts.Category_SSS)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SSS, SheetList, set, Common.ViewDraftingList_SSS, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_SSS, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_SSS, false, true, true);
+						}
+					}
+					else if (category == Texts.Category_FF1)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FF1, SheetList, set, Common.ViewDraftingList_FF1, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Kiso(category, SheetList, Common.SheetInfo_FF1, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_FF1);
+						}
+					}
+					else if (category == Texts.Category_FF2)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FF2, SheetList, set, Common.ViewDraftingList_FF2, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Kiso(category, SheetList, Common.SheetInfo_FF2, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_FF2);
+						}
+					}
+					else if (category == Texts.Category_RCSS)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_RCSS, SheetList, set, Common.ViewDraftingList_RCSS, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Col(category, SheetList, Common.SheetInfo_RCSS, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_RCSS);
+						}
+					}
+					else if (category == Texts.Category_HECOS)
+					{
+						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
+						{
+							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_HECOS, SheetList, set, Common.ViewDraftingList_HECOS, category, doc);
+						}
+						else
+						{
+							SectionListCommand.CS.Sheet.ViewLayout_Gir(category, SheetList, Common.SheetInfo_HECOS, WidthList1, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_HECOS);
+						}
+					}
+					if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
+					{
+						Common.CheckDrawRangestruct();
+					}
+				}
+			}
+		}
+		catch (Exception ex)
+		{
+			if (transaction.GetStatus() == TransactionStatus.Started)
+			{
+				transaction.Commit();
+			}
+			Common.AddError("", string.Format("{0}{1} エラーメッセージ:{2}", category, Texts.WarningMessage_NotDraw_Error, ex.Message), Common.REXErrorLevel.Error);
+		}
+		return result;
+	}
+
+	private void CreateLayout(List<Common.DetailSettingStruct> _detailInfo, List<string> _layoutFugouNames, List<string> _layoutFloorNames, List<Common.Infostruct> Info, Common.SheetRowInfo[] SheetRowInfo, List<Common.SheetInfo> SheetInfo, List<ElementId> SheetList, Common.DrawSettingStruct set, Dictionary<ViewDrafting, string> ViewDraftingList, string category, Document doc)
+	{
+		if (_detailInfo.Count == 0)
+		{
+			return;
+		}
+		List<Common.SheetInfo> list = new List<Common.SheetInfo>();
+		Common.SheetInfo buff_SheetInfo = default(Common.SheetInfo);
+		List<Common.Infostruct> list2 = new List<Common.Infostruct>();
+		Common.Infostruct infostruct = new Common.Infostruct();
+		List<ElementId> list3 = new List<ElementId>();
+		int num = 0;
+		bool drawTitle = Common.DrawSetting_Common.Title;
+		Common.LayoutModeF = false;
+		Common.LayoutModeMoji1 = false;
+		Common.LayoutModeMoji2 = false;
+		Common.LayoutModeMoji3 = false;
+		Common.LayoutModeMoji4 = false;
+		double h_Item = Common.H_Item;
+		if (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_BBB || (category == Texts.Category_SBB && !SCNPData.OptionFlag3))
+		{
+			Common.LayoutModeF = true;
+		}
+		else if (category == Texts.Category_WWW)
+		{
+			Common.LayoutModeMoji2 = true;
+			Common.LayoutModeMoji4 = SCNPData.OptionFlag3;
+		}
+		else if (category == Texts.Category_SLA || category == Texts.Category_BWW || (category == Texts.Category_SBB && SCNPData.OptionFlag3))
+		{
+			Common.LayoutModeMoji1 = true;
+		}
+		else if (category == Texts.Category_SSS)
+		{
+			Common.LayoutModeMoji3 = true;
+		}
+		else if (category == Texts.Category_FF1 || category == Texts.Category_FF2)
+		{
+			Common.LayoutModeF = true;
+		}
+		if (Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
+		{
+			_layoutFloorNames.Insert(0, "");
+			for (int i = 0; i < _layoutFloorNames.Count; i++)
+			{
+				bool flag = false;
+				for (int j = 0; j < Info.Count; j++)
+				{
+					if (_layoutFloorNames[i] == Info[j].Name)
+					{
+						flag = true;
+						break;
+					}
+				}
+				if (!flag)
+				{
+					_layoutFloorNames[i] = "";
+				}
+			}
+			_layoutFugouNames = _layoutFloorNames;
+			_layoutFloorNames = new List<string>();
+		}
+		else
+		{
+			for (int k = 0; k < _layoutFloorNames.Count; k++)
+			{
+				bool flag2 = false;
+				for (int l = 0; l < Common.LV_Origin.Count; l++)
+				{
+					if (_layoutFloorNames[k] == Common.LV_Origin[l].Name)
+					{
+						flag2 = true;
+						break;
+					}
+				}
+				if (!flag2)
+				{
+					_layoutFloorNames[k] = "";
+				}
+			}
+			for (int m = 0; m < _layoutFugouNames.Count; m++)
+			{
+				bool flag3 = false;
+				for (int n = 0; n < Info.Count; n++)
+				{
+					if (_layoutFugouNames[m] == Info[n].Name)
+					{
+						flag3 = true;
+						break;
+					}
+				}
+				if (!flag3)
+				{
+					_layoutFugouNames[m] = "";
+				}
+			}
+		}
+		for (int num2 = 0; num2 < SheetInfo.Count; num2++)
+		{
+			Common.DrawSetting_Common.Title = _detailInfo[num2].Title;
+			list3.Clear();
+			list.Clear();
+			list2.Clear();
+			num = 0;
+			Common.H_Item = h_Item;
+			buff_SheetInfo.eID = SheetInfo[num2].eID;
+			buff_SheetInfo.SheetNo = SheetInfo[num2].SheetNo;
+			buff_SheetInfo.name = SheetInfo[num2].name;
+			int num3;
+			if (category == Texts.Category_SGG)
+			{
+				num3 = _detailInfo[num2].Row.Count - 1;
+				set.H_Danmen = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou;
+			}
+			else if (category == Texts.Category_SCC)
+			{
+				num3 = _detailInfo[num2].Row.Count - 2;
+				set.H_Danmen = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 2].Sunpou;
+				set.H_Danmen2 = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou;
+			}
+			else if (Common.LayoutModeMoji4)
+			{
+				num3 = 0;
+			}
+			else
+			{
+				num3 = _detailInfo[num2].Row.Count;
+			}
+			double num4 = _detailInfo[num2].WakuHeight;
+			if (Common.DrawSetting_Common.Title)
+			{
+				num4 -= set.H_Title;
+			}
+			if (category == Texts.Category_CCC || category == Texts.Category_HECOS || category == Texts.Category_GGG || category == Texts.Category_RCSS)
+			{
+				if (set.FugoWaku)
+				{
+					num4 -= set.H_Fugo;
+				}
+			}
+			else if (category == Texts.Category_SGG)
+			{
+				if (set.FugoWaku)
+				{
+					num4 -= set.H_Fugo;
+				}
+				if (set.IchiWaku)
+				{
+					num4 -= set.H_Ichi;
+				}
+				if (SCNPData.OptionFlag3 && set.IchiWaku)
+				{
+					num4 -= set.H_Ichi;
+				}
+				if (set.DanmenWaku)
+				{
+					num4 -= set.H_Danmen;
+				}
+				if (set.BikouWaku)
+				{
+					num4 -= set.H_Bikou;
+				}
+			}
+			else if (category == Texts.Category_SCC)
+			{
+				if (set.FugoWaku)
+				{
+					num4 -= set.H_Fugo;
+				}
+				if (set.DanmenWaku)
+				{
+					num4 -= set.H_Danmen;
+				}
+				if (set.Danmen2Waku == 0 || set.Danmen2Waku == 2)
+				{
+					num4 -= set.H_Danmen2;
+				}
+				if (set.BikouWaku)
+				{
+					num4 -= set.H_Bikou;
+				}
+				num4 -= 8.0 + Common.SCC_Btm_Height;
+			}
+			else if (category == Texts.Category_WWW && SCNPData.OptionFlag3)
+			{
+				if (set.FugoWaku)
+				{
+					num4 -= set.H_Koumoku;
+					num4 -= set.H_Fugo;
+				}
+				if (set.RebarWaku)
+				{
+					num4 -= set.H_Rebar * 3.0;
+				}
+				if (set.BikouWaku)
+				{
+					num4 -= set.H_Bikou;
+				}
+			}
+			double num5 = _detailInfo[num2].WakuWidth;
+			Common.WakuWidth = Common.mm2ft(_detailInfo[num2].WakuWidth);
+			set.DrawArea = true;
+			if (category == Texts.Category_SLA || category == Texts.Category_WWW || category == Texts.Category_BWW)
+			{
+				if (category == Texts.Category_WWW && SCNPData.OptionFlag3)
+				{
+					if (set.Koumoku)
+					{
+						num5 -= set.W_Koumoku;
+					}
+				}
+				else
+				{
+					if (set.FugoWaku)
+					{
+						num5 -= set.W_Fugo;
+					}
+					if (set.DepthWaku)
+					{
+						num5 -= set.W_Depth;
+					}
+					if (category == Texts.Category_SLA || category == Texts.Category_BWW)
+					{
+						if (set.IchiWaku)
+						{
+							num5 -= set.W_Ichi;
+						}
+					}
+					if (set.BikouWaku)
+					{
+						num5 -= set.W_Bikou;
+					}
+				}
+			}
+			else if (category == Texts.Category_SBB && SCNPData.OptionFlag3)
+			{
+				if (set.FugoWaku)
+				{
+					num5 -= set.W_Fugo;
+				}
+				if (set.BuzaiWaku)
+				{
+					num5 -= set.W_Buzai;
+				}
+				if (set.BikouWaku)
+				{
+					num5 -= set.W_Bikou;
+				}
+			}
+			else
+			{
+				if (set.Koumoku)
+				{
+					num5 -= set.W_Koumoku;
+				}
+				if (category == Texts.Category_SCC && SCNPData.OptionFlag3 && set.SugataSCCWaku)
+				{
+					num5 -= Common.JointSetting.W_JOINT;
+				}
+			}
+			int num6;
+			if (Common.LayoutModeF)
+			{
+				num6 = _detailInfo[num2].ColumnCount;
+			}
+			else
+			{
+				num6 = ((!Common.LayoutModeMoji1 && !Common.LayoutModeMoji2 && !Common.LayoutModeMoji3) ? _detailInfo[num2].Column.Count : ((!Common.LayoutModeMoji4) ? 1 : _detailInfo[num2].Column.Count));
+			}
+			bool flag4 = false;
+			bool flag5 = false;
+			SheetRowInfo = new Common.SheetRowInfo[num3 + 1];
+			for (int num7 = 0; num7 < SheetRowInfo.Count(); num7++)
+			{
+				SheetRowInfo[num7] = default(Common.SheetRowInfo);
+				SheetRowInfo[num7].Init();
+			}
+			string[] array = new string[num6];
+			double[] array2 = new double[num6];
+			double[] array3 = new double[num6];
+			if (Common.LayoutModeMoji4)
+			{
+				buff_SheetInfo.HendIdx = 0;
+				buff_SheetInfo.HstartIdx = 0;
+			}
+			else
+			{
+				buff_SheetInfo.HendIdx = 1;
+				buff_SheetInfo.HstartIdx = num3;
+			}
+			buff_SheetInfo.WendIdx = num6 - 1;
+			buff_SheetInfo.WstartIdx = 0;
+			buff_SheetInfo.Top = SheetInfo[num2].Top;
+			buff_SheetInfo.Left = SheetInfo[num2].Left;
+			buff_SheetInfo.DanSGG = _detailInfo[num2].DanSGG;
+			ElementId[,] array4 = new ElementId[num3 + 1, num6];
+			int[,] array5 = new int[num3 + 1, num6];
+			string text = "";
+			string text2 = "";
+			string text3 = "";
+			double num8 = 0.0;
+			if (Common.LayoutModeF)
+			{
+				for (int num9 = 0; num9 < Info.Count; num9++)
+				{
+					int count = _detailInfo[num2].Column.Count;
+					int num10 = 0;
+					int num11 = 1;
+					for (int num12 = 1; num12 <= count; num12++)
+					{
+						string b = ((_detailInfo[num2].Column[num12 - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[num2].Column[num12 - 1].Name, _layoutFugouNames));
+						if (Info[num9].Name == b)
+						{
+							int num13 = num3 - num11 + 1;
+							int num14 = num10;
+							if (array4[num13, num14] == null)
+							{
+								if (Info[num9].IsSRCGirder())
+								{
+									if (!SheetRowInfo[num13].containsSRC)
+									{
+										flag4 = true;
+										break;
+									}
+								}
+								else if (Info[num9].IsSteelGirder() && !SheetRowInfo[num13].containsSRC)
+								{
+									flag5 = true;
+									break;
+								}
+							}
+						}
+						if (num10 == num6 - 1)
+						{
+							num10 = 0;
+							num11++;
+						}
+						else
+						{
+							num10++;
+						}
+					}
+				}
+				for (int num102 = 0; num102 < Info.Count; num102++)
+				{
+					int count2 = _detailInfo[num2].Column.Count;
+					int num103 = 0;
+					int num104 = 1;
+					for (int num105 = 1; num105 <= count2; num105++)
+					{
+						string b2 = ((_detailInfo[num2].Column[num105 - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[num2].Column[num105 - 1].Name, _layoutFugouNames));
+						if (Info[num102].Name == b2)
+						{
+							int num15 = num3 - num104 + 1;
+							int num16 = num103;
+							if (array4[num15, num16] == null)
+							{
+								bool typeMismatch = false;
+								if (SCNPData.OptionFlag3)
+								{
+									int num17 = (num105 - 1) / _detailInfo[num2].ColumnCount;
+									int num18 = num105 - 1 - num17 * _detailInfo[num2].ColumnCount;
+									typeMismatch = _detailInfo[num2].Row[num17].Type_Instance_Name[num18] != "自動" && _detailInfo[num2].Row[num17].Type_Instance_Name[num18] != Info[num102].TypeName;
+								}
+								if (!typeMismatch)
+								{
+									array4[num15, num16] = Info[num102].eID;
+									infostruct = Info[num102];
+									infostruct.Kai1 = "1";
+									infostruct.Kai2 = "1";
+									infostruct.RowInd = num15;
+									list2.Add(infostruct);
+									array5[num15, num16] = num;
+									num++;
+								}
+							}
+						}
+						if (flag4 && !SheetRowInfo[num3 - num104 + 1].containsSRC)
+						{
+							SheetRowInfo[num3 - num104 + 1].SetContainsSRC(contain: true);
+						}
+						if (flag5 && !SheetRowInfo[num3 - num104 + 1].containsS)
+						{
+							SheetRowInfo[num3 - num104 + 1].SetContainsS(contain: true);
+						}
+						if (num103 == num6 - 1)
+						{
+							num103 = 0;
+							num104++;
+						}
+						else
+						{
+							num103++;
+						}
+					}
+				}
+			}
+			else if (Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
+			{
+				int num19 = 0;
+				string text4;
+				for (int num20 = 0; num20 < Info.Count; num20++)
+				{
+					num19 = ((!Common.LayoutModeMoji4) ? _detailInfo[num2].Row.Count : _detailInfo[num2].Column.Count);
+					for (int num21 = 1; num21 <= num19; num21++)
+					{
+						if (Common.LayoutModeMoji4)
+						{
+							text4 = ((!(_detailInfo[num2].Column[num21 - 1].Name == "")) ? GetKai_FgoName(_detailInfo[num2].Column[num21 - 1].Name, _layoutFugouNames) : "");
+						}
+						else
+						{
+							text4 = ((!(_detailInfo[num2].Row[num21 - 1].Name1 == "")) ? (Common.LayoutModeMoji3 ? _detailInfo[num2].Row[num21 - 1].Name1 : GetKai_FgoName(_detailInfo[num2].Row[num21 - 1].Name1, _layoutFugouNames)) : "");
+						}
+						if (!(Info[num20].Name == text4))
+						{
+							continue;
+						}
+						int num22;
+						int num23;
+						if (Common.LayoutModeMoji4)
+						{
+							num22 = 0;
+							num23 = num21 - 1;
+						}
+						else
+						{
+							num22 = num19 - num21 + 1;
+							num23 = 0;
+						}
+						if (array4[num22, num23] == null)
+						{
+							array4[num22, num23] = Info[num20].eID;
+							infostruct = Info[num20];
+							infostruct.Kai1 = "1";
+							infostruct.Kai2 = "1";
+							if (Common.LayoutModeMoji3)
+							{
+								infostruct.Name_Draw = _detailInfo[num2].Row[num21 - 1].Name2;
+							}
+							infostruct.RowInd = num22;
+							list2.Add(infostruct);
+							array5[num22, num23] = num;
+							num++;
+							if (1 <= infostruct.Type && infostruct.Type <= 100)
+							{
+								num8 = ((!infostruct.Same_TB) ? (num8 + 2.0 * set.H_Sunpo) : (num8 + set.H_Sunpo));
+							}
+							else if (infostruct.Same_LCR == 1)
+							{
+								num8 += set.H_Sunpo;
+							}
+							else if (infostruct.Same_LCR == 31 || infostruct.Same_LCR == 32 || infostruct.Same_LCR == 4)
+							{
+								num8 += 3.0 * set.H_Sunpo;
+							}
+							else
+							{
+								num8 += 2.0 * set.H_Sunpo;
+							}
+						}
+					}
+				}
+				if (Common.LayoutModeMoji3)
+				{
+					num8 += set.H_Sunpo * (double)(num19 - num);
+				}
+				buff_SheetInfo.SSSSunpoHeight = num8;
+				num8 = 0.0;
+			}
+			else
+			{
+				for (int num24 = 0; num24 < Info.Count; num24++)
+				{
+					for (int num25 = 0; num25 < num3; num25++)
+					{
+						for (int num26 = 0; num26 < num6; num26++)
+						{
+							text2 = GetKai_FgoName(_detailInfo[num2].Row[num25].Name1, _layoutFloorNames);
+							text = GetKai_FgoName(_detailInfo[num2].Column[num26].Name, _layoutFugouNames);
+							if (Info[num24].Name == text && Info[num24].Kai1 == text2)
+							{
+								int num27 = num3 - num25;
+								int num28 = num26;
+								if (array4[num27, num28] == null)
+								{
+									if (Info[num24].IsSRCColumn() || Info[num24].IsSRCGirder())
+									{
+										flag4 = true;
+										break;
+									}
+									if (Info[num24].IsSteelColumn() || Info[num24].IsSteelGirder())
+									{
+										flag5 = true;
+										break;
+									}
+								}
+							}
+						}
+					}
+				}
+				bool flag6 = false;
+				for (int num29 = 0; num29 < Info.Count; num29++)
+				{
+					for (int num30 = 0; num30 < num3; num30++)
+					{
+						flag6 = false;
+						for (int num31 = 0; num31 < num6; num31++)
+						{
+							text2 = GetKai_FgoName(_detailInfo[num2].Row[num30].Name1, _layoutFloorNames);
+							text3 = GetKai_FgoName(_detailInfo[num2].Row[num30].Name2, _layoutFloorNames);
+							text = GetKai_FgoName(_detailInfo[num2].Column[num31].Name, _layoutFugouNames);
+							if (!(text == "") && Info[num29].Name == text && Info[num29].Kai1 == text2)
+							{
+								int num32 = num3 - num30;
+								int num33 = num31;
+								if (array4[num32, num33] == null)
+								{
+									if ((!(category == Texts.Category_GGG) && !(category == Texts.Category_SGG)) || !SCNPData.OptionFlag3 || !(_detailInfo[num2].Row[num30].Type_Instance_Name[num31] != "自動") || !(_detailInfo[num2].Row[num30].Type_Instance_Name[num31] != Info[num29].TypeName) || !SCNPData.OptionFlag3)
+									{
+										array4[num32, num33] = Info[num29].eID;
+										infostruct = Info[num29];
+										infostruct.Kai1 = text2;
+										infostruct.Kai2 = text3;
+										infostruct.RowInd = num32;
+										list2.Add(infostruct);
+										array5[num32, num33] = num;
+										num++;
+										if (!infostruct.Same_TB)
+										{
+											flag6 = true;
+										}
+									}
+								}
+							}
+						}
+						if (flag4 && !SheetRowInfo[num3 - num30].containsSRC)
+						{
+							SheetRowInfo[num3 - num30].SetContainsSRC(contain: true);
+						}
+						if (flag5 && !SheetRowInfo[num3 - num30].containsS)
+						{
+							SheetRowInfo[num3 - num30].SetContainsS(contain: true);
+						}
+						if (flag6)
+						{
+							SheetRowInfo[num3 - num30].SetHasDifferentSection(hasDifferent: true);
+						}
+					}
+				}
+			}
+			if (Common.LayoutModeF)
+			{
+				for (int num34 = 0; num34 < num3; num34++)
+				{
+					text2 = _detailInfo[num2].Row[num34].Name1;
+					int num106 = num3 - num34;
+					SheetRowInfo[num106].SetFloorName1(text2);
+				}
+			}
+			else
+			{
+				for (int num35 = 0; num35 < num3; num35++)
+				{
+					for (int num36 = 0; num36 < num6; num36++)
+					{
+						text2 = GetKai_FgoName(_detailInfo[num2].Row[num35].Name1, _layoutFloorNames);
+						text3 = GetKai_FgoName(_detailInfo[num2].Row[num35].Name2, _layoutFloorNames);
+						text = GetKai_FgoName(_detailInfo[num2].Column[num36].Name, _layoutFugouNames);
+						int num107 = num3 - num35;
+						int num37 = num36;
+						SheetRowInfo[num107].SetFloorName1(text2);
+						SheetRowInfo[num107].SetFloorName2(text3);
+						array[num37] = text;
+					}
+				}
+				for (int num38 = 0; num38 < num6; num38++)
+				{
+					bool flag7 = false;
+					for (int num39 = 1; num39 <= num3; num39++)
+					{
+						if (array4[num39, num38] != null && list2[array5[num39, num38]].Name == array[num38])
+						{
+							flag7 = true;
+							break;
+						}
+					}
+					if (!flag7)
+					{
+						array[num38] = "";
+					}
+				}
+			}
+			if (SCNPData.OptionFlag2 && category == Texts.Category_CCC)
+			{
+				Common.SetTwoSectionColumn(list2, ref SheetRowInfo, ref array4, ref array5);
+				num3 = SheetRowInfo.Count() - 1;
+				buff_SheetInfo.HstartIdx = num3;
+			}
+			if (flag5 && !flag4)
+			{
+				Common.H_Item += Common.SHeight;
+			}
+			else if (flag4)
+			{
+				Common.H_Item += Common.SRCHeight;
+			}
+			if (((flag5 || flag4) && SCNPData.OptionFlag2 && (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_GGG || category == Texts.Category_BBB)) && set.HojoWaku)
+			{
+				Common.H_Item += set.H_Rebar_Hojo;
+			}
+			if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC)
+			{
+				for (int num40 = 1; num40 < SheetRowInfo.Length; num40++)
+				{
+					if (SheetRowInfo[num40].hasDifferentSection)
+					{
+						double num41 = 0.0;
+						if (set.BxDWaku)
+						{
+							num41 += set.H_BxD;
+						}
+						if (set.MainWaku)
+						{
+							num41 += set.H_Rebar_Main;
+						}
+						if (set.Hoop_StpWaku)
+						{
+							num41 += set.H_Rebar_Hoop_STP;
+						}
+						if (set.DanmenWaku)
+						{
+							num41 += SheetRowInfo[num40].height;
+						}
+						if ((SheetRowInfo[num40].containsS || SheetRowInfo[num40].containsSRC) && set.TekkotsuWaku)
+						{
+							num41 += set.H_Tekkotsu * 2.0;
+						}
+						num4 -= num41;
+					}
+					num4 -= Common.H_Item;
+				}
+			}
+			if (_detailInfo[num2].SunpouTypeR == Common.SunpouType.mm)
+			{
+				if (Common.LayoutModeMoji4)
+				{
+					SheetRowInfo[0].SetHeight(_detailInfo[num2].Row[0].Sunpou);
+				}
+				else
+				{
+					int num42 = _detailInfo[num2].Row.Count - 1;
+					for (int num43 = 1; num43 <= num3; num43++)
+					{
+						if (category == Texts.Category_SGG)
+						{
+							if (SCNPData.OptionFlag4)
+							{
+								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou);
+							}
+							else if (SCNPData.OptionFlag3)
+							{
+								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou);
+								if (num43 == 1)
+								{
+									SheetRowInfo[0].SetHeight(_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou);
+								}
+							}
+							else
+							{
+								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou - Common.H_Item);
+							}
+						}
+						else if (category == Texts.Category_SBB)
+						{
+							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou);
+						}
+						else if (Common.LayoutModeS || Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
+						{
+							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou);
+						}
+						else
+						{
+							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou - Common.H_Item);
+						}
+						if (SheetRowInfo[num43].floorMmode != Common.FLOORMODE.bottom)
+						{
+							num42--;
+						}
+					}
+				}
+			}
+			else if (Common.LayoutModeMoji4)
+			{
+				SheetRowInfo[0].SetHeight(num4 * _detailInfo[num2].Row[0].Sunpou);
+			}
+			else
+			{
+				double num44 = 0.0;
+				if (num4 <= 0.0)
+				{
+					num4 = Common.DefaultWakuSizeH;
+				}
+				int num45;
+				if (category == Texts.Category_SGG)
+				{
+					num45 = num3 + 1;
+				}
+				else
+				{
+					num45 = num3;
+				}
+				int num46 = _detailInfo[num2].Row.Count - 1;
+				for (int num47 = 1; num47 <= num45; num47++)
+				{
+					num44 += _detailInfo[num2].Row[num46].Sunpou;
+					if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC && SheetRowInfo[num47].hasDifferentSection)
+					{
+						num44 += _detailInfo[num2].Row[num46].Sunpou;
+					}
+					if (SheetRowInfo[num47].floorMmode != Common.FLOORMODE.bottom)
+					{
+						num46--;
+					}
+				}
+				if (num44 == 0.0)
+				{
+					num44 = 1.0;
+				}
+				num46 = _detailInfo[num2].Row.Count - 1;
+				for (int num48 = 1; num48 <= num3; num48++)
+				{
+					if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC)
+					{
+						SheetRowInfo[num48].SetHeight(num4 * _detailInfo[num2].Row[num46].Sunpou / num44);
+					}
+					else
+					{
+						SheetRowInfo[num48].SetHeight(num4 * _detailInfo[num2].Row[num46].Sunpou / num44 - Common.H_Item);
+					}
+					if (SheetRowInfo[num48].floorMmode != Common.FLOORMODE.bottom)
+					{
+						num46--;
+					}
+				}
+				if (category == Texts.Category_SGG)
+				{
+					set.H_Danmen = (int)(num4 * _detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou / num44);
+				}
+			}
+			if (_detailInfo[num2].SunpouTypeC == Common.SunpouType.mm)
+			{
+				if (category == Texts.Category_WWW)
+				{
+					if (Common.LayoutModeMoji4)
+					{
+						for (int num49 = 0; num49 < num6; num49++)
+						{
+							array2[num49] = _detailInfo[num2].Column[num49].Sunpou;
+						}
+					}
+					else
+					{
+						array2[0] = _detailInfo[num2].Column[0].Sunpou / 2.0;
+						array3[0] = _detailInfo[num2].Column[1].Sunpou / 4.0;
+					}
+				}
+				else if (category == Texts.Category_BWW)
+				{
+					array2[0] = _detailInfo[num2].Column[0].Sunpou / 5.0;
+				}
+				else if (category == Texts.Category_SLA)
+				{
+					array2[0] = _detailInfo[num2].Column[0].Sunpou / 6.0;
+				}
+				else
+				{
+					for (int num50 = 0; num50 < num6; num50++)
+					{
+						array2[num50] = _detailInfo[num2].Column[num50].Sunpou;
+					}
+				}
+			}
+			else
+			{
+				double num51 = 0.0;
+				if (num5 <= 0.0)
+				{
+					num5 = Common.DefaultWakuSizeW;
+				}
+				if (Common.LayoutModeF)
+				{
+					for (int num52 = 0; num52 < _detailInfo[num2].ColumnCount; num52++)
+					{
+						num51 += _detailInfo[num2].Column[num52].Sunpou;
+					}
+				}
+				else
+				{
+					for (int num53 = 0; num53 < _detailInfo[num2].Column.Count; num53++)
+					{
+						num51 += _detailInfo[num2].Column[num53].Sunpou;
+					}
+				}
+				if (num51 == 0.0)
+				{
+					num51 = 1.0;
+				}
+				if (category == Texts.Category_WWW && !Common.LayoutModeMoji4)
+				{
+					if (_detailInfo[num2].Column.Count > 1)
+					{
+						array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 2.0;
+						array3[0] = num5 * _detailInfo[num2].Column[1].Sunpou / num51 / 4.0;
+					}
+				}
+				else if (category == Texts.Category_BWW)
+				{
+					if (_detailInfo[num2].Column.Count > 0)
+					{
+						array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 5.0;
+					}
+				}
+				else if (category == Texts.Category_SLA)
+				{
+					if (_detailInfo[num2].Column.Count > 0)
+					{
+						if (SCNPData.OptionFlag3)
+						{
+							array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 4.0;
+						}
+						else
+						{
+							array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 6.0;
+						}
+					}
+				}
+				else
+				{
+					for (int num54 = 0; num54 < num6; num54++)
+					{
+						array2[num54] = num5 * _detailInfo[num2].Column[num54].Sunpou / num51;
+					}
+				}
+			}
+			list3.Add(SheetList[num2]);
+			list.Add(buff_SheetInfo);
+			if (category == Texts.Category_CCC)
+			{
+				Common.Fugo_CCC = array;
+			}
+			else if (category == Texts.Category_GGG)
+			{
+				Common.Fugo_GGG = array;
+			}
+			else if (category == Texts.Category_SGG)
+			{
+				Common.Fugo_SGG = array;
+			}
+			else if (!(category == Texts.Category_FGG) && !(category == Texts.Category_FBB) && !(category == Texts.Category_BBB) && !(category == Texts.Category_SBB))
+			{
+				if (category == Texts.Category_SCC)
+				{
+					Common.Fugo_SCC = array;
+				}
+				else if (category == Texts.Category_RCSS)
+				{
+					Common.Fugo_RCSS = array;
+				}
+				else if (category == Texts.Category_HECOS)
+				{
+					Common.Fugo_HECOS = array;
+				}
+			}
+			Autodesk.Revit.DB.Transaction transaction = null;
+			transaction = new Autodesk.Revit.DB.Transaction(doc);
+			transaction.Start("Create_ViewDrafting");
+			if (!SectionListCommand.CS.Sheet.Create_ViewDrafting(doc, list2, array4, SheetRowInfo, category, transaction, set, list))
+			{
+				Common.AddError(Texts.ErrorMessage_Error, category + Texts.ErrorMessage_ViewDelNG, Common.REXErrorLevel.Error);
+				if (transaction.GetStatus() == TransactionStatus.Started)
+				{
+					transaction.Commit();
+				}
+			}
+			else
+			{
+				transaction.Commit();
+				if (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_GGG || category == Texts.Category_HECOS || category == Texts.Category_BBB || category == Texts.Category_SGG || category == Texts.Category_SBB || category == Texts.Category_FF1 || category == Texts.Category_FF2)
+				{
+					Common.FamilyParamerterStruct_Gir rd = new Common.FamilyParamerterStruct_Gir();
+					Common.FamilyParamerterStruct_Gir ld = new Common.FamilyParamerterStruct_Gir();
+					ElementId eID = null;
+					ElementId second_ElementID = null;
+					Common.Infostruct buff_Info_U = new Common.Infostruct();
+					Common.Infostruct buff_Info_D = new Common.Infostruct();
+					double[,] array6 = new double[array4.GetUpperBound(1) + 1, 3];
+					double[,] array7 = new double[array4.GetUpperBound(1) + 1, 3];
+					double[,] array8 = new double[array4.GetUpperBound(1) + 1, 3];
+					double[,] array9 = new double[array4.GetUpperBound(1) + 1, 3];
+					double[] array10 = new double[array4.GetUpperBound(0) + 1];
+					int[,] array11 = new int[array4.GetUpperBound(0) + 1, array4.GetUpperBound(1) + 1];
+					Common.SheetRowInfo SheetRowInfo_FGG_FBB_BBB = default(Common.SheetRowInfo);
+					SheetRowInfo_FGG_FBB_BBB.Init();
+					if (category == Texts.Category_SGG)
+					{
+						Common.Sunpo_SGG_A = new string[array4.GetUpperBound(1) + 1, 3];
+						Common.Sunpo_SGG_B = new string[array4.GetUpperBound(1) + 1, 3];
+						Common.Same_LCR_SGG = new int[array4.GetUpperBound(1) + 1];
+						Common.ParamGir_SGG = new Common.FamilyParamerterStruct_Gir[array4.GetUpperBound(1) + 1];
+						Common.Type_SGG = new int[array4.GetUpperBound(1) + 1];
+						Common.SGG_A = new double[array4.GetUpperBound(1) + 1, 3];
+						Common.SGG_B = new double[array4.GetUpperBound(1) + 1, 3];
+						Common.SGG_t1 = new double[array4.GetUpperBound(1) + 1, 3];
+						Common.SGG_t2 = new double[array4.GetUpperBound(1) + 1, 3];
+						Common.PositionName1_SGG = new string[array4.GetUpperBound(1) + 1];
+						Common.PositionName2_SGG = new string[array4.GetUpperBound(1) + 1];
+						Common.PositionName3_SGG = new string[array4.GetUpperBound(1) + 1];
+						Common.HswList = new double[array4.GetUpperBound(1) + 1];
+						Common.Type_SGG_DanmenKai = new int[array4.GetUpperBound(1) + 1];
+						Common.SGG_HaveSidePL = new bool[array4.GetUpperBound(1) + 1];
+					}
+					for (int num55 = 0; num55 <= array4.GetUpperBound(1); num55++)
+					{
+						for (int num56 = 0; num56 <= 2; num56++)
+						{
+							array6[num55, num56] = double.MinValue;
+							array7[num55, num56] = double.MaxValue;
+							array8[num55, num56] = double.MinValue;
+							array9[num55, num56] = double.MaxValue;
+						}
+					}
+					for (int num57 = array4.GetUpperBound(0); num57 >= 0; num57--)
+					{
+						array10[num57] = 0.0;
+						for (int num58 = 0; num58 <= array4.GetUpperBound(1); num58++)
+						{
+							if (array4[num57, num58] == null)
+							{
+								continue;
+							}
+							for (int num59 = 0; num59 < list2.Count; num59++)
+							{
+								if (!(list2[num59].eID != array4[num57, num58]) && list2[num59].RowInd == num57)
+								{
+									Common.SetPatamUD_Gir(num57, num58, category, array4, array5, list2, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+									if (SCNPData.OptionFlag3)
+									{
+										if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
+										{
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(list2[num59].Type))
+											{
+												SheetRowInfo[num57].PushFc(list2[num59].Fc);
+											}
+											SheetRowInfo[num57].PushRebarKind_Main(list2[num59].ParamGir.MainRebarKind);
+											SheetRowInfo[num57].PushRebarKind_HoopOrStirrup(list2[num59].ParamGir.STPRebarKind);
+											SheetRowInfo[num57].PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_S);
+											SheetRowInfo[num57].PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_E);
+										}
+										else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
+										{
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(list2[num59].Type))
+											{
+												SheetRowInfo_FGG_FBB_BBB.PushFc(list2[num59].Fc);
+											}
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_Main(list2[num59].ParamGir.MainRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_HoopOrStirrup(list2[num59].ParamGir.STPRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_S);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_E);
+										}
+									}
+									Common.Infostruct infostruct2 = list2[num59];
+									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LD, Math.Max(infostruct2.ParamGir.CD, infostruct2.ParamGir.RD)));
+									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LA, Math.Max(infostruct2.ParamGir.CA, infostruct2.ParamGir.RA)));
+								}
+							}
+						}
+					}
+					if (SCNPData.OptionFlag3)
+					{
+						if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
+						{
+							for (int num60 = array4.GetUpperBound(0); num60 >= 0; num60--)
+							{
+								SheetRowInfo[num60].SelectFc();
+								SheetRowInfo[num60].SetStandardRebarKind_Main();
+								SheetRowInfo[num60].SetStandardRebarKind_HoopOrStirrup();
+								SheetRowInfo[num60].SetStandardRebarKind_SHokyo();
+							}
+						}
+						else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
+						{
+							for (int num61 = array4.GetUpperBound(0); num61 >= 0; num61--)
+							{
+								for (int num62 = 0; num62 < SheetRowInfo_FGG_FBB_BBB.FcList.Count; num62++)
+								{
+									SheetRowInfo[num61].PushFc(SheetRowInfo_FGG_FBB_BBB.FcList[num62]);
+								}
+								for (int num63 = 0; num63 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main.Count; num63++)
+								{
+									SheetRowInfo[num61].PushRebarKind_Main(SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main[num63]);
+								}
+								for (int num64 = 0; num64 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup.Count; num64++)
+								{
+									SheetRowInfo[num61].PushRebarKind_HoopOrStirrup(SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup[num64]);
+								}
+								for (int num65 = 0; num65 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; num65++)
+								{
+									SheetRowInfo[num61].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[num65]);
+								}
+								for (int num66 = 0; num66 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; num66++)
+								{
+									SheetRowInfo[num61].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[num66]);
+								}
+								SheetRowInfo[num61].SelectFc();
+								SheetRowInfo[num61].SetStandardRebarKind_Main();
+								SheetRowInfo[num61].SetStandardRebarKind_HoopOrStirrup();
+								SheetRowInfo[num61].SetStandardRebarKind_SHokyo();
+							}
+						}
+					}
+					for (int num67 = array4.GetUpperBound(0); num67 >= 0; num67--)
+					{
+						for (int num68 = 0; num68 <= array4.GetUpperBound(1); num68++)
+						{
+							if (array4[num67, num68] == null)
+							{
+								continue;
+							}
+							for (int num69 = 0; num69 < list2.Count; num69++)
+							{
+								if (list2[num69].eID != array4[num67, num68])
+								{
+									continue;
+								}
+								if (list2[num69].RowInd != num67)
+								{
+									continue;
+								}
+								buff_Info_U = new Common.Infostruct();
+								buff_Info_D = new Common.Infostruct();
+								Common.SetPatamUD_Gir(num67, num68, category, array4, array5, list2, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+								Common.Infostruct infostruct2 = list2[num69];
+								infostruct2.Dmax = array10[num67];
+								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(list2[num69].eID, second_ElementID, list2[num69].ParamGir, ref rd, 0, doc, 0, 0, category);
+								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(list2[num69].eID, eID, list2[num69].ParamGir, ref ld, 0, doc, 0, 0, category);
+								list2[num69] = infostruct2;
+								array11[num67, num68] = list2[num69].Same_LCR;
+								if (category == Texts.Category_SGG)
+								{
+									Common.Type_SGG[num68] = list2[num69].Type;
+								}
+								if (SCNPData.OptionFlag3 && category == Texts.Category_SGG)
+								{
+									if (_detailInfo[num2].Column[num68].DanmenKaiNeme != Common.AutoSetKaiString && _detailInfo[num2].Column[num68].DanmenKaiNeme != list2[num69].Kai1 && _detailInfo[num2].Column[num68].DanmenKaiNeme != list2[num69].Kai2)
+									{
+										continue;
+									}
+									Common.SGG_A[num68, 0] = list2[num69].ParamGir.LA;
+									Common.SGG_A[num68, 1] = list2[num69].ParamGir.CA;
+									Common.SGG_A[num68, 2] = list2[num69].ParamGir.RA;
+									Common.Type_SGG_DanmenKai[num68] = list2[num69].Type;
+									Common.SGG_HaveSidePL[num68] = list2[num69].HaveSidePL_S || list2[num69].HaveSidePL_E;
+									if (list2[num69].Type == 313)
+									{
+										Common.SGG_B[num68, 0] = list2[num69].ParamGir.LA;
+										Common.SGG_B[num68, 1] = list2[num69].ParamGir.CA;
+										Common.SGG_B[num68, 2] = list2[num69].ParamGir.RA;
+									}
+									else if (list2[num69].Type == 316)
+									{
+										Common.SGG_B[num68, 0] = list2[num69].ParamGir.Lt1;
+										Common.SGG_B[num68, 1] = list2[num69].ParamGir.Ct1;
+										Common.SGG_B[num68, 2] = list2[num69].ParamGir.Rt1;
+									}
+									else
+									{
+										Common.SGG_B[num68, 0] = list2[num69].ParamGir.LB;
+										Common.SGG_B[num68, 1] = list2[num69].ParamGir.CB;
+										Common.SGG_B[num68, 2] = list2[num69].ParamGir.RB;
+									}
+									Common.SGG_t1[num68, 0] = list2[num69].ParamGir.Lt1;
+									Common.SGG_t1[num68, 1] = list2[num69].ParamGir.Ct1;
+									Common.SGG_t1[num68, 2] = list2[num69].ParamGir.Rt1;
+									Common.SGG_t2[num68, 0] = list2[num69].ParamGir.Lt2;
+									Common.SGG_t2[num68, 1] = list2[num69].ParamGir.Ct2;
+									Common.SGG_t2[num68, 2] = list2[num69].ParamGir.Rt2;
+									if (Common.SimOP57 && _detailInfo[num2].Row[array4.GetUpperBound(0) - num67].HantenFlg[num68])
+									{
+										double num70 = Common.SGG_A[num68, 0];
+										double num71 = Common.SGG_B[num68, 0];
+										double num72 = Common.SGG_t1[num68, 0];
+										double num73 = Common.SGG_t2[num68, 0];
+										Common.SGG_A[num68, 0] = Common.SGG_A[num68, 2];
+										Common.SGG_B[num68, 0] = Common.SGG_B[num68, 2];
+										Common.SGG_t1[num68, 0] = Common.SGG_t1[num68, 2];
+										Common.SGG_t2[num68, 0] = Common.SGG_t2[num68, 2];
+										Common.SGG_A[num68, 2] = num70;
+										Common.SGG_B[num68, 2] = num71;
+										Common.SGG_t1[num68, 2] = num72;
+										Common.SGG_t2[num68, 2] = num73;
+									}
+								}
+								if (list2[num69].Type == 313)
+								{
+									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.LA);
+									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.CA);
+									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.RA);
+									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.LA);
+									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.CA);
+									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.RA);
+								}
+								else if (list2[num69].Type == 316)
+								{
+									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.Lt1);
+									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.Ct1);
+									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.Rt1);
+									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.Lt1);
+									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.Ct1);
+									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.Rt1);
+								}
+								else
+								{
+									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.LB);
+									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.CB);
+									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.RB);
+									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.LB);
+									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.CB);
+									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.RB);
+								}
+							}
+						}
+					}
+					if (category == Texts.Category_SGG || category == Texts.Category_SBB)
+					{
+						for (int num74 = 0; num74 <= array4.GetUpperBound(1); num74++)
+						{
+							for (int num75 = 0; num75 <= 2; num75++)
+							{
+								string text5;
+								if (array6[num74, num75] == array7[num74, num75])
+								{
+									text5 = array6[num74, num75].ToString();
+								}
+								else
+								{
+									text5 = array7[num74, num75] + "～" + array6[num74, num75];
+								}
+								string text6;
+								if (array8[num74, num75] == array9[num74, num75])
+								{
+									text6 = array8[num74, num75].ToString();
+								}
+								else
+								{
+									text6 = array9[num74, num75] + "～" + array8[num74, num75];
+								}
+								if (category == Texts.Category_SGG)
+								{
+									Common.Sunpo_SGG_A[num74, num75] = text5;
+									Common.Sunpo_SGG_B[num74, num75] = text6;
+								}
+							}
+						}
+						for (int num76 = 0; num76 <= array4.GetUpperBound(1); num76++)
+						{
+							Common.FamilyParamerterStruct_Gir patamGir = null;
+							if (!(category == Texts.Category_SBB))
+							{
+								bool sameLCR2 = false;
+								bool sameLCR21 = false;
+								bool sameLCR31 = false;
+								bool sameLCR32 = false;
+								bool sameLCR4 = false;
+								for (int num77 = array4.GetUpperBound(0); num77 >= 0; num77--)
+								{
+									if (array11[num77, num76] == 2)
+									{
+										sameLCR2 = true;
+									}
+									else if (array11[num77, num76] == 21)
+									{
+										sameLCR21 = true;
+									}
+									else if (array11[num77, num76] == 31)
+									{
+										sameLCR31 = true;
+									}
+									else if (array11[num77, num76] == 32)
+									{
+										sameLCR32 = true;
+									}
+									else if (array11[num77, num76] == 4)
+									{
+										sameLCR4 = true;
+									}
+								}
+								for (int num78 = array4.GetUpperBound(0); num78 >= 0; num78--)
+								{
+									if (array4[num78, num76] == null)
+									{
+										continue;
+									}
+									for (int num79 = 0; num79 < list2.Count; num79++)
+									{
+										if (list2[num79].eID == array4[num78, num76] && list2[num79].RowInd == num78)
+										{
+											if (patamGir == null)
+											{
+												patamGir = Info[num2].ParamGir;
+											}
+											if (SCNPData.OptionFlag4)
+											{
+												continue;
+											}
+											if (!Common.SimOP57 || !SCNPData.OptionFlag3)
+											{
+												if (sameLCR4 || (sameLCR2 && (sameLCR31 || sameLCR32)) || (sameLCR31 && sameLCR32))
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 4;
+													list2[num79] = infostruct2;
+												}
+												else if (sameLCR21)
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 21;
+													list2[num79] = infostruct2;
+												}
+												else if (sameLCR2)
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 2;
+													list2[num79] = infostruct2;
+												}
+												else if (sameLCR31)
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 31;
+													list2[num79] = infostruct2;
+												}
+												else if (sameLCR32)
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 32;
+													list2[num79] = infostruct2;
+												}
+												else
+												{
+													Common.Infostruct infostruct2 = list2[num79];
+													infostruct2.Same_LCR = 1;
+													list2[num79] = infostruct2;
+												}
+											}
+										}
+									}
+								}
+								Common.ParamGir_SGG[num76] = patamGir;
+								if (sameLCR4 || (sameLCR2 && (sameLCR31 || sameLCR32)) || (sameLCR31 && sameLCR32))
+								{
+									Common.Same_LCR_SGG[num76] = 4;
+								}
+								else if (sameLCR2 || sameLCR21)
+								{
+									Common.Same_LCR_SGG[num76] = 2;
+								}
+								else if (sameLCR31)
+								{
+									Common.Same_LCR_SGG[num76] = 31;
+								}
+								else if (sameLCR32)
+								{
+									Common.Same_LCR_SGG[num76] = 32;
+								}
+								else
+								{
+									Common.Same_LCR_SGG[num76] = 1;
+								}
+							}
+						}
+						for (int num80 = 0; num80 <= array4.GetUpperBound(1); num80++)
+						{
+							if (set.SameFL != 2)
+							{
+								continue;
+							}
+							bool flag8 = false;
+							bool flag9 = true;
+							for (int num81 = array4.GetUpperBound(0); num81 >= 0; num81--)
+							{
+								if (array4[num81, num80] == null)
+								{
+									continue;
+								}
+								for (int num82 = 0; num82 < list2.Count; num82++)
+								{
+									if (list2[num82].eID == array4[num81, num80] && list2[num82].RowInd == num81)
+									{
+										if (!list2[num82].Same_U && list2[num82].Same_D)
+										{
+											flag8 = true;
+										}
+										if (flag8 && list2[num82].Same_U && list2[num82].Same_D)
+										{
+											Common.Infostruct infostruct2 = list2[num82];
+											infostruct2.Same_Top = true;
+											list2[num82] = infostruct2;
+											flag8 = false;
+										}
+										if (list2[num82].Same_U && !list2[num82].Same_D)
+										{
+											flag8 = false;
+										}
+									}
+								}
+							}
+							for (int num83 = 0; num83 <= array4.GetUpperBound(0); num83++)
+							{
+								if (array4[num83, num80] == null)
+								{
+									continue;
+								}
+								for (int num84 = 0; num84 < list2.Count; num84++)
+								{
+									if (list2[num84].eID == array4[num83, num80] && list2[num84].RowInd == num83)
+									{
+										if (list2[num84].Same_U && !list2[num84].Same_D)
+										{
+											flag9 = true;
+										}
+										if (flag9 && list2[num84].Same_U && list2[num84].Same_D)
+										{
+											Common.Infostruct infostruct2 = list2[num84];
+											infostruct2.Same_Bottom = true;
+											list2[num84] = infostruct2;
+											flag9 = false;
+										}
+										if (!list2[num84].Same_U && list2[num84].Same_D)
+										{
+											flag9 = false;
+										}
+									}
+								}
+							}
+						}
+					}
+					set.H_Bikou = Math.Max(1, set.H_Bikou);
+					if (SCNPData.OptionFlag3)
+					{
+						SetPositionInfo(list2, _detailInfo[num2]);
+						if (category == Texts.Category_FGG)
+						{
+							SetFloorName(list2, _detailInfo[num2]);
+						}
+					}
+					if (category == Texts.Category_FF1 || category == Texts.Category_FF2)
+					{
+						SectionListCommand.CS.Sheet.ViewLayout_Kiso(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+					}
+					else if (category == Texts.Category_SBB && SCNPData.OptionFlag3)
+					{
+						SectionListCommand.CS.Sheet.ViewLayout_SBB(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+					}
+					else
+					{
+						SectionListCommand.CS.Sheet.ViewLayout_Gir(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+					}
+				}
+				else if (category == Texts.Category_CCC || category == Texts.Category_SCC || category == Texts.Category_RCSS)
+				{
+					Common.FamilyParamerterStruct_Col pS_Main_U = new Common.FamilyParamerterStruct_Col();
+					Common.FamilyParamerterStruct_Col pS_Main_D = new Common.FamilyParamerterStruct_Col();
+					ElementId first_ElementID3 = null;
+					ElementId second_ElementID2 = null;
+					Common.Infostruct buff_Info_U2 = new Common.Infostruct();
+					Common.Infostruct buff_Info_D2 = new Common.Infostruct();
+					double[] array12 = new double[array4.GetUpperBound(1) + 1];
+					double[] array13 = new double[array4.GetUpperBound(1) + 1];
+					double[] array14 = new double[array4.GetUpperBound(1) + 1];
+					double[] array15 = new double[array4.GetUpperBound(1) + 1];
+					double[] array16 = new double[array4.GetUpperBound(1) + 1];
+					double[] array17 = new double[array4.GetUpperBound(1) + 1];
+					double[] array18 = new double[array4.GetUpperBound(1) + 1];
+					double[] array19 = new double[array4.GetUpperBound(1) + 1];
+					if (category == Texts.Category_SCC)
+					{
+						Common.Sunpo_SCC_A = new string[array4.GetUpperBound(1) + 1];
+						Common.Sunpo_SCC_B = new string[array4.GetUpperBound(1) + 1];
+						Common.Sunpo_SCC = new Common.SteelDimension[array4.GetUpperBound(1) + 1];
+						Common.Type_SCC = new int[array4.GetUpperBound(1) + 1];
+					}
+					bool[] array20 = new bool[array4.GetUpperBound(1) + 1];
+					Common.Level_Names = new string[SheetRowInfo.Length + 1];
+					double num85 = 0.0;
+					double num86 = 1000.0;
+					double num87 = 1000.0;
+					for (int num88 = 0; num88 <= array4.GetUpperBound(1); num88++)
+					{
+						array12[num88] = double.MinValue;
+						array13[num88] = double.MaxValue;
+						array14[num88] = double.MinValue;
+						array15[num88] = double.MaxValue;
+						array20[num88] = false;
+					}
+					for (int num89 = array4.GetUpperBound(0); num89 >= 0; num89--)
+					{
+						SheetRowInfo[num89].BottomLevel = double.MaxValue;
+						SheetRowInfo[num89].TopLevel = double.MinValue;
+						SheetRowInfo[num89].Disp_Joint = false;
+					}
+					for (int num90 = array4.GetUpperBound(0); num90 >= 0; num90--)
+					{
+						for (int num91 = 0; num91 <= array4.GetUpperBound(1); num91++)
+						{
+							if (array4[num90, num91] == null)
+							{
+								continue;
+							}
+							int num92 = array5[num90, num91];
+							buff_Info_U2 = new Common.Infostruct();
+							Common.SetPatamUD_Col(num90, num91, category, array4, array5, list2, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
+							Common.Infostruct infostruct2 = list2[num92];
+							ElementId elementId = list2[num92].eID;
+							if (SCNPData.OptionFlag2)
+							{
+								elementId = null;
+							}
+							bool flag8 = false;
+							if (category == Texts.Category_RCSS)
+							{
+								flag8 = true;
+							}
+							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
+							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
+							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, list2[num92].ParamCol, pS_Main_D, 0, doc, category, 0, 0, flag8, false);
+							list2[num92] = infostruct2;
+							if (SCNPData.OptionFlag3)
+							{
+								if (!SectionListCommand.CS.JudgeType.IsS_Column(list2[num92].Type))
+								{
+									SheetRowInfo[num90].PushFc(list2[num92].Fc);
+								}
+								else
+								{
+									foreach (double current in list2[num92].ParamCol.JointLevelList)
+									{
+										SheetRowInfo[num90].PushJointLevel(current);
+									}
+								}
+								SheetRowInfo[num90].PushRebarKind_Main(list2[num92].ParamCol.MainRebarKind);
+								SheetRowInfo[num90].PushRebarKind_HoopOrStirrup(list2[num92].ParamCol.HoopRebarKind);
+								SheetRowInfo[num90].JudghHasPanel(list2[num92].ParamCol);
+								if (category == Texts.Category_CCC || category == Texts.Category_RCSS)
+								{
+									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U);
+								}
+								else
+								{
+									infostruct2.IsMoreRebarThanUpperFloor = false;
+								}
+								if (list2[num92].Disp_Joint)
+								{
+									SheetRowInfo[num90].Disp_Joint = true;
+								}
+								SheetRowInfo[num90].BottomLevel = Math.Min(SheetRowInfo[num90].BottomLevel, list2[num92].BottomLevel);
+								SheetRowInfo[num90].TopLevel = Math.Max(SheetRowInfo[num90].TopLevel, list2[num92].TopLevel);
+							}
+							if (category == Texts.Category_SCC)
+							{
+								Common.Type_SCC[num91] = list2[num92].Type;
+							}
+							if (list2[num92].ParamCol.ConcKindCFT != "")
+							{
+								array20[num91] = true;
+							}
+							if (!SCNPData.OptionFlag3 || _detailInfo[num2].Column[num91].DanmenKaiNeme == Common.AutoSetKaiString || !(_detailInfo[num2].Column[num91].DanmenKaiNeme != infostruct2.Kai1) || !(_detailInfo[num2].Column[num91].DanmenKaiNeme != infostruct2.Kai2))
+							{
+								switch (list2[num92].Type)
+								{
+								case 4:
+									array16[num91] = list2[num92].ParamCol.BZA;
+									array17[num91] = list2[num92].ParamCol.BZB;
+									array18[num91] = list2[num92].ParamCol.BZt1;
+									array19[num91] = list2[num92].ParamCol.BZt2;
+									break;
+								case 6:
+									array16[num91] = list2[num92].ParamCol.BYA;
+									array17[num91] = list2[num92].ParamCol.BYA;
+									array18[num91] = list2[num92].ParamCol.BYt1;
+									array19[num91] = list2[num92].ParamCol.BYt1;
+									break;
+								default:
+									array16[num91] = list2[num92].ParamCol.BYA;
+									array17[num91] = list2[num92].ParamCol.BYB;
+									array18[num91] = list2[num92].ParamCol.BYt1;
+									array19[num91] = list2[num92].ParamCol.BYt2;
+									break;
+								}
+							}
+						}
+						if (SCNPData.OptionFlag3)
+						{
+							SheetRowInfo[num90].SelectFc();
+							SheetRowInfo[num90].SetStandardRebarKind_Main();
+							SheetRowInfo[num90].SetStandardRebarKind_HoopOrStirrup();
+							SheetRowInfo[num90].SelectJointLevel();
+						}
+					}
+					if (category == Texts.Category_SCC)
+					{
+						Common.Height_Level = new double[SheetRowInfo.Length];
+						for (int i = 0; i < Common.Height_Level.Length; i++)
+						{
+							Common.Height_Level[i] = 1000.0;
+						}
+						for (int num93 = 1; num93 < SheetRowInfo.Length; num93++)
+						{
+							for (int num94 = 0; num94 < Common.LV_Origin.Count; num94++)
+							{
+								string name = Common.LV_Origin[num94].Name;
+								if (SheetRowInfo[num93].floorName1 == name)
+								{
+									Common.Level_Names[num93] = Common.LV_Origin[num94].Name;
+									num85 = Common.LV_Origin[num94].Elevation * 1000.0;
+									if (num93 == SheetRowInfo.Length - 1)
+									{
+										if (num94 < Common.LV_Origin.Count - 1)
+										{
+											num86 = Common.LV_Origin[num94 + 1].Elevation * 1000.0;
+											Common.Level_Names[num93 + 1] = Common.LV_Origin[num94 + 1].Name;
+										}
+										else
+										{
+											num86 = num85 + num87;
+											Common.Level_Names[num93 + 1] = "";
+										}
+									}
+								}
+								if (num93 < SheetRowInfo.Length - 1 && SheetRowInfo[num93 + 1].floorName1 == name)
+								{
+									num86 = Common.LV_Origin[num94].Elevation * 1000.0;
+								}
+							}
+							if (num93 < SheetRowInfo.Length)
+							{
+								num87 = Common.ToHalfAdjust(num86 - num85, 3);
+								if (num87 > 0.0)
+								{
+									Common.Height_Level[num93] = num87;
+								}
+								else
+								{
+									Common.Height_Level[num93] = 1000.0;
+								}
+							}
+						}
+						for (int j = 0; j <= array4.GetUpperBound(1); j++)
+						{
+							string text7;
+							if (array12[j] == array13[j])
+							{
+								text7 = array12[j].ToString();
+							}
+							else
+							{
+								text7 = array13[j] + "～" + array12[j];
+							}
+							string text8;
+							if (array14[j] == array15[j])
+							{
+								text8 = array14[j].ToString();
+							}
+							else
+							{
+								text8 = array15[j] + "～" + array14[j];
+							}
+							Common.Sunpo_SCC_A[j] = text7;
+							Common.Sunpo_SCC_B[j] = text8;
+							Common.SteelDimension steelDimension = default(Common.SteelDimension);
+							steelDimension.A = array16[j];
+							steelDimension.B = array17[j];
+							steelDimension.t1 = array18[j];
+							steelDimension.t2 = array19[j];
+							Common.Sunpo_SCC[j] = steelDimension;
+						}
+						if (num4 < 0.0)
+						{
+							num4 = Common.DefaultWakuSizeH;
+						}
+						for (int k = 1; k < SheetRowInfo.Length; k++)
+						{
+							SheetRowInfo[k].SetHeight(Common.Height_Level[k] / set.Scale_Kai);
+						}
+						Common.CFT_Exist_SCC = array20;
+						if (SCNPData.OptionFlag3)
+						{
+							for (int l = 0; l < num6; l++)
+							{
+								bool flag9 = false;
+								if (!(_detailInfo[num2].Column[l].Name == ""))
+								{
+									for (int m = 0; m < list2.Count; m++)
+									{
+										if (list2[m].Name == _detailInfo[num2].Column[l].Name && list2[m].StructKind == "RCST")
+										{
+											flag9 = true;
+											break;
+										}
+									}
+									for (int n = 0; n < list2.Count; n++)
+									{
+										if (list2[n].Name == _detailInfo[num2].Column[l].Name)
+										{
+											list2[n].ExistRCST = flag9;
+										}
+									}
+								}
+							}
+							Common.LastInfoIndex_RCST = new int[array4.GetUpperBound(1) + 1];
+							for (int num96 = array4.GetUpperBound(0); num96 >= 0; num96--)
+							{
+								for (int num97 = 0; num97 <= array4.GetUpperBound(1); num97++)
+								{
+									if (array4[num96, num97] == null)
+									{
+										continue;
+									}
+									for (int num98 = 0; num98 < list2.Count; num98++)
+									{
+										if (!(list2[num98].eID != array4[num96, num97]) && list2[num98].RowInd == num96)
+										{
+											if (list2[num98].ParamCol.StructKind == "RCST")
+											{
+												Common.LastInfoIndex_RCST[num97] = num98;
+											}
+											else
+											{
+												Common.LastInfoIndex_RCST[num97] = 0;
+											}
+										}
+									}
+								}
+							}
+						}
+					}
+					else if (SCNPData.OptionFlag3 && SheetRowInfo.Count() > 1 && SheetRowInfo[1].hasPanelBottom)
+					{
+						for (int num99 = array4.GetUpperBound(0); num99 > 0; num99--)
+						{
+							SheetRowInfo[num99].SetHeight(SheetRowInfo[num99].height - (double)set.H_Panel / (double)(SheetRowInfo.Count() - 1));
+						}
+					}
+					set.SunpoWaku = _detailInfo[num2].SugataSCC;
+					set.Bottom = _detailInfo[num2].BottomSCC;
+					set.BPL_T = _detailInfo[num2].BPLTopSCC;
+					set.BPL_B = _detailInfo[num2].BPLBottomSCC;
+					set.H_Bottom = _detailInfo[num2].H_Bottom;
+					set.H_BPL_T = _detailInfo[num2].H_BPL_T;
+					set.H_BPL_B = _detailInfo[num2].H_BPL_B;
+					SectionListCommand.CS.Sheet.ViewLayout_Col(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+				}
+				else if (SCNPData.OptionFlag3 && category == Texts.Category_WWW)
+				{
+					int num100 = 0;
+					for (int num101 = 0; num101 < list2.Count; num101++)
+					{
+						if (list2[num101].Name.StartsWith("EW"))
+						{
+							num100++;
+						}
+					}
+					array3 = new double[2];
+					array3[0] = num100;
+					array3[1] = list2.Count - num100;
+					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, creatSectionView: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+				}
+				else
+				{
+					SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, creatSectionView: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+				}
+			}
+		}
+		Common.DrawSetting_Common.Title = drawTitle;
+	}
+
+	private void SetFloorName(List<Common.Infostruct> buff_Info, Common.DetailSettingStruct _detailInfo)
+	{
+		int num = -1;
+		for (int i = 0; i < _detailInfo.Row.Count; i++)
+		{
+			for (int j = 0; j < _detailInfo.ColumnCount; j++)
+			{
+				num++;
+				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, false, _detailInfo.Column[num].Name, _detailInfo.Row[i].Name1, "自動");
+				if (infoFromName_Kai != null)
+				{
+					infoFromName_Kai.FloorName = _detailInfo.Row[i].Name1;
+				}
+			}
+		}
+	}
+
+	private void SwapParameterLR(Common.Infostruct info)
+	{
+		Common.FamilyParamerterStruct_Gir familyParamerterStruct_Gir = new Common.FamilyParamerterStruct_Gir();
+		int edgeTypes_Inatance = info.EdgeTypes_Inatance;
+		info.EdgeTypes_Inatance = info.EdgeTypee_Inatance;
+		info.EdgeTypee_Inatance = edgeTypes_Inatance;
+		info.GridName.SwapGrid();
+		familyParamerterStruct_Gir.ABoltKei_S = info.ParamGir.ABoltKei_S;
+		familyParamerterStruct_Gir.ABoltMKind_S = info.ParamGir.ABoltMKind_S;
+		familyParamerterStruct_Gir.ABoltNum_S = info.ParamGir.ABoltNum_S;
+		familyParamerterStruct_Gir.Bssw = info.ParamGir.Bssw;
+		familyParamerterStruct_Gir.BuzaiKind_S = info.ParamGir.BuzaiKind_S;
+		familyParamerterStruct_Gir.CutOffLength_Start_Bottom = info.ParamGir.CutOffLength_Start_Bottom;
+		familyParamerterStruct_Gir.CutOffLength_Start_Top = info.ParamGir.CutOffLength_Start_Top;
+		familyParamerterStruct_Gir.EdgeTypes = info.ParamGir.EdgeTypes;
+		familyParamerterStruct_Gir.Hssw = info.ParamGir.Hssw;
+		familyParamerterStruct_Gir.JointFugos = info.ParamGir.JointFugos;
+		familyParamerterStruct_Gir.LA = info.ParamGir.LA;
+		familyParamerterStruct_Gir.Lb = info.ParamGir.Lb;
+		familyParamerterStruct_Gir.LB = info.ParamGir.LB;
+		familyParamerterStruct_Gir.LBMain1Num_F = info.ParamGir.LBMain1Num_F;
+		familyParamerterStruct_Gir.LBMain1Num_H = info.ParamGir.LBMain1Num_H;
+		familyParamerterStruct_Gir.LBMain2Num_F = info.ParamGir.LBMain2Num_F;
+		familyParamerterStruct_Gir.LBMain2Num_H = info.ParamGir.LBMain2Num_H;
+		familyParamerterStruct_Gir.LBMain3Num_F = info.ParamGir.LBMain3Num_F;
+		familyParamerterStruct_Gir.LBMain3Num_H = info.ParamGir.LBMain3Num_H;
+		familyParamerterStruct_Gir.LBMainKei_F = info.ParamGir.LBMainKei_F;
+		familyParamerterStruct_Gir.LBMainKei_H = info.ParamGir.LBMainKei_H;
+		familyParamerterStruct_Gir.LBMainNum_F = info.ParamGir.LBMainNum_F;
+		familyParamerterStruct_Gir.LBMainNum_H = info.ParamGir.LBMainNum_H;
+		familyParamerterStruct_Gir.LBMainStr = info.ParamGir.LBMainStr;
+		familyParamerterStruct_Gir.LD = info.ParamGir.LD;
+		familyParamerterStruct_Gir.LHaraKei = info.ParamGir.LHaraKei;
+		familyParamerterStruct_Gir.LHaraNum = info.ParamGir.LHaraNum;
+		familyParamerterStruct_Gir.Ljs = info.ParamGir.Ljs;
+		familyParamerterStruct_Gir.LR = info.ParamGir.LR;
+		familyParamerterStruct_Gir.LShape = info.ParamGir.LShape;
+		familyParamerterStruct_Gir.LSKind = info.ParamGir.LSKind;
+		familyParamerterStruct_Gir.LSteelShape = info.ParamGir.LSteelShape;
+		familyParamerterStruct_Gir.LStirrupType1 = info.ParamGir.LStirrupType1;
+		familyParamerterStruct_Gir.LStirrupType2 = info.ParamGir.LStirrupType2;
+		familyParamerterStruct_Gir.LSTPKei = info.ParamGir.LSTPKei;
+		familyParamerterStruct_Gir.LSTPKIGO = info.ParamGir.LSTPKIGO;
+		familyParamerterStruct_Gir.LSTPNum = info.ParamGir.LSTPNum;
+		familyParamerterStruct_Gir.LSTPPich = info.ParamGir.LSTPPich;
+		familyParamerterStruct_Gir.LSTPStr = info.ParamGir.LSTPStr;
+		familyParamerterStruct_Gir.Lt1 = info.ParamGir.Lt1;
+		familyParamerterStruct_Gir.Lt2 = info.ParamGir.Lt2;
+		familyParamerterStruct_Gir.LTMain1Num_F = info.ParamGir.LTMain1Num_F;
+		familyParamerterStruct_Gir.LTMain1Num_H = info.ParamGir.LTMain1Num_H;
+		familyParamerterStruct_Gir.LTMain2Num_F = info.ParamGir.LTMain2Num_F;
+		familyParamerterStruct_Gir.LTMain2Num_H = info.ParamGir.LTMain2Num_H;
+		familyParamerterStruct_Gir.LTMain3Num_F = info.ParamGir.LTMain3Num_F;
+		familyParamerterStruct_Gir.LTMain3Num_H = info.ParamGir.LTMain3Num_H;
+		familyParamerterStruct_Gir.LTMainKei_F = info.ParamGir.LTMainKei_F;
+		familyParamerterStruct_Gir.LTMainKei_H = info.ParamGir.LTMainKei_H;
+		familyParamerterStruct_Gir.LTMainNum_F = info.ParamGir.LTMainNum_F;
+		familyParamerterStruct_Gir.LTMainNum_H = info.ParamGir.LTMainNum_H;
+		familyParamerterStruct_Gir.LTMainStr = info.ParamGir.LTMainStr;
+		familyParamerterStruct_Gir.MatKind_Flange_S = info.ParamGir.MatKind_Flange_S;
+		familyParamerterStruct_Gir.MatKind_Web_S = info.ParamGir.MatKind_Web_S;
+		familyParamerterStruct_Gir.RCDeLen_S = info.ParamGir.RCDeLen_S;
+		familyParamerterStruct_Gir.RibAtu_S = info.ParamGir.RibAtu_S;
+		familyParamerterStruct_Gir.RibMKind_S = info.ParamGir.RibMKind_S;
+		familyParamerterStruct_Gir.rssw = info.ParamGir.rssw;
+		familyParamerterStruct_Gir.ShigFugos = info.ParamGir.ShigFugos;
+		familyParamerterStruct_Gir.SHokyoGNum_S = info.ParamGir.SHokyoGNum_S;
+		familyParamerterStruct_Gir.SHokyoKei_S = info.ParamGir.SHokyoKei_S;
+		familyParamerterStruct_Gir.SHokyoKind_S = info.ParamGir.SHokyoKind_S;
+		familyParamerterStruct_Gir.SHokyoNum_S = info.ParamGir.SHokyoNum_S;
+		familyParamerterStruct_Gir.SJointMemo_S = info.ParamGir.SJointMemo_S;
+		familyParamerterStruct_Gir.SJointType_S = info.ParamGir.SJointType_S;
+		familyParamerterStruct_Gir.StiffenerFugos = info.ParamGir.StiffenerFugos;
+		familyParamerterStruct_Gir.StiffenerLsts = info.ParamGir.StiffenerLsts;
+		familyParamerterStruct_Gir.TeityakuNumD_S = info.ParamGir.TeityakuNumD_S;
+		familyParamerterStruct_Gir.TeityakuNumU_S = info.ParamGir.TeityakuNumU_S;
+		familyParamerterStruct_Gir.tfssw = info.ParamGir.tfssw;
+		familyParamerterStruct_Gir.twssw = info.ParamGir.twssw;
+		info.ParamGir.ABoltKei_S = info.ParamGir.ABoltKei_E;
+		info.ParamGir.ABoltMKind_S = info.ParamGir.ABoltMKind_E;
+		info.ParamGir.ABoltNum_S = info.ParamGir.ABoltNum_E;
+		info.ParamGir.Bssw = info.ParamGir.Besw;
+		info.ParamGir.BuzaiKind_S = info.ParamGir.BuzaiKind_E;
+		info.ParamGir.CutOffLength_Start_Bottom = info.ParamGir.CutOffLength_End_Bottom;
+		info.ParamGir.CutOffLength_Start_Top = info.ParamGir.CutOffLength_End_Top;
+		info.ParamGir.EdgeTypes = info.ParamGir.EdgeTypee;
+		info.ParamGir.Hssw = info.ParamGir.Hesw;
+		info.ParamGir.JointFugos = info.ParamGir.JointFugoe;
+		info.ParamGir.LA = info.ParamGir.RA;
+		info.ParamGir.Lb = info.ParamGir.Rb;
+		info.ParamGir.LB = info.ParamGir.RB;
+		info.ParamGir.LBMain1Num_F = info.ParamGir.RBMain1Num_F;
+		info.ParamGir.LBMain1Num_H = info.ParamGir.RBMain1Num_H;
+		info.ParamGir.LBMain2Num_F = info.ParamGir.RBMain2Num_F;
+		info.ParamGir.LBMain2Num_H = info.ParamGir.RBMain2Num_H;
+		info.ParamGir.LBMain3Num_F = info.ParamGir.RBMain3Num_F;
+		info.ParamGir.LBMain3Num_H = info.ParamGir.RBMain3Num_H;
+		info.ParamGir.LBMainKei_F = info.ParamGir.RBMainKei_F;
+		info.ParamGir.LBMainKei_H = info.ParamGir.RBMainKei_H;
+		info.ParamGir.LBMainNum_F = info.ParamGir.RBMainNum_F;
+		info.ParamGir.LBMainNum_H = info.ParamGir.RBMainNum_H;
+		info.ParamGir.LBMainStr = info.ParamGir.RBMainStr;
+		info.ParamGir.LD = info.ParamGir.RD;
+		info.ParamGir.LHaraKei = info.ParamGir.RHaraKei;
+		info.ParamGir.LHaraNum = info.ParamGir.RHaraNum;
+		info.ParamGir.Ljs = info.ParamGir.Lje;
+		info.ParamGir.LR = info.ParamGir.RR;
+		info.ParamGir.LShape = info.ParamGir.RShape;
+		info.ParamGir.LSKind = info.ParamGir.RSKind;
+		info.ParamGir.LSteelShape = info.ParamGir.RSteelShape;
+		info.ParamGir.LStirrupType1 = info.ParamGir.RStirrupType1;
+		info.ParamGir.LStirrupType2 = info.ParamGir.RStirrupType2;
+		info.ParamGir.LSTPKei = info.ParamGir.RSTPKei;
+		info.ParamGir.LSTPKIGO = info.ParamGir.RSTPKIGO;
+		info.ParamGir.LSTPNum = info.ParamGir.RSTPNum;
+		info.ParamGir.LSTPPich = info.ParamGir.RSTPPich;
+		info.ParamGir.LSTPStr = info.ParamGir.RSTPStr;
+		info.ParamGir.Lt1 = info.ParamGir.Rt1;
+		info.ParamGir.Lt2 = info.ParamGir.Rt2;
+		info.ParamGir.LTMain1Num_F = info.ParamGir.RTMain1Num_F;
+		info.ParamGir.LTMain1Num_H = info.ParamGir.RTMain1Num_H;
+		info.ParamGir.LTMain2Num_F = info.ParamGir.RTMain2Num_F;
+		info.ParamGir.LTMain2Num_H = info.ParamGir.RTMain2Num_H;
+		info.ParamGir.LTMain3Num_F = info.ParamGir.RTMain3Num_F;
+		info.ParamGir.LTMain3Num_H = info.ParamGir.RTMain3Num_H;
+		info.ParamGir.LTMainKei_F = info.ParamGir.RTMainKei_F;
+		info.ParamGir.LTMainKei_H = info.ParamGir.RTMainKei_H;
+		info.ParamGir.LTMainNum_F = info.ParamGir.RTMainNum_F;
+		info.ParamGir.LTMainNum_H = info.ParamGir.RTMainNum_H;
+		info.ParamGir.LTMainStr = info.ParamGir.RTMainStr;
+		info.ParamGir.MatKind_Flange_S = info.ParamGir.MatKind_Flange_E;
+		info.ParamGir.MatKind_Web_S = info.ParamGir.MatKind_Web_E;
+		info.ParamGir.RCDeLen_S = info.ParamGir.RCDeLen_E;
+		info.ParamGir.RibAtu_S = info.ParamGir.RibAtu_E;
+		info.ParamGir.RibMKind_S = info.ParamGir.RibMKind_E;
+		info.ParamGir.rssw = info.ParamGir.resw;
+		info.ParamGir.ShigFugos = info.ParamGir.ShigFugoe;
+		info.ParamGir.SHokyoGNum_S = info.ParamGir.SHokyoGNum_E;
+		info.ParamGir.SHokyoKei_S = info.ParamGir.SHokyoKei_E;
+		info.ParamGir.SHokyoKind_S = info.ParamGir.SHokyoKind_E;
+		info.ParamGir.SHokyoNum_S = info.ParamGir.SHokyoNum_E;
+		info.ParamGir.SJointMemo_S = info.ParamGir.SJointMemo_E;
+		info.ParamGir.SJointType_S = info.ParamGir.SJointType_E;
+		info.ParamGir.StiffenerFugos = info.ParamGir.StiffenerFugoe;
+		info.ParamGir.StiffenerLsts = info.ParamGir.StiffenerLste;
+		info.ParamGir.TeityakuNumD_S = info.ParamGir.TeityakuNumD_E;
+		info.ParamGir.TeityakuNumU_S = info.ParamGir.TeityakuNumU_E;
+		info.ParamGir.tfssw = info.ParamGir.tfesw;
+		info.ParamGir.twssw = info.ParamGir.twesw;
+		info.ParamGir.ABoltKei_E = familyParamerterStruct_Gir.ABoltKei_S;
+		info.ParamGir.ABoltMKind_E = familyParamerterStruct_Gir.ABoltMKind_S;
+		info.ParamGir.ABoltNum_E = familyParamerterStruct_Gir.ABoltNum_S;
+		info.ParamGir.Besw = familyParamerterStruct_Gir.Bssw;
+		info.ParamGir.BuzaiKind_E = familyParamerterStruct_Gir.BuzaiKind_S;
+		info.ParamGir.CutOffLength_End_Bottom = familyParamerterStruct_Gir.CutOffLength_Start_Bottom;
+		info.ParamGir.CutOffLength_End_Top = familyParamerterStruct_Gir.CutOffLength_Start_Top;
+		info.ParamGir.EdgeTypee = familyParamerterStruct_Gir.EdgeTypes;
+		info.ParamGir.Hesw = familyParamerterStruct_Gir.Hssw;
+		info.ParamGir.JointFugoe = familyParamerterStruct_Gir.JointFugos;
+		info.ParamGir.RA = familyParamerterStruct_Gir.LA;
+		info.ParamGir.Rb = familyParamerterStruct_Gir.Lb;
+		info.ParamGir.RB = familyParamerterStruct_Gir.LB;
+		info.ParamGir.RBMain1Num_F = familyParamerterStruct_Gir.LBMain1Num_F;
+		info.ParamGir.RBMain1Num_H = familyParamerterStruct_Gir.LBMain1Num_H;
+		info.ParamGir.RBMain2Num_F = familyParamerterStruct_Gir.LBMain2Num_F;
+		info.ParamGir.RBMain2Num_H = familyParamerterStruct_Gir.LBMain2Num_H;
+		info.ParamGir.RBMain3Num_F = familyParamerterStruct_Gir.LBMain3Num_F;
+		info.ParamGir.RBMain3Num_H = familyParamerterStruct_Gir.LBMain3Num_H;
+		info.ParamGir.RBMainKei_F = familyParamerterStruct_Gir.LBMainKei_F;
+		info.ParamGir.RBMainKei_H = familyParamerterStruct_Gir.LBMainKei_H;
+		info.ParamGir.RBMainNum_F = familyParamerterStruct_Gir.LBMainNum_F;
+		info.ParamGir.RBMainNum_H = familyParamerterStruct_Gir.LBMainNum_H;
+		info.ParamGir.RBMainStr = familyParamerterStruct_Gir.LBMainStr;
+		info.ParamGir.RD = familyParamerterStruct_Gir.LD;
+		info.ParamGir.RHaraKei = familyParamerterStruct_Gir.LHaraKei;
+		info.ParamGir.RHaraNum = familyParamerterStruct_Gir.LHaraNum;
+		info.ParamGir.Lje = familyParamerterStruct_Gir.Ljs;
+		info.ParamGir.RR = familyParamerterStruct_Gir.LR;
+		info.ParamGir.RShape = familyParamerterStruct_Gir.LShape;
+		info.ParamGir.RSKind = familyParamerterStruct_Gir.LSKind;
+		info.ParamGir.RSteelShape = familyParamerterStruct_Gir.LSteelShape;
+		info.ParamGir.RStirrupType1 = familyParamerterStruct_Gir.LStirrupType1;
+		info.ParamGir.RStirrupType2 = familyParamerterStruct_Gir.LStirrupType2;
+		info.ParamGir.RSTPKei = familyParamerterStruct_Gir.LSTPKei;
+		info.ParamGir.RSTPKIGO = familyParamerterStruct_Gir.LSTPKIGO;
+		info.ParamGir.RSTPNum = familyParamerterStruct_Gir.LSTPNum;
+		info.ParamGir.RSTPPich = familyParamerterStruct_Gir.LSTPPich;
+		info.ParamGir.RSTPStr = familyParamerterStruct_Gir.LSTPStr;
+		info.ParamGir.Rt1 = familyParamerterStruct_Gir.Lt1;
+		info.ParamGir.Rt2 = familyParamerterStruct_Gir.Lt2;
+		info.ParamGir.RTMain1Num_F = familyParamerterStruct_Gir.LTMain1Num_F;
+		info.ParamGir.RTMain1Num_H = familyParamerterStruct_Gir.LTMain1Num_H;
+		info.ParamGir.RTMain2Num_F = familyParamerterStruct_Gir.LTMain2Num_F;
+		info.ParamGir.RTMain2Num_H = familyParamerterStruct_Gir.LTMain2Num_H;
+		info.ParamGir.RTMain3Num_F = familyParamerterStruct_Gir.LTMain3Num_F;
+		info.ParamGir.RTMain3Num_H = familyParamerterStruct_Gir.LTMain3Num_H;
+		info.ParamGir.RTMainKei_F = familyParamerterStruct_Gir.LTMainKei_F;
+		info.ParamGir.RTMainKei_H = familyParamerterStruct_Gir.LTMainKei_H;
+		info.ParamGir.RTMainNum_F = familyParamerterStruct_Gir.LTMainNum_F;
+		info.ParamGir.RTMainNum_H = familyParamerterStruct_Gir.LTMainNum_H;
+		info.ParamGir.RTMainStr = familyParamerterStruct_Gir.LTMainStr;
+		info.ParamGir.MatKind_Flange_E = familyParamerterStruct_Gir.MatKind_Flange_S;
+		info.ParamGir.MatKind_Web_E = familyParamerterStruct_Gir.MatKind_Web_S;
+		info.ParamGir.RCDeLen_E = familyParamerterStruct_Gir.RCDeLen_S;
+		info.ParamGir.RibAtu_E = familyParamerterStruct_Gir.RibAtu_S;
+		info.ParamGir.RibMKind_E = familyParamerterStruct_Gir.RibMKind_S;
+		info.ParamGir.resw = familyParamerterStruct_Gir.rssw;
+		info.ParamGir.ShigFugoe = familyParamerterStruct_Gir.ShigFugos;
+		info.ParamGir.SHokyoGNum_E = familyParamerterStruct_Gir.SHokyoGNum_S;
+		info.ParamGir.SHokyoKei_E = familyParamerterStruct_Gir.SHokyoKei_S;
+		info.ParamGir.SHokyoKind_E = familyParamerterStruct_Gir.SHokyoKind_S;
+		info.ParamGir.SHokyoNum_E = familyParamerterStruct_Gir.SHokyoNum_S;
+		info.ParamGir.SJointMemo_E = familyParamerterStruct_Gir.SJointMemo_S;
+		info.ParamGir.SJointType_E = familyParamerterStruct_Gir.SJointType_S;
+		info.ParamGir.StiffenerFugoe = familyParamerterStruct_Gir.StiffenerFugos;
+		info.ParamGir.StiffenerLste = familyParamerterStruct_Gir.StiffenerLsts;
+		info.ParamGir.TeityakuNumD_E = familyParamerterStruct_Gir.TeityakuNumD_S;
+		info.ParamGir.TeityakuNumU_E = familyParamerterStruct_Gir.TeityakuNumU_S;
+		info.ParamGir.tfesw = familyParamerterStruct_Gir.tfssw;
+		info.ParamGir.twesw = familyParamerterStruct_Gir.twssw;
+		if (info.Same_LCR == 31)
+		{
+			info.Same_LCR = 32;
+		}
+		else if (info.Same_LCR == 32)
+		{
+			info.Same_LCR = 31;
+		}
+	}
+
+	private void SetPositionInfo(List<Common.Infostruct> buff_Info, Common.DetailSettingStruct _detailInfo)
+	{
+		bool kai_Only;
+		int num;
+		if (_detailInfo.Category == Texts.Category_GGG || _detailInfo.Category == Texts.Category_HECOS || _detailInfo.Category == Texts.Category_SGG)
+		{
+			kai_Only = true;
+		}
+		else
+		{
+			kai_Only = false;
+		}
+		if (_detailInfo.Category == Texts.Category_FGG || _detailInfo.Category == Texts.Category_FBB || _detailInfo.Category == Texts.Category_BBB || _detailInfo.Category == Texts.Category_SBB)
+		{
+			num = _detailInfo.ColumnCount;
+		}
+		else
+		{
+			num = _detailInfo.Column.Count;
+		}
+		int num2 = -1;
+		int[] array = new int[num];
+		int[] array2 = new int[num];
+		if (_detailInfo.Category == Texts.Category_SGG)
+		{
+			for (int i = 0; i < num; i++)
+			{
+				Common.PositionName1_SGG[i] = "";
+				Common.PositionName2_SGG[i] = "";
+				Common.PositionName3_SGG[i] = "";
+				Common.HswList[i] = 0.0;
+			}
+		}
+		for (int j = 0; j < _detailInfo.Row.Count; j++)
+		{
+			for (int k = 0; k < num; k++)
+			{
+				if (_detailInfo.Category == Texts.Category_FGG || _detailInfo.Category == Texts.Category_FBB || _detailInfo.Category == Texts.Category_BBB || _detailInfo.Category == Texts.Category_SBB)
+				{
+					num2++;
+				}
+				else
+				{
+					num2 = k;
+				}
+				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, kai_Only, _detailInfo.Column[num2].Name, _detailInfo.Row[j].Name1, "自動");
+				if (infoFromName_Kai != null)
+				{
+					infoFromName_Kai.PositionName1 = _detailInfo.Row[j].PositionName1[k];
+					infoFromName_Kai.PositionName2 = _detailInfo.Row[j].PositionName2[k];
+					infoFromName_Kai.PositionName3 = _detailInfo.Row[j].PositionName3[k];
+					infoFromName_Kai.HantenFlg = _detailInfo.Row[j].HantenFlg[k];
+					if (infoFromName_Kai.HantenFlg)
+					{
+						SwapParameterLR(infoFromName_Kai);
+					}
+					infoFromName_Kai.Same_U = false;
+					if (_detailInfo.Row[j].DanmenCount[k] == 1)
+					{
+						infoFromName_Kai.Same_LCR = 1;
+					}
+					else if (_detailInfo.Row[j].DanmenCount[k] == 2)
+					{
+						if (infoFromName_Kai.Same_LCR != 2 && infoFromName_Kai.Same_LCR != 4020 && infoFromName_Kai.Same_LCR != 31 && infoFromName_Kai.Same_LCR != 32)
+						{
+							if (infoFromName_Kai.PositionName1.Contains("中央"))
+							{
+								infoFromName_Kai.Same_LCR = 31;
+							}
+							else
+							{
+								infoFromName_Kai.Same_LCR = 2;
+							}
+						}
+					}
+					else if (_detailInfo.Row[j].DanmenCount[k] == 3 || _detailInfo.Row[j].DanmenCount[k] == 4)
+					{
+						if (_detailInfo.Category == Texts.Category_HECOS)
+						{
+							if (infoFromName_Kai.ParamGir.BuzaiKind_S == "RC" && infoFromName_Kai.ParamGir.BuzaiKind_E == "RC")
+							{
+								infoFromName_Kai.Same_LCR = 4121;
+							}
+							else if (infoFromName_Kai.ParamGir.BuzaiKind_S == "RC" && infoFromName_Kai.ParamGir.BuzaiKind_E == "S")
+							{
+								infoFromName_Kai.Same_LCR = 4122;
+							}
+							else if (infoFromName_Kai.ParamGir.BuzaiKind_S == "S" && infoFromName_Kai.ParamGir.BuzaiKind_E == "RC")
+							{
+								infoFromName_Kai.Same_LCR = 4221;
+							}
+						}
+						else
+						{
+							infoFromName_Kai.Same_LCR = 4;
+						}
+					}
+					else if (_detailInfo.Row[j].DanmenCount[k] == 99)
+					{
+						infoFromName_Kai.Same_U = true;
+					}
+					infoFromName_Kai.DanNum = _detailInfo.Row[j].DanmenCount[k];
+					if (!infoFromName_Kai.Same_U)
+					{
+						array[k] = infoFromName_Kai.Same_LCR;
+						array2[k] = infoFromName_Kai.DanNum;
+					}
+					else
+					{
+						infoFromName_Kai.Same_LCR = array[k];
+						infoFromName_Kai.DanNum = array2[k];
+					}
+					if (_detailInfo.Category == Texts.Category_SGG && _detailInfo.Column[num2].DanmenKaiNeme == _detailInfo.Row[j].Name1)
+					{
+						Common.Same_LCR_SGG[k] = infoFromName_Kai.Same_LCR;
+						Common.ParamGir_SGG[k] = infoFromName_Kai.ParamGir;
+						Common.PositionName1_SGG[k] = _detailInfo.Row[j].PositionName1[k];
+						Common.PositionName2_SGG[k] = _detailInfo.Row[j].PositionName2[k];
+						Common.PositionName3_SGG[k] = _detailInfo.Row[j].PositionName3[k];
+						Common.HswList[k] = infoFromName_Kai.ParamGir.Hssw;
+					}
+				}
+			}
+		}
+	}
+
+	private string GetKai_FgoName(string str, List<string> names)
+	{
+		return str;
+	}
+
+	private void CreateSheet(Document doc)
+	{
+		for (int num = 0; num < Common.LayoutSheets.Count; num++)
+		{
+			if (!Common.LayoutSheets[num].DrawFlag)
+			{
+				continue;
+			}
+			for (int i = 0; i < Common.LayoutSheets[num].DetailSettingList.Count; i++)
+			{
+				SectionListCommand.CS.Sheet.Create_Sheet(Common.LayoutSheets[num].SheetFamilyName, 0, Common.LayoutSheets[num].DetailSettingList[i].Category, doc, 1, Common.LayoutSheets[num]);
+			}
+		}
+	}
+
+	[DebuggerNonUserCode]
+	protected override void Dispose(bool disposing)
+	{
+		try
+		{
+			if (disposing && components != null)
+			{
+				components.Dispose();
+			}
+		}
+		finally
+		{
+			base.Dispose(disposing);
+		}
+	}
+
+	[System.Diagnostics.DebuggerStepThrough]
+	private void InitializeComponent()
+	{
+		System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(SectionListCommand.ProgressForm));
+		this.GuageLbl2 = new System.Windows.Forms.Label();
+		this.Guage = new System.Windows.Forms.ProgressBar();
+		this.SuspendLayout();
+		this.GuageLbl2.AutoSize = true;
+		this.GuageLbl2.Location = new System.Drawing.Point(12, 42);
+		this.GuageLbl2.Name = "GuageLbl2";
+		this.GuageLbl2.Size = new System.Drawing.Size(45, 12);
+		this.GuageLbl2.TabIndex = 5;
+		this.GuageLbl2.Text = "***中 ...";
+		this.Guage.Location = new System.Drawing.Point(7, 8);
+		this.Guage.Name = "Guage";
+		this.Guage.Size = new System.Drawing.Size(355, 22);
+		this.Guage.TabIndex = 4;
+		this.AutoScaleDimensions = new System.Drawing.SizeF(6f, 12f);
+		this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
+		this.ClientSize = new System.Drawing.Size(382, 70);
+		this.ControlBox = false;
+		this.Controls.Add(this.GuageLbl2);
+		this.Controls.Add(this.Guage);
+		this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow;
+		this.Icon = (System.Drawing.Icon)resources.GetObject("$this.Icon");
+		this.MaximizeBox = false;
+		this.MaximumSize = new System.Drawing.Size(800, 800);
+		this.MinimizeBox = false;
+		this.MinimumSize = new System.Drawing.Size(384, 86);
+		this.Name = "ProgressForm";
+		this.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide;
+		this.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent;
+		this.Text = "断面表作成";
+		this.TopMost = true;
+		this.Activated += new System.EventHandler(Form_Activated);
+		this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(Form_FormClosing);
+		this.Load += new System.EventHandler(ProgressForm_Load);
+		this.ResumeLayout(false);
+		this.PerformLayout();
+	}
+}
