@@ -87,9 +87,9 @@ string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
 
       //ここから：ngenによるdllのコンパイル実行（実行ファイル指定型）
       ProcessStartInfo pinfo = null;
-      // GetRuntimeDirectory ends with a separator, so ngen.exe is appended directly; the path is
-      // quoted to allow spaces.
-      pinfo = new ProcessStartInfo(dotnet_dir.ToString() + "ngen.exe", "\"" + dllpath + "\"");
+      // GetRuntimeDirectory ends with a separator on .NET Framework but not under Mono, so the
+      // path is combined; the dll path is quoted to allow spaces.
+      pinfo = new ProcessStartInfo(Path.Combine(dotnet_dir.ToString(), "ngen.exe"), "\"" + dllpath + "\"");
       pinfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden;
       try
       {
