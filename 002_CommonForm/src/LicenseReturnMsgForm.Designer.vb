@@ -52,7 +52,7 @@ Partial Class LicenseReturnMsgForm
         Me.BtnYes.Name = "BtnYes"
         Me.BtnYes.Size = New System.Drawing.Size(87, 24)
         Me.BtnYes.TabIndex = 0
-        Me.BtnYes.Text = ""
+        Me.BtnYes.Text = "Yes"
         Me.BtnYes.UseVisualStyleBackColor = True
         '
         'BtnLRet
@@ -61,7 +61,7 @@ Partial Class LicenseReturnMsgForm
         Me.BtnLRet.Name = "BtnLRet"
         Me.BtnLRet.Size = New System.Drawing.Size(87, 24)
         Me.BtnLRet.TabIndex = 1
-        Me.BtnLRet.Text = ""
+        Me.BtnLRet.Text = "Return license"
         Me.BtnLRet.UseVisualStyleBackColor = True
         '
         'LicenseReturnMsgForm

@@ -40,8 +40,6 @@ Public Class LiveUpdateInfoForm
         Me.Text = My.Resources.LUIF_STRCAP1
 
         BtnActUpdate.Focus()
-        Dim initHtml As String = ""
-        InfoWebBrowser.DocumentText = initHtml
     End Sub
 
     ''' <summary>

@@ -214,4 +214,28 @@ Public Class LoginForm
         SetEnablePassWordChange(CheckBox.Checked)
     End Sub
 
+    'フォーム表示後: 入力位置を決め、呼び出し側が設定したエラーメッセージを表示する
+    Private Sub LoginForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+        If UserIdTextBox.Text = "" Then
+            UserIdTextBox.Focus()
+        Else
+            PasswordTextBox.Focus()
+        End If
+        If ErrorMsg <> "" Then
+            MessageBox.Show(Me, ErrorMsg, My.Resources.String3, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
+    End Sub
+
+    '新パスワード入力欄の表示切替
+    Private Sub SetEnablePassWordChange(ByVal Value As Boolean)
+        NewPasswordLabel.Visible = Value
+        NewPasswordTextBox.Visible = Value
+        NewPasswordLabel2.Visible = Value
+        NewPasswordTextBox2.Visible = Value
+        If Not Value Then
+            NewPasswordTextBox.Text = ""
+            NewPasswordTextBox2.Text = ""
+        End If
+    End Sub
+
 End Class

@@ -13,6 +13,8 @@ Public Class Enums
         Agency = 3
         ''' <summary>Limited</summary>
         Limited = 4
+        ''' <summary>ネットワーク</summary>
+        Network = 5
     End Enum
     ''' <summary>
     ''' TransferReTransfer is 3. Option.OptionType carries the option type when it is used.
