@@ -139,6 +139,16 @@ Friend Class LicenseForm
 
     End Sub
 
+    Private Sub ExpirationDateTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'ライセンス期限日までの残りの日数
+        Dim wDate As DateTime
+        If DateTime.TryParse(Me.ExpirationDateTextBox.Text, wDate) Then
+            Me.TxtExpirationDateCnt.Text = CStr(DateDiff(DateInterval.Day, Today, wDate))
+        Else
+            Me.TxtExpirationDateCnt.Text = ""
+        End If
+    End Sub
+
     Private Sub InfoWebBrowser_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) _
     Handles InfoWebBrowser.NewWindow
 

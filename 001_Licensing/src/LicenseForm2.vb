@@ -34,6 +34,13 @@ Friend Class LicenseForm2
         Me.Hide()
     End Sub
 
+    Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If CheckLicenseCode(LicenseCode_TextBox.Text) Then
+            EndCode = 1
+            Me.Hide()
+        End If
+    End Sub
+
     Private Function CheckLicenseCode(ByVal code As String) As Boolean
         Dim expected As String
         Dim message As String
@@ -55,7 +62,7 @@ Friend Class LicenseForm2
         If AppState.kl Then
             Me.Text = StringTable.DecodeStringAt7868Len28() & AppName & StringTable.DecodeStringAt106Len2()
 
-            Dim tmpFilePath As String = Path.Combine(AppSettings.G, CStr(AppState.kg) & AppSettings.g)
+            Dim tmpFilePath As String = Path.Combine(AppSettings.G, CStr(AppState.kg) & AppSettings.GExt)
             If (Not File.Exists(tmpFilePath)) Then
                 Return
             End If

@@ -19,6 +19,7 @@ Partial Friend Class LicenseManager
         Dim retryflg As Boolean
         Dim SendData As String = request.XmlSerialize()
         retryflg = False
+        SendData = AppState.wkTempCC.EncryptText(SendData)
         Do
             Dim recvData As String = ""
             recvData = cs.WebReferences.GetClientDllVersion(SendData)
@@ -100,7 +101,7 @@ Partial Friend Class LicenseManager
             Return retErr
         End If
 
-        wkCompanyCode = AppState.wkLogin.GetCompanyCode(AppState.wkAppCN, AppState.wkCompany)
+        wkCompanyCode = AppState.wkLogin.GetUsingLicenseIDVersion(AppState.wkAppCN, AppState.wkCompany)
         request = New ServerIfCommon.GetOneOptionLicenseRequest(wkCompanyCode, OptinID)
 
         Dim SendData As String = request.XmlSerialize()
@@ -152,7 +153,7 @@ Partial Friend Class LicenseManager
         End If
 
         '指定したオプションのライセンス解除
-        wkCompanyCode = AppState.wkLogin.GetCompanyCode(AppState.wkAppCN, AppState.wkCompany)
+        wkCompanyCode = AppState.wkLogin.GetUsingLicenseIDVersion(AppState.wkAppCN, AppState.wkCompany)
         Dim SendData As String
         Dim request As New ServerIfCommon.ReturnOneOptionLicenseRequest(wkCompanyCode, OptinID, AppState.wkPCUniqueCode)
         SendData = request.XmlSerialize()
@@ -233,7 +234,7 @@ Partial Friend Class LicenseManager
 
         cs.ServerRetryinterval = 1
         changed = cs.ServerConnect(False)
-        wkADLoginResponse = AppState.wkLogin.GetDllUser(AppState.wkAppCN).GetLicence(AppState.wkCompany)
+        wkADLoginResponse = AppState.wkLogin.GetUseApplication(AppState.wkAppCN).GetUseApplicationComponent(AppState.wkCompany)
         If Not changed Then
             AppState.wkLogin.UpdateAD_User_License(AppState.wkAppCN, AppState.wkCompany, False)
             Return EndType.CloseEnd
@@ -243,7 +244,7 @@ Partial Friend Class LicenseManager
         AppState.wkLoginPassword = AppState.wkLogin.Password
 
         If changed Then
-            wkCompanyCode = AppState.wkLogin.GetCompanyCode(AppState.wkAppCN, AppState.wkCompany)
+            wkCompanyCode = AppState.wkLogin.GetUsingLicenseIDVersion(AppState.wkAppCN, AppState.wkCompany)
             loginRequest = New ServerIfCommon.ADLoginRequest(AppState.wkLoginUser_Ap, AppState.wkLoginPassword, "", AppState.wkAppCN, AppState.wkCompany, AppState.wkUnitCN, AppState.wkPCUniqueCode, GetDllVersion())
 
             licenceRequest = New ServerIfCommon.ADLicenseReturnRequest()
@@ -426,6 +427,7 @@ Partial Friend Class LicenseManager
             If VerifyStoredLogin() Then
                 Exit Do
             End If
+            Return EndType.ErrEnd3
         Loop
 
         If CDbl(AppState.wkUseLicenseNumber) = 1 Then  'Active Directoryユーザー制御
@@ -463,7 +465,7 @@ Partial Friend Class LicenseManager
             Return 3
         End If
 
-        Dim wkCompanyCode As Integer = AppState.wkLogin.GetCompanyCode(AppState.wkAppCN, AppState.wkCompany)
+        Dim wkCompanyCode As Integer = AppState.wkLogin.GetUsingLicenseIDVersion(AppState.wkAppCN, AppState.wkCompany)
         request = New ServerIfCommon.GetOneOptionLicenseRequest(wkCompanyCode, OptinID)
 
         Dim retryflg As Boolean
@@ -509,7 +511,7 @@ Partial Friend Class LicenseManager
         End If
 
         '指定したオプションのライセンス解除
-        Dim wkCompanyCode As Integer = AppState.wkLogin.GetCompanyCode(AppState.wkAppCN, AppState.wkCompany)
+        Dim wkCompanyCode As Integer = AppState.wkLogin.GetUsingLicenseIDVersion(AppState.wkAppCN, AppState.wkCompany)
         Dim retryflg As Boolean
         Dim SendData As String
         Dim request As New ServerIfCommon.ReturnOneOptionLicenseRequest(wkCompanyCode, OptinID, AppState.wkPCUniqueCode)

@@ -63,7 +63,7 @@ Partial Friend Class LicenseManager
     ''' </summary>
     ''' <returns>ログイン認証の戻り値</returns>
     ''' <remarks></remarks>
-    Private Function StartLogin() As Integer
+    Friend Function StartLogin() As Integer
         Dim ret As Integer = 0
 
         If AppState.wkLogin Is Nothing Then   'ｷｬｯｼｭ上にデータがなければ
@@ -84,7 +84,7 @@ Partial Friend Class LicenseManager
         AppState.wkLogin.UserAppRunning = True
 
         '使用者情報に設定
-        Dim WorkDllUser As LicenseRegistry.ApplicationRecord = AppState.wkLogin.GetDllUser(AppState.wkAppCN)
+        Dim WorkDllUser As LicenseRegistry.ApplicationRecord = AppState.wkLogin.GetUseApplication(AppState.wkAppCN)
         If Not WorkDllUser Is Nothing Then
             If Not WorkDllUser.AppCN Is Nothing Then
                 AppState.wkLogin.UserName = WorkDllUser.UserName
@@ -114,7 +114,7 @@ Partial Friend Class LicenseManager
             Return True
         End If
         Dim locked As Boolean = False
-        If AppState.wkLogin.VerifyUser(AppState.wkDialogLoginUser_Ap, AppState.wkLoginPassword, locked) Then
+        If AppState.wkLogin.LoadPasword(AppState.wkDialogLoginUser_Ap, AppState.wkLoginPassword, locked) Then
             If locked Then
                 msg = CStr(StringTable.DecodeStringAt6506Len56())
                 MessageBox.Show(msg, CStr(StringTable.DecodeStringAt2174Len8()), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -129,7 +129,7 @@ Partial Friend Class LicenseManager
     ''' <summary>ライセンス形態がネットワークか</summary>
     ''' <remarks></remarks>
     Private Function IsNetworkLicense() As Boolean
-        Dim lic As LicenseRegistry.ApplicationRecord.LicenseRecord = AppState.wkLogin.GetLicenseRecord(AppState.wkAppCN, AppState.wkCompany)
+        Dim lic As LicenseRegistry.ApplicationRecord.LicenseRecord = AppState.wkLogin.GetUseApplication(AppState.wkAppCN).GetUseApplicationComponent(AppState.wkCompany)
         If lic Is Nothing Then
             Return False
         End If

@@ -185,12 +185,13 @@ Partial Friend Class LicenseRegistry
         ''' <summary>ライセンス情報の読み込み</summary>
         Friend Function LoadLicenses() As Boolean
             Dim res As Boolean
+            Me.LoadApplicationSettings()
             Dim reg As Microsoft.Win32.RegistryKey = LicenseRegistry.OpenRegistory(_registryKey, False, RegPlaceEnum.CurrentUser)
             Try
                 If reg Is Nothing Then Return res
-                Me.LoadApplicationSettings()
                 Dim names() As String = reg.GetSubKeyNames
                 For Each name As String In names
+                    If String.Compare(CStr(StringTable.DecodeStringAt1146Len2()) & name, CStr(StringTable.DecodeStringAt5228Len16()), True) <> 0 Then Continue For
                     Dim lreg As Microsoft.Win32.RegistryKey = LicenseRegistry.OpenRegistory(_registryKey & CStr(StringTable.DecodeStringAt5228Len16()), False, RegPlaceEnum.CurrentUser)
                     Try
                         Dim versions() As String = lreg.GetSubKeyNames

@@ -609,10 +609,10 @@ Partial Friend Class LicenseRegistry
     Friend Function LoadApplications() As Boolean
         Dim res As Boolean
         Dim a() As String
+        Me.LoadUserCredentials()
         Dim reg As Microsoft.Win32.RegistryKey = OpenRegistory(Me.RegistryKey, False, RegPlaceEnum.CurrentUser)
         Try
             If reg Is Nothing Then Return False
-            Me.LoadUserCredentials()
             a = reg.GetSubKeyNames
             For Each str As String In a
                 Dim ua As New ApplicationRecord(Me.RegistryKey & CStr(StringTable.DecodeStringAt1146Len2()) & str, Me.InitVector, Me.EncryptionKey)

@@ -11,6 +11,14 @@ Friend Class LicenseRequestForm
 
     Public Property AppName As String
 
+    Private Sub LicenseRequestForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        'ライセンスのオプションを一覧にする
+        CheckedListBox_DataGridView.Init(CheckedListBoxDataGridView)
+        For Each opt As ServerIfCommon.Option In AppState.wkLoginLicenses
+            CheckedListBox_DataGridView.AddItem(CheckedListBoxDataGridView, opt.OptionID, opt.OptionName, opt.Usable)
+        Next
+    End Sub
+
     Private Sub CreateLicenseRequestCodeButton_Click( _
         ByVal sender As Object, _
         ByVal e As System.EventArgs) _
@@ -21,7 +29,7 @@ Friend Class LicenseRequestForm
         Dim OptionBytes As Byte() = CommonFunctions.GetSelectedOptionBytes(CheckedListBoxDataGridView)
 
         'ライセンス要求コードを作る
-        Dim ReqCode As String = AppState.LicenseEngine.GetFeatureSetRequestCode(OptionBytes)
+        Dim ReqCode As String = AppState.LicenseManager.BuildLicensePayload(OptionBytes)
 
 
         '結果を表示する
@@ -54,9 +62,9 @@ Friend Class LicenseRequestForm
         ByVal e As System.EventArgs) _
         Handles CloseButton.Click
 
-        ' Hide keeps the form instance and its generated code, so the same dialog can be shown
-        ' again.
-        Me.Hide()
+        ' Closing a modal dialog only hides it, so the form instance and its generated code are
+        ' kept; unlike Hide, Close also gives the wizard back its input under Mono.
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -5,7 +5,7 @@ Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 
-Friend Class RegistryCipher
+Public Class RegistryCipher
     Private Shared ReadOnly keyStringID As String = CStr(StringTable.DecodeStringAt1956Len6())
     Private Shared ReadOnly ivStringID As String = CStr(StringTable.DecodeStringAt5962Len4())
 
@@ -36,14 +36,14 @@ Friend Class RegistryCipher
     End Property
 
     Private keyString As String = ""
-    Friend WriteOnly Property Key() As String
+    Public WriteOnly Property Key() As String
         Set(ByVal value As String)
             keyString = value
         End Set
     End Property
 
     Private ivString As String = ""
-    Friend WriteOnly Property IV() As String
+    Public WriteOnly Property IV() As String
         Set(ByVal value As String)
             ivString = value
         End Set
@@ -58,7 +58,7 @@ Friend Class RegistryCipher
         _createName = cryptoNames(index, 0)
     End Sub
 
-    Friend Sub New(ByVal index As CryptoConfigEnum)
+    Public Sub New(ByVal index As CryptoConfigEnum)
         crypt = CryptoConfig.CreateFromName(cryptoNames(index, 0))
         _createName = cryptoNames(index, 0)
     End Sub
@@ -137,7 +137,7 @@ Friend Class RegistryCipher
     End Function
 
     ' 加密函数
-    Friend Function EncryptText(ByVal data As String) As String
+    Public Function EncryptText(ByVal data As String) As String
         Dim _return As String = ""
 
         If data = "" Then
@@ -166,7 +166,7 @@ Friend Class RegistryCipher
     End Function
 
     ' 解密函数
-    Friend Function DecryptText(ByVal data As String) As String
+    Public Function DecryptText(ByVal data As String) As String
         Dim _return As String = ""
 
         If data = "" Then
@@ -393,7 +393,7 @@ Friend Class RegistryCipher
         c3 = c3String.Replace(CStr(StringTable.DecodeStringAt2106Len2()), "")
     End Sub
 
-    Friend Enum CryptoConfigEnum As Integer
+    Public Enum CryptoConfigEnum As Integer
         DES = 0
         TripleDES = 1
         RC2 = 2
