@@ -9,7 +9,7 @@ namespace SectionListCommand
     /// Container for the value-list structs used when building the section schedule. It has no
     /// state of its own, and each nested struct is filled separately.
     /// </summary>
-    public class Common
+    public partial class Common
     {
         /// <summary>
         /// Value type whose fields are all list references. A default instance, or one declared

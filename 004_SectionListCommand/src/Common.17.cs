@@ -7,7 +7,7 @@ namespace SectionListCommand
     /// Holds the nested setting types only. Nothing here is shared state, so every caller owns the
     /// values it creates.
     /// </summary>
-    public class Common
+    public partial class Common
     {
         /// <summary>
         /// Every field is a List&lt;string&gt; reference. A default or new() instance holds nulls,

@@ -1,5 +1,6 @@
+using System;
+using System.Collections.Generic;
 using System.Numerics;
-using static SectionListCommand.UiMainModule;
 using Line = Autodesk.Revit.DB.Line;
 using Polyline = System.Collections.Generic.IEnumerable<Autodesk.Revit.DB.XYZ>;
 using Rectangle = Autodesk.Revit.DB.Rectangle;

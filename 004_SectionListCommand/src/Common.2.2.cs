@@ -201,7 +201,7 @@ namespace SectionListCommand
 
                 // UseSameTypeSheet is forced on when OptionFlag3 is set, whatever the default
                 // above.
-                if (Common.SCNPData.OptionFlag3 == true)
+                if (SCNPData.OptionFlag3 == true)
                 {
                     UseSameTypeSheet = true;
                 }

@@ -4,20 +4,12 @@ using Autodesk.Revit.DB.Structure;
 using Autodesk.Revit.UI;
 using Autodesk.Revit.UI.Selection;
 using SectionListCommand.CS;
-using SectionListCommand.CS.Data;
-using SectionListCommand.CS.DataModel.Enums;
-using SectionListCommand.CS.Models;
-using SectionListCommand.CS.UI;
 using System;
 using System.Collections.Generic;
 using System.Linq;
 using Parameter = Autodesk.Revit.DB.Parameter;
 using Path = System.IO.Path;
-using Class_RevitData = SectionListCommand.CS.Data.Class_RevitData;
-using Data_Class = SectionListCommand.CS.Data.Data_Class;
 using Autodesk.Revit.UI.Events;
-using static SectionListCommand.CS.APIs.Class_AboutColor;
-using static SectionListCommand.CS.Common_Tatemono;
 using Autodesk.Revit.Attributes;
 
 namespace SectionListCommand

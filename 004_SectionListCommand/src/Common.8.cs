@@ -783,7 +783,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar1st_Top[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar1st_Top[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar1st_Top[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Top;
                         }
@@ -801,7 +801,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar2nd_Top[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar2nd_Top[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar2nd_Top[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Top;
                         }
@@ -819,7 +819,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar3rd_Top[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar3rd_Top[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar3rd_Top[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Top;
                         }
@@ -837,7 +837,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar1st_Bottom[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar1st_Bottom[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar1st_Bottom[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Bottom;
                         }
@@ -855,7 +855,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar2nd_Bottom[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar2nd_Bottom[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar2nd_Bottom[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Bottom;
                         }
@@ -873,7 +873,7 @@ namespace SectionListCommand
                                             YPosBottom + mm2ft(RebarSection.MainRebar3rd_Bottom[i - 1].Y1), 0);
 
                         // 鉄筋タイプ（全鉄筋から上半分か下半分かを判断しているため、名前で判断しない）
-                        if (RebarSection.MainRebar3rd_Bottom[i - 1].Kind == RebarKind.First)
+                        if (RebarSection.MainRebar3rd_Bottom[i - 1].Kind == RebarKeiKind.First)
                         {
                             QKei = RebarSymbol_First_Bottom;
                         }

@@ -7,7 +7,6 @@ using Autodesk.Revit.UI.Selection;
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using UtilityLibrary;
 
 namespace SectionListCommand
 {
@@ -136,7 +135,7 @@ namespace SectionListCommand
             // where d comes from GetMostLargeRadius. Example: radius 25 gives d 28, so 42 + 28 =
             // 70 mm.
             double interval = RY80;
-            if (EVVAVOData.OptionFlag2) interval = mm2ft(Math.Max(25, GetMostLargeRadius(radius) * 1.5) + GetMostLargeRadius(radius), 0);
+            if (SCNPData.OptionFlag2) interval = mm2ft(Math.Max(25, GetMostLargeRadius(radius) * 1.5) + GetMostLargeRadius(radius), 0);
 
             // step 1 gives zero, so the first layer sits at the base position and each later layer
             // is one interval further in.
@@ -485,7 +484,7 @@ namespace SectionListCommand
             if (AxialPos_SimOP != -2 && !(AxialPos_SimOP > 0))
             {
                 bool bodFlag = false;
-                if (EVVAVOData.OptionFlag3)
+                if (SCNPData.OptionFlag3)
                 {
                     bodFlag = NumMain1 > 5 && NumMain2 < 3;
                 }
@@ -673,7 +672,7 @@ namespace SectionListCommand
 
             //2022/1/26　段数多数対応の助言より。修正【１】
 
-            if (!EVVAVOData.OptionFlag3)
+            if (!SCNPData.OptionFlag3)
             {
                 dblRt = 0;
                 dblRb = 0;

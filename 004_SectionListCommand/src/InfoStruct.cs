@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using System.Windows.Media.Imaging;
 
 using Autodesk.Revit.DB;
 using Autodesk.Revit.DB.Structure;

@@ -5,7 +5,7 @@ using Autodesk.Revit.UI;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Copies every control on the dialog into the shared Common draw settings, one schedule

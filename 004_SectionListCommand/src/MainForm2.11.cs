@@ -5,7 +5,7 @@ using Autodesk.Revit.UI;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Copies the saved drawing settings into every control of the dialog, one schedule type at

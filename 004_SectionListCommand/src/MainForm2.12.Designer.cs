@@ -8,7 +8,7 @@ using Autodesk.Revit.Attributes;
 
 namespace SectionListCommand
 {
-	public partial class MainForm2: Form
+	public partial class MainForm2: System.Windows.Forms.Form
 	{
 		private void InitializeComponentPart23()
 		{

@@ -10,18 +10,12 @@ using _ParamName = System.String;
 using _ParamValue = System.String;
 using _Style = System.Double;
 
-using _Param = System.Collections.Generic.Dictionary<string, ViewParameter>;
 using _Detl = System.Collections.Generic.List<string>;
 using _GrpCol = System.Collections.Generic.Dictionary<System.Double, System.Collections.Generic.List<string>>;
 using _GrpCls = System.Collections.Generic.Dictionary<System.Double, System.Collections.Generic.List<System.Collections.Generic.List<string>>>;
-using _Rg = System.Collections.Generic.List<Jalrarix.Tp.TpRng>;
 using _Gr = System.Collections.Generic.Dictionary<System.Double, System.Collections.Generic.List<string>>;
 using _XY = System.Collections.Generic.List<System.Collections.Generic.List<System.Collections.Generic.List<string>>>;
 using Autodesk.Revit.DB.Visual;
-using Jalrarix.SL.src;
-using System.Text.Json;
-using Jalrarix.Tp;
-using Jalrarix.UtilsData;
 
 #nullable disable
 namespace SectionListCommand

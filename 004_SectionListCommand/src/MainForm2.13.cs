@@ -6,7 +6,6 @@ using System.Security.AccessControl;
 using System.Windows.Forms;
 using Autodesk.Revit.DB;
 using SectionListCommand.CS;
-using VBFormLibrary;
 using static SectionListCommand.Common;
 using DataTable = System.Data.DataTable;
 
@@ -264,7 +263,7 @@ namespace SectionListCommand
                 retParam = para.AsString();
                 // "2.1.5" splits into three parts: Major 2, Minor 1, Revision 5. Build keeps the
                 // value from the VersionInfo created above. Parts after the fourth are ignored.
-                string[] tmpVer = retParam.Split(".");
+                string[] tmpVer = retParam.Split('.');
 
                 Common.ProgramVersion.Value = retParam;
 

@@ -18,7 +18,7 @@ using Autodesk.Revit.DB.Plumbing;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
 
         /// <summary>

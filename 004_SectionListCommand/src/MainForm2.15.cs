@@ -2,7 +2,7 @@ using System.Drawing;
 using System.Windows.Forms;
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Sets one shared X for every option group. Most groups keep their designer Y. A few are

@@ -5,7 +5,7 @@ using System.Drawing.Printing;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         private void InitializeComponentPart6()
         {

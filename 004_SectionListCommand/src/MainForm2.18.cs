@@ -7,7 +7,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand
 {
-  public partial class MainForm2 : Form
+  public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Size and scale boxes accept 1–999, defaulting to 10; diameter accepts 1–99.

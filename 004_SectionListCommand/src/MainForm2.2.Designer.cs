@@ -2,7 +2,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         private void InitializeComponent()
         {

@@ -5,7 +5,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand;
 
-public partial class MainForm2 : Form
+public partial class MainForm2 : System.Windows.Forms.Form
 {
     /// <summary>
     /// Every spin box here accepts 1 to 999 and starts at 10.

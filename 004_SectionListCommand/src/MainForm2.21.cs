@@ -6,7 +6,6 @@ using Autodesk.Revit.DB;
 using Autodesk.Revit.DB.ExtensibleStorage;
 using Autodesk.Revit.UI;
 using Autodesk.Revit.UI.Selection;
-using System.Windows.Forms.Integration;
 using Autodesk.Revit.DB.Structure;  // 構造躯体に関するクラスを使用するために必要
 using System.Drawing.Printing;
 using System.Diagnostics.Eventing.Reader;//イベントログ書き込み

@@ -5,7 +5,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Lays out girder frame rows and the steel-beam tab; most sizes range 1–999 mm.

@@ -5,7 +5,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand;
 
-public partial class MainForm2 : Form
+public partial class MainForm2 : System.Windows.Forms.Form
 {
 	/// <summary>
 	/// Number boxes here allow 1 to 999 and start at 10; the B×D row starts hidden and disabled.

@@ -3,7 +3,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Spacing and pile-head bar fields accept zero; cover, thickness, pile length and scale

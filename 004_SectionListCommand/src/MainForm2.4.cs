@@ -7,7 +7,6 @@ using Autodesk.Revit.UI.Events;
 using System.Windows.Forms.Design;
 using System.Runtime.CompilerServices;
 using System.ComponentModel.Design;
-using System.Runtime.Loader;
 using System.Drawing.Drawing2D;
 using System.Diagnostics.CodeAnalysis;
 

@@ -5,13 +5,11 @@ using System.Collections.Generic;
 using System.Drawing.Printing;
 using System.IO;
 using System.Windows.Forms;
-using static SectionListCommand.CS.Colors;
-using static SectionListCommand.MainForm2_Drawing.Drawings;
 
 namespace SectionListCommand
 {
     // SectionList
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         // 共通にセットされている名前になっていないものを確認する
         private void Check_DrawSettingCommon(List<string> listNames)

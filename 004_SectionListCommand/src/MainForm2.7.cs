@@ -10,7 +10,7 @@ using System.IO;
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         void SetDrawSettingDefault()
         {

@@ -1,30 +1,27 @@
-using System.Runtime.Intrinsics.X86;
+using System.Linq;
+using System.Windows.Forms;
 using Autodesk.Revit.DB;
 using Autodesk.Revit.UI;
 using Autodesk.Revit.UI.Events;
 using Autodesk.Revit.UI.Selection;
 using Microsoft.Win32;
 using SectionListCommand.CS;
-using static Common;
-using static Microsoft.IO.RecyclableMemoryStreamManager;
+using static SectionListCommand.Common;
 using static System.Net.Mime.MediaTypeNames;
 using static System.Windows.Forms.VisualStyles.VisualStyleElement;
 using static System.Windows.Forms.VisualStyles.VisualStyleElement.Button;
 using static System.Windows.Forms.VisualStyles.VisualStyleElement.ListView;
 using Application = Autodesk.Revit.ApplicationServices.Application;
-using Binding = System.Windows.Data.Binding;
 using Button = System.Windows.Forms.Button;
 using DataGridView = System.Windows.Forms.DataGridView;
 using File = System.IO.File;
-using ProgressBar = System.Windows.Controls.ProgressBar;
 using TextBox = System.Windows.Forms.TextBox;
-using Window = System.Windows.Window;
 
 #pragma warning disable SYSLIB0014
 
 namespace SectionListCommand
 {
-    public partial class MainForm2 : Form
+    public partial class MainForm2 : System.Windows.Forms.Form
     {
         /// <summary>
         /// Builds the text of every drawing setting, one labelled line per value, then writes it to

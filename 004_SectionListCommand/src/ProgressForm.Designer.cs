@@ -11,7 +11,7 @@ using System.Windows.Forms;
 
 namespace SectionListCommand;
 
-public class ProgressForm : Form
+public class ProgressForm : System.Windows.Forms.Form
 {
 	private IContainer components;
 
@@ -675,7 +675,7 @@ public class ProgressForm : Form
 				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF2, document, ref num);
 				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_RCSS, document, ref num);
 				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_HECOS, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber("", document, ref num, flag2: true);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber("", document, ref num, layoutFlag: true);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FGG, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FBB, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_GGG, document, ref Common.DrawSetting_Common.SheetNumber);
@@ -692,7 +692,7 @@ public class ProgressForm : Form
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FF2, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_RCSS, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_HECOS, document, ref Common.DrawSetting_Common.SheetNumber);
-				SectionListCommand.CS.Sheet.SetSheetNumber("", document, ref Common.DrawSetting_Common.SheetNumber, flag2: true);
+				SectionListCommand.CS.Sheet.SetSheetNumber("", document, ref Common.DrawSetting_Common.SheetNumber, layoutFlag: true);
 				IEnumerable<FamilySymbol> enumerable = from elem in new FilteredElementCollector(document).OfClass(typeof(FamilySymbol)).OfCategory(BuiltInCategory.OST_TitleBlocks)
 					let type = elem as FamilySymbol
 					select type;
@@ -1000,7 +1000,7 @@ public class ProgressForm : Form
 			{
 				if (Common.ComandMode != Common.CommandType.LayoutDraw)
 				{
-					result = SectionListCommand.CS.Sheet.Create_Sheet(set.ListFile, 1, category, doc);
+					result = SectionListCommand.CS.Sheet.Create_Sheet(set.ListFile, 1, category, doc, 0);
 				}
 			}
 			if (!result)
@@ -1691,11 +1691,11 @@ public class ProgressForm : Form
 						}
 						if (flag4 && !SheetRowInfo[num3 - num104 + 1].containsSRC)
 						{
-							SheetRowInfo[num3 - num104 + 1].SetContainsSRC(contain: true);
+							SheetRowInfo[num3 - num104 + 1].SetContainsSRC(flag: true);
 						}
 						if (flag5 && !SheetRowInfo[num3 - num104 + 1].containsS)
 						{
-							SheetRowInfo[num3 - num104 + 1].SetContainsS(contain: true);
+							SheetRowInfo[num3 - num104 + 1].SetContainsS(flag: true);
 						}
 						if (num103 == num6 - 1)
 						{
@@ -1850,15 +1850,15 @@ public class ProgressForm : Form
 						}
 						if (flag4 && !SheetRowInfo[num3 - num30].containsSRC)
 						{
-							SheetRowInfo[num3 - num30].SetContainsSRC(contain: true);
+							SheetRowInfo[num3 - num30].SetContainsSRC(flag: true);
 						}
 						if (flag5 && !SheetRowInfo[num3 - num30].containsS)
 						{
-							SheetRowInfo[num3 - num30].SetContainsS(contain: true);
+							SheetRowInfo[num3 - num30].SetContainsS(flag: true);
 						}
 						if (flag6)
 						{
-							SheetRowInfo[num3 - num30].SetHasDifferentSection(hasDifferent: true);
+							SheetRowInfo[num3 - num30].SetHasDifferentSection(flag: true);
 						}
 					}
 				}
@@ -3004,11 +3004,11 @@ public class ProgressForm : Form
 					array3 = new double[2];
 					array3[0] = num100;
 					array3[1] = list2.Count - num100;
-					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, creatSectionView: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
 				}
 				else
 				{
-					SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, creatSectionView: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+					SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
 				}
 			}
 		}

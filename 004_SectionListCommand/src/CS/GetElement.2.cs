@@ -9,7 +9,8 @@ using Autodesk.Revit.DB;
 using Autodesk.Revit.DB.Structure;
 using Autodesk.Revit.UI;
 using Autodesk.Revit.UI.Selection;
-using static SectionListCommand.CS.Common;
+using static SectionListCommand.Common;
+using FamilyType = SectionListCommand.Common.FamilyType;
 
 namespace SectionListCommand.CS
 {

@@ -850,7 +850,7 @@ namespace SectionListCommand.CS
                     }
                     else if (overlapCount > 1)
                     {
-                        DGV_List.Rows[i].Cells[k].Style.BackColor = Color.Red;
+                        DGV_List.Rows[i].Cells[k].Style.BackColor = System.Drawing.Color.Red;
                         DGV_List.Rows[i].Cells[k].ToolTipText = overlapToolTips;
                     }
                 }

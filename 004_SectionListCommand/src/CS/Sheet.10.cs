@@ -1,6 +1,6 @@
 using System;
 using Autodesk.Revit.DB;
-using static SectionListCommand.CS.Common;
+using static SectionListCommand.Common;
 
 namespace SectionListCommand.CS
 {

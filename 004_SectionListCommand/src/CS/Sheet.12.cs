@@ -1,6 +1,6 @@
 namespace SectionListCommand.CS
 {
-    internal class Sheet
+    internal partial class Sheet
     {
         internal static bool ReSetDrawInfo_Col(
             string category,

@@ -663,7 +663,7 @@ internal partial class Sheet
                         // With OptionFlag2 in normal command mode, a top/bottom difference is
                         // recorded only on the row. Same_TB is then forced to true, so the cell is
                         // drawn as one section and its width is not doubled further down.
-                        if ( SCNPData.OptionFlag2 && Common.ComandMode == RunComand.NormalCommand )
+                        if ( SCNPData.OptionFlag2 && Common.ComandMode == Common.CommandType.NormalCommand )
                         {
                             if ( ! Same_TB_flg )
                             {
@@ -741,7 +741,7 @@ internal partial class Sheet
                         // When top and bottom differ, both sections are drawn side by side, so the
                         // column width must hold both. The sum is skipped only for the concrete
                         // column category while OptionFlag3 or OptionFlag4 is on.
-                        if ( ! Same_TB_flg && Common.ComandMode == RunComand.NormalCommand && ! SCNPData.OptionFlag2 )
+                        if ( ! Same_TB_flg && Common.ComandMode == Common.CommandType.NormalCommand && ! SCNPData.OptionFlag2 )
                         {
                             if ( ( ! SCNPData.OptionFlag3 && ! SCNPData.OptionFlag4 ) || category != Texts.Category_CCC )
                             {
@@ -772,7 +772,7 @@ internal partial class Sheet
                             // categories: concrete and RCSS are excluded here, unlike the width
                             // sum above, which excludes only concrete.
                             var addWidthBy = 1;
-                            if ( ! Same_TB_flg && Common.ComandMode == RunComand.NormalCommand &&
+                            if ( ! Same_TB_flg && Common.ComandMode == Common.CommandType.NormalCommand &&
                                  ! SCNPData.OptionFlag2 )
                             {
                                 if ( ( ! SCNPData.OptionFlag3 && ! SCNPData.OptionFlag4 )
@@ -1314,7 +1314,7 @@ internal partial class Sheet
         {
             // With OptionFlag2 in normal command mode, concrete columns with differing top and
             // bottom sections are arranged as two sections by Common.SetTwoSectionColumn.
-            if ( SCNPData.OptionFlag2 && Common.ComandMode == RunComand.NormalCommand )
+            if ( SCNPData.OptionFlag2 && Common.ComandMode == Common.CommandType.NormalCommand )
             {
                 Common.SetTwoSectionColumn( Info, ref SheetRowInfo, ref drawlist, ref drawlist_InfoInd );
             }

@@ -6,7 +6,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
-using static SectionListCommand.CS.Common;
+using static SectionListCommand.Common;
 
 namespace SectionListCommand.CS
 {
@@ -425,7 +425,7 @@ namespace SectionListCommand.CS
                                 storage.Same_LCR = temp_LCR;
                                 //--------------------------
 
-                                if (GridNameSetting.GridNameSettingType != GridNameSetting.Type.通軸符号なし)
+                                if (GridNameSetting.GridNameSettingType != PositionFrameSetting.PositionFrameSettingType.UseCustomName)
                                 {
 
                                     string TempStr1;

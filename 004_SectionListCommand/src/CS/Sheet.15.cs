@@ -26,7 +26,7 @@ namespace SectionListCommand.CS
             #region もしあれば、シート上の不要な製図ビューを削除する
             // Leftover sheets are removed only in Initial mode; in other modes only viewports on
             // the sheets made in this run are handled, and only when OptionFlag3 is false.
-            if (Common.ComandMode == Common.REXCommandMode.Initial)
+            if (Common.ComandMode == Common.CommandType.Initial)
             {
                 #region シートのコレクション
                 ElementCategoryFilter sheetFilter = new ElementCategoryFilter(BuiltInCategory.OST_Sheets);

@@ -2,7 +2,7 @@ using Autodesk.Revit.DB;
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using static Common;
+using static SectionListCommand.Common;
 
 namespace SectionListCommand.CS
 {

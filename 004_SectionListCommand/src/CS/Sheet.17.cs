@@ -4,12 +4,13 @@ using System.Collections.Generic;
 using System.ComponentModel.Design;
 using System.Linq;
 using System.Windows.Forms;
-using static SectionListCommand.CS.Common;
+using View = Autodesk.Revit.DB.View;
+using static SectionListCommand.Common;
 using static SectionListCommand.CS.Texts;
 
 namespace SectionListCommand.CS
 {
-    internal class Sheet
+    internal partial class Sheet
     {
         /// <summary>
         /// Works out the item-row height (H_Item) and reduces the list area (W_List, H_List) by the
@@ -17,7 +18,7 @@ namespace SectionListCommand.CS
         /// added to and W_List and H_List only ever reduced, so callers must pass starting values.
         /// SCCBottomHeight grows only for SCC with OptionFlag3.
         /// </summary>
-        internal static void SetListHeightWidth(string category, CS.Common.DrawSettingStruct set, CS.Common.SheetRowInfo[] SheetRowInfo, ref double H_Item, ref double W_List, ref double H_List,ref double SCCBottomHeight, bool existNemaki)
+        internal static void SetListHeightWidth(string category, Common.DrawSettingStruct set, Common.SheetRowInfo[] SheetRowInfo, ref double H_Item, ref double W_List, ref double H_List,ref double SCCBottomHeight, bool existNemaki)
         {
             //-------------------
             //上の枠の高さを決める
@@ -61,7 +62,7 @@ namespace SectionListCommand.CS
                 if (set.IchiWaku) H_Item = H_Item + set.H_Ichi;//位置
                 // In standard layout the full-detail categories (FGG, FBB, BBB) show four main-bar
                 // lines and three note lines instead of two and one.
-                if (FuillDetail != false && set.DrawLayoutMode == CS.Common.DrawLayoutMode.SimOp_Standard)
+                if (FuillDetail != false && set.DrawLayoutMode == Common.DrawLayoutMode.SimOp_Standard)
                 {
                     if (set.MainWaku) H_Item = H_Item + set.H_Rebar_Main * 4;//主筋
                 }
@@ -84,7 +85,7 @@ namespace SectionListCommand.CS
                     if (set.ABoltWaku) H_Item = H_Item + set.H_Rebar_ABolt;
                 }
                 if (set.HaraWaku) H_Item = H_Item + set.H_Rebar_Hara;//腹筋
-                if (FuillDetail != false && set.DrawLayoutMode == CS.Common.DrawLayoutMode.SimOp_Standard)
+                if (FuillDetail != false && set.DrawLayoutMode == Common.DrawLayoutMode.SimOp_Standard)
                 {
                     if (set.BikouWaku) H_Item = H_Item + set.H_Bikou * 3;//備考
                 }
@@ -115,8 +116,8 @@ namespace SectionListCommand.CS
                 {
                     if (set.SunpoWaku)
                     {
-                        if (set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard) H_Item = H_Item + set.H_Sunpo;
-                        else if (set.DrawLayoutMode == CS.Common.DrawLayoutMode.SimOpA_SGG) H_Item = H_Item + set.H_Sunpo * 3;
+                        if (set.DrawLayoutMode == Common.DrawLayoutMode.Standard) H_Item = H_Item + set.H_Sunpo;
+                        else if (set.DrawLayoutMode == Common.DrawLayoutMode.SimOpA_SGG) H_Item = H_Item + set.H_Sunpo * 3;
                         else H_Item = H_Item + set.H_Sunpo * 4;
                     }
                 }
@@ -126,7 +127,7 @@ namespace SectionListCommand.CS
                 }
                 // Joint type 3 needs a second dimension row in standard layout; the matching extra
                 // position row is taken off H_List below.
-                if (SCNPData.OptionFlag3 && set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard && set.SunpoWaku && set.JointType3) H_Item = H_Item + set.H_Sunpo;
+                if (SCNPData.OptionFlag3 && set.DrawLayoutMode == Common.DrawLayoutMode.Standard && set.SunpoWaku && set.JointType3) H_Item = H_Item + set.H_Sunpo;
             }
             else if (category == Category_SCC)
             {
@@ -198,26 +199,26 @@ namespace SectionListCommand.CS
                 {
                     if (SCNPData.OptionFlag3)
                     {
-                        if (set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard && set.IchiWaku) H_List = H_List - set.H_Ichi;//位置
+                        if (set.DrawLayoutMode == Common.DrawLayoutMode.Standard && set.IchiWaku) H_List = H_List - set.H_Ichi;//位置
                     }
                     else if (set.IchiWaku) H_List = H_List - set.H_Ichi;//位置
                 }
-                if (SCNPData.OptionFlag3 && set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard && set.IchiWaku && set.JointType3) H_List = H_List - set.H_Ichi;
+                if (SCNPData.OptionFlag3 && set.DrawLayoutMode == Common.DrawLayoutMode.Standard && set.IchiWaku && set.JointType3) H_List = H_List - set.H_Ichi;
                 if (SCNPData.OptionFlag4)
                 {
-                    if (set.DanmenWaku) H_List = H_List - CS.Common.TekkotuDanmenSizeH1_MitOP;//断面
+                    if (set.DanmenWaku) H_List = H_List - Common.TekkotuDanmenSizeH1_MitOP;//断面
                 }
                 else if (SCNPData.OptionFlag3)
                 {
                     if (set.DanmenWaku)
                     {
-                        if (set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard) H_List = H_List - CS.Common.TekkotuDanmenSizeH1;//断面
-                        else H_List = H_List - CS.Common.TekkotuDanmenSizeH_SimOP;//断面
+                        if (set.DrawLayoutMode == Common.DrawLayoutMode.Standard) H_List = H_List - Common.TekkotuDanmenSizeH1;//断面
+                        else H_List = H_List - Common.TekkotuDanmenSizeH_SimOP;//断面
                     }
                 }
                 else
                 {
-                    if (set.DanmenWaku) H_List = H_List - CS.Common.TekkotuDanmenSizeH1;//断面
+                    if (set.DanmenWaku) H_List = H_List - Common.TekkotuDanmenSizeH1;//断面
                 }
                 if (!SCNPData.OptionFlag4)
                 {
@@ -225,7 +226,7 @@ namespace SectionListCommand.CS
                     {
                         if (SCNPData.OptionFlag3)
                         {
-                            if (set.DrawLayoutMode == CS.Common.DrawLayoutMode.Standard)
+                            if (set.DrawLayoutMode == Common.DrawLayoutMode.Standard)
                             {
                                 H_List = H_List - set.H_Bikou;
                             }
@@ -236,23 +237,23 @@ namespace SectionListCommand.CS
                 if (SCNPData.OptionFlag4) H_List = H_List - set.H_Sunpo;//寸法
                 // This tests the global DrawSetting_SGG layout mode, not set.DrawLayoutMode as the
                 // lines above do.
-                if (SCNPData.OptionFlag3 && CS.Common.DrawSetting_SGG.DrawLayoutMode != CS.Common.DrawLayoutMode.Standard) H_List = H_List - set.H_Koumoku;//項目
+                if (SCNPData.OptionFlag3 && Common.DrawSetting_SGG.DrawLayoutMode != Common.DrawLayoutMode.Standard) H_List = H_List - set.H_Koumoku;//項目
             }
             else if (category == Category_SCC)
             {
                 if (set.Koumoku) W_List = W_List - set.W_Koumoku;//項目
                 if (SCNPData.OptionFlag3)
                 {
-                    if (set.SugataSCCWaku) W_List = W_List - CS.Common.JointSetting.W_JOINT;//継手
+                    if (set.SugataSCCWaku) W_List = W_List - Common.JointSetting.W_JOINT;//継手
                     if (set.Bottom)
                     {
                         H_List = H_List - set.H_Bottom;//下筋＋補強筋
-                        H_List = H_List - set.H_Other * CS.Common.RowNumber_Bottom;//下筋＋補強筋行数
+                        H_List = H_List - set.H_Other * Common.RowNumber_Bottom;//下筋＋補強筋行数
                         SCCBottomHeight = SCCBottomHeight + set.H_Bottom;//下筋＋補強筋
-                        SCCBottomHeight = SCCBottomHeight + set.H_Other * CS.Common.RowNumber_Bottom;//下筋＋補強筋行数
+                        SCCBottomHeight = SCCBottomHeight + set.H_Other * Common.RowNumber_Bottom;//下筋＋補強筋行数
                     }
 
-                    double STPDanmen = CS.Common.TekkotuDanmenSizeH1;
+                    double STPDanmen = Common.TekkotuDanmenSizeH1;
                     double NemakiHeight;
                     int RowNum = 0;
 
@@ -260,7 +261,7 @@ namespace SectionListCommand.CS
                     {
                         // A base wrap doubles the top base-plate section height to make room for
                         // its added note.
-                        NemakiHeight = CS.Common.TekkotuDanmenSizeH_SimOP_BPL_Top * 2;//根巻備考追加
+                        NemakiHeight = Common.TekkotuDanmenSizeH_SimOP_BPL_Top * 2;//根巻備考追加
                     }
                     else
                     {
@@ -293,13 +294,13 @@ namespace SectionListCommand.CS
                     }
                 }
                 if (set.FugoWaku) H_List = H_List - set.H_Fugo;//符号
-                if (set.DanmenWaku) H_List = H_List - CS.Common.TekkotuDanmenSizeH1;//断面
+                if (set.DanmenWaku) H_List = H_List - Common.TekkotuDanmenSizeH1;//断面
                 // Danmen2Waku values 0 and 2 both reserve a steel-section row; the same height is
                 // added to SCCBottomHeight.
                 if (set.Danmen2Waku == 0 || set.Danmen2Waku == 2)
                 {
-                    H_List = H_List - CS.Common.TekkotuDanmenSizeH1;//鉄骨断面
-                    SCCBottomHeight = SCCBottomHeight + CS.Common.TekkotuDanmenSizeH1;
+                    H_List = H_List - Common.TekkotuDanmenSizeH1;//鉄骨断面
+                    SCCBottomHeight = SCCBottomHeight + Common.TekkotuDanmenSizeH1;
                 }
                 // The second note row is taken off only when no bottom-bar block is drawn without
                 // a bottom base plate and no top base plate is drawn without a bottom one.
@@ -308,7 +309,7 @@ namespace SectionListCommand.CS
                     H_List = H_List - set.H_Bikou;//備考2
                 }
                 // A fixed 8 plus the SCC bottom height is always reserved below the list.
-                H_List = H_List - (8 + CS.Common.SCC_Btm_Height);
+                H_List = H_List - (8 + Common.SCC_Btm_Height);
             }
             else if (category == Category_SSS)
             {
@@ -370,7 +371,7 @@ namespace SectionListCommand.CS
         /// True as soon as one member of a wrap kind has its matching section option on; an empty
         /// list gives false.
         /// </summary>
-        internal static bool ExistNemaki(List<CS.Common.Infostruct> Info, CS.Common.DrawSettingStruct set)
+        internal static bool ExistNemaki(List<Common.Infostruct> Info, Common.DrawSettingStruct set)
         {
             for (int i = 0; i < Info.Count; i++)
             {
@@ -382,10 +383,10 @@ namespace SectionListCommand.CS
             return false;
         }
 
-        private static void AddNewSheetFromDetail(CS.Common.DetailSettingStruct detail, ElementId id, string category, ref List<CS.Common.SheetInfo> sheet_info)
+        private static void AddNewSheetFromDetail(Common.DetailSettingStruct detail, ElementId id, string category, ref List<Common.SheetInfo> sheet_info)
         {
 
-            CS.Common.SheetInfo si = new CS.Common.SheetInfo();
+            Common.SheetInfo si = new Common.SheetInfo();
             si.eID = id;
             si.name = detail.SheetName;
             si.Top = detail.Top;

@@ -1,7 +1,7 @@
 using Autodesk.Revit.Attributes;
 using Autodesk.Revit.DB;
-using static SectionListCommand.CS.Common;
-using static SectionListCommand.CS.SCNPData;
+using static SectionListCommand.Common;
+using static SectionListCommand.SCNPData;
 using static SectionListCommand.CS.Texts;
 
 namespace SectionListCommand.CS;

@@ -13,7 +13,7 @@ namespace SectionListCommand.CS
     /// Lays out wall cross-section drawings on a sheet; the method shown builds geometry in feet
     /// from millimetre settings via Common.mm2ft.
     /// </summary>
-    internal class Sheet
+    internal partial class Sheet
     {
 
         /// <summary>

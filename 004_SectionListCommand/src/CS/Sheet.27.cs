@@ -18,7 +18,7 @@ namespace SectionListCommand.CS
     /// Static helpers that create, reuse, renumber and delete drawing sheets and their title block
     /// instances, recording each placed title block in a per-category list on Common.
     /// </summary>
-    internal class Sheet
+    internal partial class Sheet
     {
         /// <summary>
         /// 図面シートファミリ作成処理

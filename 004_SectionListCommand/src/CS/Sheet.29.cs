@@ -27,6 +27,7 @@ namespace SectionListCommand.CS
             public int strInd;
             public int endInd;
         }
+#if DECOMPILER_LEFTOVER // unused, and j<,> exists nowhere: left out of the build
         private sealed partial class bi
         {
             /// <summary>
@@ -51,5 +52,6 @@ namespace SectionListCommand.CS
                 return false;
             }
         }
+#endif
     }
 }

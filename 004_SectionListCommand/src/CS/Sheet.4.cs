@@ -5,7 +5,8 @@ using Autodesk.Revit.DB;
 using Autodesk.Revit.DB.Structure;
 using Autodesk.Revit.Creation;
 using Autodesk.Revit.Attributes;
-using static SectionListCommand.CS.Common;
+using static SectionListCommand.Common;
+using FamilyType = SectionListCommand.Common.FamilyType;
 
 namespace SectionListCommand.CS
 {

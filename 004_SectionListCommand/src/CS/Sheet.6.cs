@@ -2,7 +2,7 @@ using System.Collections.Generic;
 
 namespace SectionListCommand.CS
 {
-    class Sheet
+    partial class Sheet
     {
         /// <summary>
         /// Fills the beam parameter record from one family type. The mode gates which groups are
@@ -97,7 +97,7 @@ namespace SectionListCommand.CS
 
             // The ref flag is passed to every string read, but this method never checks it
             // afterwards.
-            parameters.Fugo = Get_Param_String_Symbol(CS.Common.FamilySetting_Common.Fugo, symbol, ref none);
+            parameters.Fugo = Get_Param_String_Symbol(Common.FamilySetting_Common.Fugo, symbol, ref none);
 
             if (mode == 1 || mode == 3)
             {

@@ -1,15 +1,13 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using System.Windows.Controls;
 using System.Windows.Forms;
 
 using Autodesk.Revit.DB;
 using Autodesk.Revit.UI;
 
-using Common;
-using static Common.Com;
-using static Common.Constracts;
+using static SectionListCommand.Common;
+using Com = SectionListCommand.Common;
 
 namespace SectionListCommand.CS
 {

@@ -15,6 +15,8 @@ namespace SectionListCommand.CS
         /// callers rebuilt.
         /// </summary>
         internal const string Building3DFloorName = "FL";
+        // Location name of a layout column whose level is found automatically.
+        internal static string LayoutJidou = "自動";
 
         #region 保存データ定義名
         /// <summary>

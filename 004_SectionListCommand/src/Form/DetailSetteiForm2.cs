@@ -4,7 +4,7 @@ using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using SectionListCommand.CS;
-using static SectionListCommand.CS.Common;
+using static SectionListCommand.Common;
 
 namespace SectionListCommand.Form {
     public partial class DetailSetteiForm2 : System.Windows.Forms.Form {

@@ -17,10 +17,10 @@ namespace SectionListCommand.Form
         private void OptionFormFFF_Load(object sender, EventArgs e)
         {
             // モルタル
-            nud_H_Mortar.Value = Common.DrawSetting_FF1.FFF_H_Mortar;
+            nud_H_Mortar.Value = (decimal)Common.DrawSetting_FF1.FFF_H_Mortar;
             // NumericUpDown throws if a stored value lies outside the 1 to 999 range set in the
             // designer, so saved grout sizes must stay within that range.
-            nud_W_Mortar.Value = Common.DrawSetting_FF1.FFF_W_Mortar;
+            nud_W_Mortar.Value = (decimal)Common.DrawSetting_FF1.FFF_W_Mortar;
 
             // TOP HOOP
             chb_TopHoop.Checked = Common.DrawSetting_FF1.FFF_TOPHOOPString;

@@ -4,7 +4,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
-using Common = SectionListCommand.CS.Common;
+using Common = SectionListCommand.Common;
 using SectionListCommand.CS;
 
 namespace SectionListCommand.Form
@@ -689,7 +689,7 @@ namespace SectionListCommand.Form
                 }
                 else if ((SCNPData.OptionFlag3 == true) && (DetailSetting.Category == Texts.Category_SGG))
                 {
-                    if (drawSetting.DrawLayoutMode == Common.Draw_Layout_Mode.Detail_Version)
+                    if (drawSetting.DrawLayoutMode == Common.DrawLayoutMode.Detail_Version)
                     {
                         drdH = drdH + Common.TekkotuDanmenSizeH1;
                     }
@@ -804,7 +804,7 @@ namespace SectionListCommand.Form
                     {
                         // Every SGG row but the last is multiplied: by DanSGG under OptionFlag3,
                         // and by 3 under OptionFlag4 alone.
-                        if (((SCNPData.OptionFlag3 == true && Common.DrawSetting_SGG.DrawLayoutMode != Common.Draw_Layout_Mode.Detail_Version) || (SCNPData.OptionFlag4 == true)) && (category == Texts.Category_SGG && i < Layout_Edit.DetailSettingList[r].Row.Count() - 1))
+                        if (((SCNPData.OptionFlag3 == true && Common.DrawSetting_SGG.DrawLayoutMode != Common.DrawLayoutMode.Detail_Version) || (SCNPData.OptionFlag4 == true)) && (category == Texts.Category_SGG && i < Layout_Edit.DetailSettingList[r].Row.Count() - 1))
                         {
                             if (SCNPData.OptionFlag3 == true)
                             {
@@ -820,7 +820,7 @@ namespace SectionListCommand.Form
                             dHeight = dHeight + DetailSetting.Row[i].Sunpou;
                         }
                     }
-                    if ((category == Texts.Category_SBB || category == Texts.Category_SGG) && drawSetting.JointType3 == true && SCNPData.OptionFlag3 == true && (Layout_Edit.DetailSettingList[r].Row[i].Name1 != "" && Common.DrawSetting_SGG.DrawLayoutMode == Common.Draw_Layout_Mode.Detail_Version))
+                    if ((category == Texts.Category_SBB || category == Texts.Category_SGG) && drawSetting.JointType3 == true && SCNPData.OptionFlag3 == true && (Layout_Edit.DetailSettingList[r].Row[i].Name1 != "" && Common.DrawSetting_SGG.DrawLayoutMode == Common.DrawLayoutMode.Detail_Version))
                     {
                         dHeight = dHeight + Layout_Edit.DetailSettingList[r].Row[i].Sunpou;
                     }

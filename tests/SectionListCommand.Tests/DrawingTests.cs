@@ -1,0 +1,209 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Runtime.CompilerServices;
+using Autodesk.Revit.DB;
+using Autodesk.Revit.UI;
+using HostStandIn;
+using SectionListCommand;
+using SectionListCommand.CS;
+using Xunit;
+
+namespace SectionListCommand.Tests
+{
+    /// <summary>
+    /// Issue 12: the element collectors and the section-list drawing, run as the auto-draw job runs them
+    /// (MainForm2 loads the settings, the ticked categories are set as SetSetting_Auto sets them, then
+    /// ProgressForm.Do_Command draws) on the host stand-in's sample model. Begins behind the licence check.
+    /// </summary>
+    [Collection("Common")]
+    public class DrawingTests
+    {
+        private static string SampleModel([CallerFilePath] string here = "")
+        {
+            for (DirectoryInfo d = new DirectoryInfo(Path.GetDirectoryName(here)); d != null; d = d.Parent)
+            {
+                string f = Path.Combine(d.FullName, "stubs", "sample", "model.txt");
+                if (File.Exists(f)) return File.ReadAllText(f);
+            }
+            throw new FileNotFoundException("stubs/sample/model.txt");
+        }
+
+        /// <summary>Runs the auto-draw of the given categories on the model; returns the document.</summary>
+        private static Document AutoDraw(string model, params string[] categories)
+        {
+            Document doc = ModelLoader.Parse(model);
+            var ui = new UIApplication(doc.Application) { ActiveUIDocument = new UIDocument(doc) };
+            string dir = Path.Combine(Path.GetTempPath(), "slm_draw_" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            Common.RevitCommandData = new ExternalCommandData(ui, null);
+            Common.dllFolderPath = dir + Path.DirectorySeparatorChar;
+            Common.MyDocumentPath = dir;
+            Common.ComandMode = Common.CommandType.Normal;
+            // The code's own message boxes (e.g. the list font missing on this machine) are answered OK, and
+            // the progress form gets the activation that the window manager would give it (Xvfb has none).
+            var answer = new System.Windows.Forms.Timer { Interval = 100 };
+            answer.Tick += (s, e) =>
+            {
+                foreach (var f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList())
+                {
+                    if (f.GetType().Name.Contains("MessageBox")) f.Close();
+                    else if (f is ProgressForm && "Init".Equals(f.Tag))
+                        typeof(ProgressForm).GetMethod("Form_Activated", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(f, new object[] { f, EventArgs.Empty });
+                }
+            };
+            answer.Start();
+            using (new MainForm2()) { }
+            FamilySettings();
+
+            Common.DrawSetting_AutoDraw.SheetFamilyName = Common.listNames[0];
+            Common.DrawSetting_AutoDraw.DrawGGG = categories.Contains(Texts.Category_GGG);
+            Common.DrawSetting_AutoDraw.DrawCCC = categories.Contains(Texts.Category_CCC);
+            Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
+            Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
+            Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
+            Common.InitLayoutMode(0);
+            Common.InitListFile();
+            Common.SetListFile();
+            Texts.ViewDrafting_Title = "_タイトル";
+            Texts.ViewDrafting_Koumoku = "_項目";
+            Texts.DraftViewName = "製図ビュー";
+            Common.CreatedElementIdList = new List<ElementId>();
+            Common.CreatedViewDraftingDictionary = new Dictionary<ElementId, List<ElementId>>();
+            Common.logs.message?.Clear();
+            using (var pf = new ProgressForm())
+            {
+                pf.ShowDialog();
+            }
+            answer.Dispose();
+            return doc;
+        }
+
+        /// <summary>
+        /// The family settings as a settings file gives them (nothing in the add-in fills them yet): each
+        /// parameter-name list holds the default name in Texts.Param_Common_[C_|G_|Sla_|Wal_|F_]&lt;field&gt;, and
+        /// the sample's families are registered by file name.
+        /// </summary>
+        private static void FamilySettings()
+        {
+            var texts = typeof(Texts).GetFields(BindingFlags.Static | BindingFlags.NonPublic | BindingFlags.Public);
+            foreach (var (setting, prefix) in new[] { ("FamilySetting_Common", "Param_Common_"), ("FamilySetting_Common_Col", "Param_Common_C_"),
+                ("FamilySetting_Common_Gir", "Param_Common_G_"), ("FamilySetting_Common_Sla", "Param_Common_Sla_"),
+                ("FamilySetting_Common_Wal", "Param_Common_Wal_"), ("FamilySetting_Kiso", "Param_Common_F_") })
+            {
+                object value = typeof(Common).GetField(setting).GetValue(null);
+                foreach (var list in value.GetType().GetFields().Where(f => f.FieldType == typeof(List<string>)))
+                {
+                    var name = texts.FirstOrDefault(t => t.Name == prefix + list.Name);
+                    if (name != null) ((List<string>)list.GetValue(value)).Add((string)name.GetValue(null));
+                }
+            }
+            Common.FamilySetting_Gir_RC.FamilyName.Add("RC梁.rfa");
+            Common.FamilySetting_Col_RC_Square.FamilyName.Add("RC柱.rfa");
+            Common.FamilySetting_Kiso.FamilyName.Add(Texts.Param_Kiso);
+        }
+
+        private static List<T> All<T>(Document doc) where T : Element
+        {
+            return new FilteredElementCollector(doc).OfClass(typeof(T)).Cast<T>().ToList();
+        }
+
+        /// <summary>The sheet of the category, its placed drafting views, and their texts and curves.</summary>
+        private static (ViewSheet sheet, List<string> texts, int curves) Drawn(Document doc, string category)
+        {
+            ViewSheet sheet = All<ViewSheet>(doc).FirstOrDefault(s => s.Name.StartsWith(category + "断面表"));
+            if (sheet == null) return (null, new List<string>(), 0);
+            var views = All<Viewport>(doc).Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
+            var texts = All<TextNote>(doc).Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text).ToList();
+            int curves = All<CurveElement>(doc).Count(c => views.Contains(c.OwnerViewId));
+            return (sheet, texts, curves);
+        }
+
+        [Fact]
+        public void Girders_AreDrawnPerSymbolIntoAPlacedDraftingView()
+        {
+            Document doc = AutoDraw(SampleModel(), Texts.Category_GGG);
+            Assert.Equal(new[] { "G1", "G2" }, Common.NameList_GGG);
+            var (sheet, texts, curves) = Drawn(doc, Texts.Category_GGG);
+            Assert.NotNull(sheet);
+            Assert.Contains("G1", texts);
+            Assert.Contains("G2", texts);
+            Assert.Contains(texts, t => t.Contains("4 - D25"));
+            Assert.True(curves > 0);
+        }
+
+        [Fact]
+        public void Columns_AreCollectedPerFloorAndDrawn()
+        {
+            Document doc = AutoDraw(SampleModel(), Texts.Category_CCC);
+            Assert.Equal(new[] { "C1", "C2" }, Common.NameList_CCC);
+            Assert.All(Common.Info_CCC.Where(i => i.Name != ""), i => Assert.Equal("1FL", i.Kai1));
+            var (sheet, texts, curves) = Drawn(doc, Texts.Category_CCC);
+            Assert.NotNull(sheet);
+            Assert.Contains("C1", texts);
+            Assert.Contains("C2", texts);
+            Assert.True(curves > 0);
+        }
+
+        [Fact]
+        public void WallSlabAndFoundation_AreCollectedAndDrawn()
+        {
+            SCNPData.OptionFlag3 = false;
+            Document doc = AutoDraw(SampleModel(), Texts.Category_WWW, Texts.Category_SLA);
+            Assert.Equal(new[] { "W18" }, Common.NameList_WWW);
+            Assert.Equal(new[] { "S15" }, Common.NameList_SLA);
+            Assert.Contains("W18", Drawn(doc, Texts.Category_WWW).texts);
+            Assert.Contains("S15", Drawn(doc, Texts.Category_SLA).texts);
+
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                doc = AutoDraw(SampleModel(), Texts.Category_FF1);
+                Assert.Equal(new[] { "F1" }, Common.NameList_FF1);
+                Assert.Empty(Common.NameList_FF2);
+                Assert.Contains("F1", Drawn(doc, Texts.Category_FF1).texts);
+            }
+            finally
+            {
+                SCNPData.OptionFlag3 = false;
+            }
+        }
+
+        [Fact]
+        public void TickedCategoryWithoutElements_IsReportedAndGetsNoSheet()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("wall 標準壁 : W18", StringComparison.Ordinal);
+            model = model.Remove(at, model.IndexOf("floortype", at, StringComparison.Ordinal) - at);
+            Document doc = AutoDraw(model, Texts.Category_WWW);
+            Assert.Empty(Common.NameList_WWW);
+            Assert.False(Common.DrawFlg_WWW);
+            Assert.Contains(Texts.Category_WWW + Texts.WarningMessage_NotDraw1, Common.logs.message);
+            Assert.Null(Drawn(doc, Texts.Category_WWW).sheet);
+        }
+
+        [Fact]
+        public void SheetRowRules_PickTheStrongestKindAndTheCommonestJointLevel()
+        {
+            var row = new Common.SheetRowInfo();
+            row.Init();
+            row.PushRebarKind_HoopOrStirrup("SD295A");
+            row.SetStandardRebarKind_HoopOrStirrup();
+            Assert.Equal("", row.StandardRebarKind_HoopOrStirrup);
+            row.PushRebarKind_HoopOrStirrup("SD390");
+            row.SetStandardRebarKind_HoopOrStirrup();
+            Assert.Equal("SD390", row.StandardRebarKind_HoopOrStirrup);
+
+            row.PushJointLevel(900);
+            row.PushJointLevel(1200);
+            row.PushJointLevel(1200);
+            row.SelectJointLevel();
+            Assert.Equal(1200, row.JointLevel);
+
+            Assert.True(Sheet.JudgeCreatedCategory(Texts.Category_GGG + "断面表 - 2"));
+            Assert.False(Sheet.JudgeCreatedCategory("A-101"));
+        }
+    }
+}
