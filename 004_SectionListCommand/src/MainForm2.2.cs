@@ -380,6 +380,8 @@ namespace SectionListCommand
             // Common draw settings are checked only after the setting file has been loaded, so
             // they check the loaded values.
             Check_DrawSettingCommon(Common.listNames);
+            // The family settings (cleared by InitFamilySetting) come from the chosen table file, else the shipped one.
+            Common.ReadFamilyTable(Common.SelectTabelFile && System.IO.File.Exists(Common.TableFileName) ? Common.TableFileName : Common.dllFolderPath + CS.Texts.Path_SettingFile1);
 
             Set_ListData();
 

@@ -55,54 +55,43 @@ namespace SectionListCommand.Tests
                 }
             };
             answer.Start();
-            using (new MainForm2()) { }
-            FamilySettings();
-
-            Common.DrawSetting_AutoDraw.SheetFamilyName = Common.listNames[0];
-            Common.DrawSetting_AutoDraw.DrawGGG = categories.Contains(Texts.Category_GGG);
-            Common.DrawSetting_AutoDraw.DrawCCC = categories.Contains(Texts.Category_CCC);
-            Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
-            Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
-            Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
-            Common.InitLayoutMode(0);
-            Common.InitListFile();
-            Common.SetListFile();
-            Texts.ViewDrafting_Title = "_タイトル";
-            Texts.ViewDrafting_Koumoku = "_項目";
-            Texts.DraftViewName = "製図ビュー";
-            Common.CreatedElementIdList = new List<ElementId>();
-            Common.CreatedViewDraftingDictionary = new Dictionary<ElementId, List<ElementId>>();
-            Common.logs.message?.Clear();
-            using (var pf = new ProgressForm())
+            try
             {
-                pf.ShowDialog();
+                FamilySettings();
+                using (new MainForm2()) { }
+
+                Common.DrawSetting_AutoDraw.SheetFamilyName = Common.listNames[0];
+                Common.DrawSetting_AutoDraw.DrawGGG = categories.Contains(Texts.Category_GGG);
+                Common.DrawSetting_AutoDraw.DrawCCC = categories.Contains(Texts.Category_CCC);
+                Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
+                Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
+                Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
+                Common.InitLayoutMode(0);
+                Common.InitListFile();
+                Common.SetListFile();
+                Texts.ViewDrafting_Title = "_タイトル";
+                Texts.ViewDrafting_Koumoku = "_項目";
+                Texts.DraftViewName = "製図ビュー";
+                Common.CreatedElementIdList = new List<ElementId>();
+                Common.CreatedViewDraftingDictionary = new Dictionary<ElementId, List<ElementId>>();
+                Common.logs.message?.Clear();
+                using (var pf = new ProgressForm())
+                {
+                    pf.ShowDialog();
+                }
             }
-            answer.Dispose();
+            finally
+            {
+                answer.Dispose();
+            }
             return doc;
         }
 
-        /// <summary>
-        /// The family settings as a settings file gives them (nothing in the add-in fills them yet): each
-        /// parameter-name list holds the default name in Texts.Param_Common_[C_|G_|Sla_|Wal_|F_]&lt;field&gt;, and
-        /// the sample's families are registered by file name.
-        /// </summary>
+        /// <summary>The settings table shipped with the add-in, put where MainForm2's Init reads the family settings from.</summary>
         private static void FamilySettings()
         {
-            var texts = typeof(Texts).GetFields(BindingFlags.Static | BindingFlags.NonPublic | BindingFlags.Public);
-            foreach (var (setting, prefix) in new[] { ("FamilySetting_Common", "Param_Common_"), ("FamilySetting_Common_Col", "Param_Common_C_"),
-                ("FamilySetting_Common_Gir", "Param_Common_G_"), ("FamilySetting_Common_Sla", "Param_Common_Sla_"),
-                ("FamilySetting_Common_Wal", "Param_Common_Wal_"), ("FamilySetting_Kiso", "Param_Common_F_") })
-            {
-                object value = typeof(Common).GetField(setting).GetValue(null);
-                foreach (var list in value.GetType().GetFields().Where(f => f.FieldType == typeof(List<string>)))
-                {
-                    var name = texts.FirstOrDefault(t => t.Name == prefix + list.Name);
-                    if (name != null) ((List<string>)list.GetValue(value)).Add((string)name.GetValue(null));
-                }
-            }
-            Common.FamilySetting_Gir_RC.FamilyName.Add("RC梁.rfa");
-            Common.FamilySetting_Col_RC_Square.FamilyName.Add("RC柱.rfa");
-            Common.FamilySetting_Kiso.FamilyName.Add(Texts.Param_Kiso);
+            Directory.CreateDirectory(Common.dllFolderPath + "Configuration");
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuration", "Setting for SEIN.stb"), Common.dllFolderPath + Texts.Path_SettingFile1);
         }
 
         private static List<T> All<T>(Document doc) where T : Element

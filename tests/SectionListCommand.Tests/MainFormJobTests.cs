@@ -27,14 +27,12 @@ namespace SectionListCommand.Tests
     {
         private const int TimeoutMs = 60000;
 
+        /// <summary>The host stand-in's sample model with the default styles of a project (models/styles.txt).</summary>
         private static string SampleModel([CallerFilePath] string here = "")
         {
-            for (DirectoryInfo d = new DirectoryInfo(Path.GetDirectoryName(here)); d != null; d = d.Parent)
-            {
-                string f = Path.Combine(d.FullName, "stubs", "sample", "model.txt");
-                if (File.Exists(f)) return File.ReadAllText(f);
-            }
-            throw new FileNotFoundException("stubs/sample/model.txt");
+            string tests = Path.GetDirectoryName(here);
+            return File.ReadAllText(Path.Combine(tests, "..", "..", "stubs", "sample", "model.txt"))
+                + "\n" + File.ReadAllText(Path.Combine(tests, "models", "styles.txt"));
         }
 
         private Document doc;
@@ -141,6 +139,13 @@ namespace SectionListCommand.Tests
             };
         }
 
+        private static T C<T>(WinForm f, string name) where T : Control
+        {
+            return (T)f.Controls.Find(name, true)[0];
+        }
+
+        private static readonly (string, Action<WinForm>) Ok = ("MessageBoxForm", Answer("Ok"));
+
         private static readonly (string, Action<WinForm>) CloseMain = ("MainForm2", f => Click(f, "閉じるXToolStripMenuItem"));
 
         private string ProjectParameter(string name)
@@ -177,6 +182,209 @@ namespace SectionListCommand.Tests
             Assert.False(Common.decFlag);
             Assert.Equal(views, All<View>().Count);
             Assert.Equal(Common.DrawSetting_Common.CloseDisp ? "閉じる" : "閉じない", ProjectParameter(Texts.DefinitionName_CloseDisp));
+        }
+        [Fact]
+        public void J0_NoListFrameTitleBlock_SaysSoAndDoesNotShowTheWindow()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("symbol TitleBlocks", StringComparison.Ordinal);
+            Start(model.Remove(at, model.IndexOf("#", at, StringComparison.Ordinal) - at));
+            string said = null;
+            Drive(("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }));
+            Assert.True(Common.noListFlg);
+            Assert.Contains("リスト枠テンプレート", said);
+        }
+
+        [Fact]
+        public void J0_SettingsFileOfTheProjectMissing_SaysSoAndTakesTheDefaults()
+        {
+            Start(SampleModel() + "\nproject\n  SLM　設定ファイル = /nowhere/設定.txt\n");
+            string said = null;
+            Drive(("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
+            Assert.Contains("設定ファイルが見つかりませんでした", said);
+            Assert.Equal("", Common.SettingFileName);
+            Assert.Equal(Common.listNames[0], Common.DrawSetting_GGG.ListFile);
+        }
+
+        [Fact]
+        public void J1_AutoDraw_DrawsTheTickedCategoryOntoANewSheet()
+        {
+            Start();
+            Drive(("MainForm2", f => { C<CheckBox>(f, "chb_Draw_GGG").Checked = true; Click(f, "bt_Draw_Auto"); }),
+                ("MessageBoxForm", Answer("No")),
+                ("LogForm", f => C<Button>(f, "OKbutton").PerformClick()));
+            ViewSheet sheet = All<ViewSheet>().FirstOrDefault(s => s.Name.StartsWith(Texts.Category_GGG + "断面表"));
+            Assert.NotNull(sheet);
+            var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
+            Assert.Contains("G1", All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text));
+        }
+
+        [Fact]
+        public void J4_OpenSettingsFile_LoadsItAndKeepsItsPathInTheProject()
+        {
+            Start();
+            string file = Path.Combine(dir, "設定.txt");
+            File.WriteAllText(file, "共通" + Texts.SettingLog_Title + "表示しない\r\n" + Texts.Category_GGG + Texts.SettingLog_H_Bikou + "33\r\n", Encoding.GetEncoding("Shift_JIS"));
+            Drive(("MainForm2", f => Click(f, "ファイル読み込みToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok, CloseMain);
+            Assert.False(Common.DrawSetting_Common.Title);
+            Assert.Equal(33, Common.DrawSetting_GGG.H_Bikou);
+            Assert.Equal(file, Common.SettingFileName);
+            Assert.Equal(file, ProjectParameter(Texts.DefinitionName_FileName));
+        }
+
+        [Fact]
+        public void J5_Save_OverwritesTheSettingsFileOfTheProject()
+        {
+            string file = Path.Combine(Path.GetTempPath(), "slm_jobs_" + Guid.NewGuid().ToString("N") + ".txt");
+            File.WriteAllText(file, "");
+            Start(SampleModel() + "\nproject\n  SLM　設定ファイル = " + file + "\n");
+            Drive(Ok, ("MainForm2", f => Click(f, "保存ToolStripMenuItem")), Ok, CloseMain);
+            string text = File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS"));
+            Assert.Contains("共通" + Texts.SettingLog_Font + Common.DrawSetting_Common.font, text);
+            Assert.Contains(Texts.Category_GGG + Texts.SettingLog_H_Bikou + Common.DrawSetting_GGG.H_Bikou, text);
+        }
+
+        [Fact]
+        public void J6_SaveAs_WritesTheChosenFileAndKeepsItsPathInTheProject()
+        {
+            Start();
+            string file = Path.Combine(dir, "別名.txt");
+            Drive(("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok, CloseMain);
+            Assert.Contains("共通" + Texts.SettingLog_Title, File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS")));
+            Assert.Equal(file, Common.SettingFileName);
+            Assert.Equal(file, ProjectParameter(Texts.DefinitionName_FileName));
+        }
+
+        [Fact]
+        public void J8_CommonSettings_DecidedValuesReachTheCommonSettings()
+        {
+            Start();
+            Drive(("MainForm2", f => Click(f, "MZKyotsu")),
+                ("ZumenSettingForm", f => { C<DataGridView>(f, "DGV1").Rows[0].Cells[0].Value = "表示しない"; C<Button>(f, "ButtonDec").PerformClick(); }),
+                CloseMain);
+            Assert.False(Common.DrawSetting_Common.Title);
+        }
+
+        [Fact]
+        public void J9_PositionNames_AreStoredForTheDrawing()
+        {
+            Start();
+            Drive(("MainForm2", f => Click(f, "位置名称設定PToolStripMenuItem")),
+                ("PositionFrameSettingForm", f => { C<RadioButton>(f, "rb_UseGridName").Checked = true; C<Button>(f, "OKbutton").PerformClick(); }),
+                CloseMain);
+            Assert.Equal(PositionFrameSetting.PositionFrameSettingType.UseGridName, Common.GridNameSetting.GridNameSettingType);
+        }
+
+        [Fact]
+        public void J10_JointPositions_HeaderIsStored()
+        {
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Start();
+                Drive(("MainForm2", f => Click(f, "継手位置設定JToolStripMenuItem")),
+                    ("JointSettingForm", f => { C<TextBox>(f, "tb_HeaderContent").Text = "継手位置"; C<Button>(f, "OKbutton").PerformClick(); }),
+                    CloseMain);
+                Assert.Equal("継手位置", Common.JointSetting.JointSettingHedderContent);
+            }
+            finally { SCNPData.OptionFlag3 = false; }
+        }
+
+        [Fact]
+        public void J11_J12_RebarFamilyAndTableFile_AreStored()
+        {
+            Start();
+            Drive(("MainForm2", f => Click(f, "鉄筋ファミリ設定RToolStripMenuItem")),
+                ("FamilySelect", f => { C<TextBox>(f, "tb_FileName").Text = "/x/mark.rfa"; C<Button>(f, "OKbutton").PerformClick(); }),
+                ("MainForm2", f => Click(f, "テーブル設定TToolStripMenuItem")),
+                ("TableSelect", f => { C<CheckBox>(f, "cb_SelectTable").Checked = true; C<TextBox>(f, "tb_FileName").Text = "/x/t.tbl"; C<Button>(f, "OKbutton").PerformClick(); }),
+                CloseMain);
+            Assert.Equal("/x/mark.rfa", Common.FamilyName);
+            Assert.True(Common.SelectTabelFile);
+            Assert.Equal("/x/t.tbl", Common.TableFileName);
+        }
+
+        [Fact]
+        public void J13_J14_TheTwoCsvSettings_AreStored()
+        {
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Start();
+                Drive(("MainForm2", f => Click(f, "次部材断面表CSV設定ToolStripMenuItem")),
+                    ("CsvSelect", f => { C<TextBox>(f, "tb_SBB").Text = "sbb.csv"; C<Button>(f, "OKbutton").PerformClick(); }),
+                    ("MainForm2", f => Click(f, "鉄筋座標CSV設定ToolStripMenuItem")),
+                    ("CsvSelect", f => { C<TextBox>(f, "tb_Column").Text = "col.csv"; C<Button>(f, "OKbutton").PerformClick(); }),
+                    CloseMain);
+                Assert.Equal("sbb.csv", Common.CsvFileNameSBB);
+                Assert.Equal("col.csv", Common.CsvFileNameRebar_Column);
+            }
+            finally { SCNPData.OptionFlag3 = false; }
+        }
+
+        [Fact]
+        public void J15_Manual_MissingFileIsReported()
+        {
+            Start();
+            string said = null;
+            Drive(("MainForm2", f => Click(f, "ヘルプHToolStripMenuItem1")), ("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
+            Assert.Equal("操作説明書が見つかりませんでした", said);
+        }
+
+        [Fact]
+        public void J16_VersionInformation_ShowsTheProgram()
+        {
+            Start();
+            Common.ProgramName = "SLM";
+            string shown = null;
+            Drive(("MainForm2", f => Click(f, "バージョン情報VToolStripMenuItem")),
+                ("SysInfoForm", f => { shown = C<Label>(f, "lb_ProgramName").Text; C<Button>(f, "OKbutton").PerformClick(); }),
+                CloseMain);
+            Assert.Contains("SLM", shown);
+        }
+
+        [Fact]
+        public void J17_CategorySettings_ReachTheDrawSettingsOnTabChange()
+        {
+            Start();
+            bool sameEnabled = false;
+            Drive(("MainForm2", f =>
+            {
+                var tabs = C<TabControl>(f, "tab_Main");
+                tabs.SelectedIndex = 2;
+                C<NumericUpDown>(f, "nud_H_Bikou_GGG").Value = 17;
+                C<RadioButton>(f, "rb_Same3_GGG").Checked = true;
+                sameEnabled = C<TextBox>(f, "tb_Same_GGG").Enabled;
+                tabs.SelectedIndex = 0;
+                Click(f, "閉じるXToolStripMenuItem");
+            }));
+            Assert.True(sameEnabled);
+            Assert.Equal(17, Common.DrawSetting_GGG.H_Bikou);
+        }
+
+        [Fact]
+        public void J18_SteelColumnOptions_AreStored()
+        {
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Start();
+                Drive(("MainForm2", f => Click(f, "bt_Option_SCC")),
+                    ("OptionFormSCC", f => { C<NumericUpDown>(f, "nud_H_Bottom_SCC").Value = 12; C<Button>(f, "BT_OK").PerformClick(); }),
+                    CloseMain);
+                Assert.Equal(12, Common.DrawSetting_SCC.H_Bottom);
+            }
+            finally { SCNPData.OptionFlag3 = false; }
+        }
+
+        [Fact]
+        public void J19_FoundationOptions_AreStored()
+        {
+            Start();
+            Drive(("MainForm2", f => Click(f, "bt_Option_FFF")),
+                ("OptionFormFFF", f => { C<NumericUpDown>(f, "nud_H_Mortar").Value = 35; C<Button>(f, "BT_OK").PerformClick(); }),
+                CloseMain);
+            Assert.Equal(35, Common.DrawSetting_FF1.FFF_H_Mortar);
         }
     }
 }

@@ -11,10 +11,10 @@ namespace Autodesk.Revit.DB
         internal CurveElement() { }
         public Curve GeometryCurve { get; internal set; }
 
-        /// <summary>The line styles a curve may take: the document's styles of the lines category, less the
-        /// system styles written in angle brackets (such as the hidden-line style).</summary>
+        /// <summary>The line styles a curve may take: the document's styles of the lines category (the invisible-lines
+        /// style stands in its own category, -2000064, and is not among them).</summary>
         public ICollection<ElementId> GetLineStyleIds() =>
-            Document.AllElements().OfType<GraphicsStyle>().Where(g => g.Category?.Id.Value == (long)BuiltInCategory.OST_Lines && !g.Name.StartsWith("<")).Select(g => g.Id).ToList();
+            Document.AllElements().OfType<GraphicsStyle>().Where(g => g.Category?.Id.Value == (long)BuiltInCategory.OST_Lines).Select(g => g.Id).ToList();
 
         public override GeometryElement get_Geometry(Options options)
         {

@@ -16,7 +16,7 @@ namespace Autodesk.Revit.Creation
             if (view == null || geometryCurve == null) throw new Exceptions.ArgumentsInconsistentException("The view or the curve is null.");
             var c = new DetailCurve { GeometryCurve = geometryCurve };
             doc.AddInView(c, view, BuiltInCategory.OST_Lines);
-            var style = doc.FirstOf<GraphicsStyle>(g => g.Category?.Id.Value == (long)BuiltInCategory.OST_Lines && !g.Name.StartsWith("<"));
+            var style = doc.FirstOf<GraphicsStyle>(g => g.Category?.Id.Value == (long)BuiltInCategory.OST_Lines);
             var p = c.AddBuiltIn(BuiltInParameter.BUILDING_CURVE_GSTYLE, StorageType.ElementId);
             if (style != null) p.Set(style.Id);
             return c;
