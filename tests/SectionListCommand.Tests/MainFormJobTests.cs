@@ -25,7 +25,7 @@ namespace SectionListCommand.Tests
     [Collection("Common")]
     public class MainFormJobTests
     {
-        private const int TimeoutMs = 60000;
+        private const int TimeoutMs = 30000;
 
         /// <summary>The host stand-in's sample model with the default styles of a project (models/styles.txt).</summary>
         private static string SampleModel([CallerFilePath] string here = "")
@@ -47,7 +47,14 @@ namespace SectionListCommand.Tests
             Directory.CreateDirectory(dir);
             Common.RevitCommandData = new ExternalCommandData(ui, null);
             Common.dllFolderPath = dir + "\\";
+            // the Configuration folder that ships beside the dll (the family table, ...)
+            Directory.CreateDirectory(Path.Combine(dir, "Configuration"));
+            foreach (string f in Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuration")))
+                File.Copy(f, Path.Combine(dir, "Configuration", Path.GetFileName(f)));
             Common.MyDocumentPath = dir;
+            // the rebar-mark family file that the install puts into the user's documents
+            Directory.CreateDirectory(Path.Combine(dir, "SLM2025", "鉄筋ファミリ"));
+            File.WriteAllText(Path.Combine(dir, "SLM2025", "鉄筋ファミリ", "営繕協会鉄筋マーク.rfa"), "");
             Common.ComandMode = Common.CommandType.Normal;
             Common.decFlag = false;
             Common.IsLooping = false;
@@ -71,32 +78,40 @@ namespace SectionListCommand.Tests
                 t.Tick += (s, e) =>
                 {
                     var open = Application.OpenForms.Cast<WinForm>().Where(f => f.Visible && !f.IsDisposed).ToList();
-                    File.AppendAllText("/tmp/jobs/trace.log", clock.ElapsedMilliseconds + " " + string.Join(",", open.Select(f => f.GetType().Name + ":" + f.Text)) + "\n");
                     if (clock.ElapsedMilliseconds > TimeoutMs || err != null)
                     {
-                        err = err ?? new TimeoutException("still open: " + string.Join(", ", open.Select(f => f.GetType().Name + " " + f.Text)));
-                        for (int i = open.Count - 1; i >= 0; i--) open[i].Close();
+                        err = err ?? new TimeoutException("still open: " + string.Join(", ", open.Select(f => f.GetType().Name + " " + f.Text + (f.GetType().Name == "MessageBoxForm" ? " " + F<string>(f, "msgbox_text") : ""))));
+                        var all = Application.OpenForms.Cast<WinForm>().ToList();
+                        for (int i = all.Count - 1; i >= 0; i--) all[i].Close();
                         return;
                     }
                     if (open.Count == 0) return;
                     WinForm top = open[open.Count - 1];
                     // the default font of the drawings (a Windows font) is missing here: its message is acknowledged
-                    if (top.Text == "フォントエラー" && !busy.Contains(top)) { Answer("Ok")(top); return; }
+                    if (top.Text == "フォントエラー" && busy.Add(top)) { top.BeginInvoke(new Action(() => Answer("Ok")(top))); return; }
+                    // no window manager runs under Xvfb to activate the progress window (where the drawing starts): do it
+                    if (top is ProgressForm && "Init".Equals(top.Tag) && busy.Add(top))
+                    {
+                        top.BeginInvoke(new Action(() => typeof(WinForm).GetMethod("OnActivated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(top, new object[] { EventArgs.Empty })));
+                        return;
+                    }
                     if (queue.Count == 0) return;
                     if (busy.Contains(top) || top.GetType().Name != queue.Peek().form) return;
                     var step = queue.Dequeue();
                     seen.Add(top.GetType().Name);
                     busy.Add(top);
-                    try { step.act(top); }
-                    catch (Exception ex) { err = err ?? ex; }
-                    busy.Remove(top);
+                    // run outside the tick: a timer does not tick again while its tick runs, and the step may open a dialog
+                    top.BeginInvoke(new Action(() =>
+                    {
+                        try { step.act(top); }
+                        catch (Exception ex) { err = err ?? ex; }
+                        busy.Remove(top);
+                    }));
                 };
                 t.Start();
                 try
                 {
-                    File.AppendAllText("/tmp/jobs/trace.log", "new\n");
                     main = new MainForm2();
-                    File.AppendAllText("/tmp/jobs/trace.log", "made\n");
                     if (!Common.noListFlg) main.ShowDialog();
                 }
                 finally
@@ -112,7 +127,11 @@ namespace SectionListCommand.Tests
 
         private static T F<T>(object o, string name)
         {
-            return (T)o.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(o);
+            for (Type t = o.GetType(); ; t = t.BaseType)
+            {
+                FieldInfo fi = t.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.DeclaredOnly);
+                if (fi != null) return (T)fi.GetValue(o);
+            }
         }
 
         private static void Click(WinForm f, string item)
@@ -233,12 +252,13 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J5_Save_OverwritesTheSettingsFileOfTheProject()
+        public void J5_Save_OverwritesTheOpenedSettingsFile()
         {
-            string file = Path.Combine(Path.GetTempPath(), "slm_jobs_" + Guid.NewGuid().ToString("N") + ".txt");
+            Start();
+            string file = Path.Combine(dir, "設定.txt");
             File.WriteAllText(file, "");
-            Start(SampleModel() + "\nproject\n  SLM　設定ファイル = " + file + "\n");
-            Drive(Ok, ("MainForm2", f => Click(f, "保存ToolStripMenuItem")), Ok, CloseMain);
+            Drive(("MainForm2", f => Click(f, "ファイル読み込みToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok,
+                ("MainForm2", f => Click(f, "保存ToolStripMenuItem")), Ok, CloseMain);
             string text = File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS"));
             Assert.Contains("共通" + Texts.SettingLog_Font + Common.DrawSetting_Common.font, text);
             Assert.Contains(Texts.Category_GGG + Texts.SettingLog_H_Bikou + Common.DrawSetting_GGG.H_Bikou, text);
@@ -335,12 +355,11 @@ namespace SectionListCommand.Tests
         public void J16_VersionInformation_ShowsTheProgram()
         {
             Start();
-            Common.ProgramName = "SLM";
             string shown = null;
             Drive(("MainForm2", f => Click(f, "バージョン情報VToolStripMenuItem")),
                 ("SysInfoForm", f => { shown = C<Label>(f, "lb_ProgramName").Text; C<Button>(f, "OKbutton").PerformClick(); }),
                 CloseMain);
-            Assert.Contains("SLM", shown);
+            Assert.Contains("サンプル", shown); // the model's conversion program
         }
 
         [Fact]
@@ -369,7 +388,7 @@ namespace SectionListCommand.Tests
             try
             {
                 Start();
-                Drive(("MainForm2", f => Click(f, "bt_Option_SCC")),
+                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = F<TabPage>(f, "tabPageSCC"); Click(f, "bt_Option_SCC"); }),
                     ("OptionFormSCC", f => { C<NumericUpDown>(f, "nud_H_Bottom_SCC").Value = 12; C<Button>(f, "BT_OK").PerformClick(); }),
                     CloseMain);
                 Assert.Equal(12, Common.DrawSetting_SCC.H_Bottom);
@@ -380,11 +399,68 @@ namespace SectionListCommand.Tests
         [Fact]
         public void J19_FoundationOptions_AreStored()
         {
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Start();
+                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = F<TabPage>(f, "tabPageFFF"); Click(f, "bt_Option_FFF"); }),
+                    ("OptionFormFFF", f => { C<NumericUpDown>(f, "nud_H_Mortar").Value = 35; C<Button>(f, "BT_OK").PerformClick(); }),
+                    CloseMain);
+                Assert.Equal(35, Common.DrawSetting_FF1.FFF_H_Mortar);
+            }
+            finally { SCNPData.OptionFlag3 = false; }
+        }
+        /// <summary>追加 on the layout tab, 追加 in the sheet's dialog choosing the girder list, then OK.</summary>
+        private static readonly (string, Action<WinForm>)[] AddGirderSheet =
+        {
+            ("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 1; Click(f, "bt_Add_Sheet"); }),
+            ("SheetLayoutForm", f => C<Button>(f, "bt_Add").PerformClick()),
+            ("SelectElementForm", f => { C<ListBox>(f, "lb_Category").SelectedItem = Texts.Category_GGG; C<Button>(f, "OKbutton").PerformClick(); }),
+        };
+
+        [Fact]
+        public void J3_LayoutSheets_AreAddedWithTheirListsAndDeleted()
+        {
             Start();
-            Drive(("MainForm2", f => Click(f, "bt_Option_FFF")),
-                ("OptionFormFFF", f => { C<NumericUpDown>(f, "nud_H_Mortar").Value = 35; C<Button>(f, "BT_OK").PerformClick(); }),
-                CloseMain);
-            Assert.Equal(35, Common.DrawSetting_FF1.FFF_H_Mortar);
+            int rows = -1, rowsAfterDelete = -1;
+            string category = null;
+            Drive(AddGirderSheet.Concat(new (string, Action<WinForm>)[]
+            {
+                ("SheetLayoutForm", f => C<Button>(f, "bt_OK").PerformClick()),
+                ("MainForm2", f =>
+                {
+                    rows = C<DataGridView>(f, "DGV_Layout").RowCount;
+                    category = Common.LayoutSheets[0].DetailSettingList[0].Category;
+                    C<DataGridView>(f, "DGV_Layout").CurrentCell = C<DataGridView>(f, "DGV_Layout").Rows[0].Cells[0];
+                    Click(f, "bt_Delete_Sheet");
+                }),
+                ("MessageBoxForm", Answer("Yes")),
+                ("MainForm2", f => { rowsAfterDelete = C<DataGridView>(f, "DGV_Layout").RowCount; Click(f, "閉じるXToolStripMenuItem"); }),
+            }).ToArray());
+            Assert.Equal(1, rows);
+            Assert.Equal(Texts.Category_GGG, category);
+            Assert.Equal(0, rowsAfterDelete);
+            Assert.Empty(Common.LayoutSheets);
+        }
+
+        [Fact]
+        public void J2_J3a_LayoutSheetWithANewGirderList_IsSetUpAndDrawnOnItsSheet()
+        {
+            Start();
+            Drive(AddGirderSheet.Concat(new (string, Action<WinForm>)[]
+            {
+                ("SheetLayoutForm", f => { var g = C<DataGridView>(f, "DGV_List"); g.Rows[0].Cells[4].Value = "90"; g.Rows[0].Cells[5].Value = "80"; g.CurrentCell = g.Rows[0].Cells[1]; C<Button>(f, "bt_Edit").PerformClick(); }),
+                ("LayoutForm2", f => C<Button>(f, "BT_OK").PerformClick()),
+                ("SheetLayoutForm", f => C<Button>(f, "bt_OK").PerformClick()),
+                ("MainForm2", f => Click(f, "bt_Draw_Layout")),
+                ("MessageBoxForm", Answer("No")),
+                ("LogForm", f => C<Button>(f, "OKbutton").PerformClick()),
+            }).ToArray());
+            ViewSheet sheet = All<ViewSheet>().FirstOrDefault(s => s.Name == "新規断面表");
+            Assert.NotNull(sheet);
+            var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
+            Assert.Contains("大梁断面表", All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text));
+            Assert.True(Common.LayoutSheets[0].DetailSettingList[0].SetFlag);
         }
     }
 }
