@@ -27,12 +27,11 @@ namespace SectionListCommand.Tests
     {
         private const int TimeoutMs = 30000;
 
-        /// <summary>The host stand-in's sample model with the default styles of a project (models/styles.txt).</summary>
+        /// <summary>The host stand-in's sample model.</summary>
         private static string SampleModel([CallerFilePath] string here = "")
         {
             string tests = Path.GetDirectoryName(here);
-            return File.ReadAllText(Path.Combine(tests, "..", "..", "stubs", "sample", "model.txt"))
-                + "\n" + File.ReadAllText(Path.Combine(tests, "models", "styles.txt"));
+            return File.ReadAllText(Path.Combine(tests, "..", "..", "stubs", "sample", "model.txt"));
         }
 
         private Document doc;
