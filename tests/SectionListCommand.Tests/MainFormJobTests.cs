@@ -446,10 +446,24 @@ namespace SectionListCommand.Tests
         public void J2_J3a_LayoutSheetWithANewGirderList_IsSetUpAndDrawnOnItsSheet()
         {
             Start();
+            int rows = 0, rowsAfterAdd = 0, rowsAfterDelete = 0;
             Drive(AddGirderSheet.Concat(new (string, Action<WinForm>)[]
             {
                 ("SheetLayoutForm", f => { var g = C<DataGridView>(f, "DGV_List"); g.Rows[0].Cells[4].Value = "90"; g.Rows[0].Cells[5].Value = "80"; g.CurrentCell = g.Rows[0].Cells[1]; C<Button>(f, "bt_Edit").PerformClick(); }),
-                ("LayoutForm2", f => C<Button>(f, "BT_OK").PerformClick()),
+                ("LayoutForm2", f => WhenGridBuilt(f, () =>
+                {
+                    // the new list holds a row a floor and a column a mark; a row is added and deleted from a row header's menu
+                    var g = C<DataGridView>(f, "DGV_List");
+                    rows = g.RowCount;
+                    RightClickRowHeader(f, g, rows - 1);
+                    F<ToolStripMenuItem>(f, "TSMI_Rows_Add_D").PerformClick();
+                    rowsAfterAdd = g.RowCount;
+                    RightClickRowHeader(f, g, rows);
+                    F<ToolStripMenuItem>(f, "TSMI_Rows_Del").PerformClick();
+                    rowsAfterDelete = g.RowCount;
+                    C<Button>(f, "BT_OK").PerformClick();
+                })),
+                ("MessageBoxForm", Answer("Yes")),
                 ("SheetLayoutForm", f => C<Button>(f, "bt_OK").PerformClick()),
                 ("MainForm2", f => Click(f, "bt_Draw_Layout")),
                 ("MessageBoxForm", Answer("No")),
@@ -460,6 +474,24 @@ namespace SectionListCommand.Tests
             var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
             Assert.Contains("大梁断面表", All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text));
             Assert.True(Common.LayoutSheets[0].DetailSettingList[0].SetFlag);
+            Assert.Equal(rows + 1, rowsAfterAdd);
+            Assert.Equal(rows, rowsAfterDelete);
+            Assert.Contains("G1", All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text));
+        }
+
+        /// <summary>Acts once the detail dialog's Load (which waits on the progress window) has built its grid.</summary>
+        private static void WhenGridBuilt(WinForm f, Action act)
+        {
+            var t = new Timer { Interval = 50 };
+            t.Tick += (s, e) => { if (F<string[]>(f, "valuesHeaderC") == null) return; t.Dispose(); act(); };
+            t.Start();
+        }
+
+        /// <summary>A right click on a row's header, as the grid hands it to the dialog before its menu opens.</summary>
+        private static void RightClickRowHeader(WinForm f, DataGridView g, int row)
+        {
+            typeof(SectionListCommand.Form.DetailSetteiForm2).GetMethod("DGV_List_CellMouseDown", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(f, new object[] { g, new DataGridViewCellMouseEventArgs(-1, row, 0, 0, new MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)) });
         }
     }
 }
