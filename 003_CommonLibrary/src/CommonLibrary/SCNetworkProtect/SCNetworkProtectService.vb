@@ -79,7 +79,8 @@ Namespace CommonLibrary.SCNetworkProtect
         End Function
     End Class
 
-    Public Class ADLoginCompletedEventArgs
+    ''' <summary>Result of an asynchronous call: the encrypted XML string the service answered.</summary>
+    Public Class StringResultCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
 
         Private ReadOnly results() As Object
@@ -95,96 +96,54 @@ Namespace CommonLibrary.SCNetworkProtect
                 Return CType(Me.results(0), String)
             End Get
         End Property
+    End Class
+
+    Public Class ADLoginCompletedEventArgs
+        Inherits StringResultCompletedEventArgs
+
+        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
     End Class
 
     Public Class ADLicenseRequestCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
+        Inherits StringResultCompletedEventArgs
 
         Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
     End Class
 
     Public Class ADLicenseRegetCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
+        Inherits StringResultCompletedEventArgs
 
         Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
     End Class
 
     Public Class ADLicenseReturnCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
+        Inherits StringResultCompletedEventArgs
 
         Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
     End Class
 
     Public Class BDLicenseRequestCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
+        Inherits StringResultCompletedEventArgs
 
         Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
     End Class
 
     Public Class BDLicenseInfoCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
+        Inherits StringResultCompletedEventArgs
 
         Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
     End Class
 
 End Namespace
