@@ -16,6 +16,7 @@ Partial Friend Class LicenseRegistry
             Using dlg As New CommonForm.LoginForm()
                 dlg.AppName = AppState.wkAppName
                 dlg.UserId = userId
+                dlg.PassWordChangeChkDispFlag = False
                 dlg.ShowDialog()
                 If Not dlg.Login Then
                     Return 0

@@ -81,11 +81,13 @@ Public Class LicenseCheckTests
     End Sub
 
     <Fact>
-    Public Sub EmptyUserId_LoginWarns_CancelEndsWithoutRequest()
+    Public Sub EmptyUserId_LoginWarns_CancelEndsWithoutRequest_NoPasswordChangeBox()
         Dim ret As Integer
+        Dim changeBoxShown As Boolean = True
         Using answerer As New DialogAnswerer(
             Sub(f)
                 If TypeOf f Is CommonForm.LoginForm Then
+                    changeBoxShown = Find(Of CheckBox)(f, "CheckBox").Visible
                     Find(Of TextBox)(f, "PasswordTextBox").Text = "secret"
                     Find(Of Button)(f, "LoginButton").PerformClick()
                     Find(Of Button)(f, "CloseButton").PerformClick()
@@ -98,6 +100,7 @@ Public Class LicenseCheckTests
         End Using
         Assert.Equal(0, ret)
         Assert.DoesNotContain("ADLicenseRequest", ServerCalls)
+        Assert.False(changeBoxShown)
     End Sub
 
     <Fact>
