@@ -1,4 +1,5 @@
 <Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Licensing.Tests")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("LicenseServer")>
 
 ''' <summary>ライセンスチェックの入口 (アドインの起動から呼ぶ)</summary>
 Public Class LicenseCheck

@@ -5,7 +5,7 @@ Imports System.Security.Cryptography
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
 
-Public Class RegistryCipher
+Friend Class RegistryCipher
     Private Shared ReadOnly keyStringID As String = CStr(StringTable.DecodeStringAt1956Len6())
     Private Shared ReadOnly ivStringID As String = CStr(StringTable.DecodeStringAt5962Len4())
 
@@ -36,14 +36,14 @@ Public Class RegistryCipher
     End Property
 
     Private keyString As String = ""
-    Public WriteOnly Property Key() As String
+    Friend WriteOnly Property Key() As String
         Set(ByVal value As String)
             keyString = value
         End Set
     End Property
 
     Private ivString As String = ""
-    Public WriteOnly Property IV() As String
+    Friend WriteOnly Property IV() As String
         Set(ByVal value As String)
             ivString = value
         End Set
@@ -58,7 +58,7 @@ Public Class RegistryCipher
         _createName = cryptoNames(index, 0)
     End Sub
 
-    Public Sub New(ByVal index As CryptoConfigEnum)
+    Friend Sub New(ByVal index As CryptoConfigEnum)
         crypt = CryptoConfig.CreateFromName(cryptoNames(index, 0))
         _createName = cryptoNames(index, 0)
     End Sub
@@ -137,7 +137,7 @@ Public Class RegistryCipher
     End Function
 
     ' 加密函数
-    Public Function EncryptText(ByVal data As String) As String
+    Friend Function EncryptText(ByVal data As String) As String
         Dim _return As String = ""
 
         If data = "" Then
@@ -166,7 +166,7 @@ Public Class RegistryCipher
     End Function
 
     ' 解密函数
-    Public Function DecryptText(ByVal data As String) As String
+    Friend Function DecryptText(ByVal data As String) As String
         Dim _return As String = ""
 
         If data = "" Then
@@ -393,7 +393,7 @@ Public Class RegistryCipher
         c3 = c3String.Replace(CStr(StringTable.DecodeStringAt2106Len2()), "")
     End Sub
 
-    Public Enum CryptoConfigEnum As Integer
+    Friend Enum CryptoConfigEnum As Integer
         DES = 0
         TripleDES = 1
         RC2 = 2

@@ -2,7 +2,7 @@
 ''' Stand-in for the assembly's hidden string table, whose data is not in the sources. Nothing is decoded:
 ''' each member returns its own name (a neutral key), except where a caller needs a value of a given form
 ''' (a separator, a format string, a crypto or member name used through CallByName, hex-digit bounds,
-''' padding, a registry sub-key piece, a version number, markup); those are self-chosen stand-in values.
+''' padding, a registry sub-key piece, a version number); those are self-chosen stand-in values.
 ''' </summary>
 Friend Class StringTable
 
@@ -135,15 +135,15 @@ Friend Class StringTable
     End Function
 
     Friend Shared Function DecodeStringAt1650Len14() As String
-        Return "</body>" 'stand-in value
+        Return "DecodeStringAt1650Len14"
     End Function
 
     Friend Shared Function DecodeStringAt1650Len28() As String
-        Return "</body></html>" 'stand-in value
+        Return "DecodeStringAt1650Len28"
     End Function
 
     Friend Shared Function DecodeStringAt1664Len14() As String
-        Return "</html>" 'stand-in value
+        Return "DecodeStringAt1664Len14"
     End Function
 
     Friend Shared Function DecodeStringAt1678Len114() As String
@@ -159,15 +159,15 @@ Friend Class StringTable
     End Function
 
     Friend Shared Function DecodeStringAt2064Len12() As String
-        Return "<html>" 'stand-in value
+        Return "DecodeStringAt2064Len12"
     End Function
 
     Friend Shared Function DecodeStringAt2064Len24() As String
-        Return "<html><body>" 'stand-in value
+        Return "DecodeStringAt2064Len24"
     End Function
 
     Friend Shared Function DecodeStringAt2076Len12() As String
-        Return "<body>" 'stand-in value
+        Return "DecodeStringAt2076Len12"
     End Function
 
     Friend Shared Function DecodeStringAt2106Len2() As String

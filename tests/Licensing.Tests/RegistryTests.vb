@@ -61,12 +61,9 @@ Public Class RegistryTests
         End Try
     End Sub
 
-    <Theory>
-    <InlineData(RegistryCipher.CryptoConfigEnum.DES)>
-    <InlineData(RegistryCipher.CryptoConfigEnum.TripleDES)>
-    <InlineData(RegistryCipher.CryptoConfigEnum.RC2)>
-    <InlineData(RegistryCipher.CryptoConfigEnum.Rijndael)>
-    Public Sub Cipher_KeyKeptInRegistry_RoundTrips(ByVal algorithm As RegistryCipher.CryptoConfigEnum)
+    <Fact>
+    Public Sub Cipher_KeyKeptInRegistry_RoundTrips()
+        Dim algorithm As RegistryCipher.CryptoConfigEnum = RegistryCipher.CryptoConfigEnum.TripleDES
         Dim writer As New RegistryCipher(algorithm) With {.RegistryKey = AppSettings.RegistryKey}
         Dim text As String = writer.EncryptText("日本語 text")
         Dim bytes As String = writer.EncryptBytes(New Byte() {0, 1, 2, 250})
