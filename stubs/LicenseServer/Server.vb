@@ -2,9 +2,8 @@
 ' service can't be had; this is a replacement that ALWAYS REFUSES. It listens on 127.0.0.1 only and answers
 ' the client's SOAP 1.1 calls on the wire, each request and reply being the same encrypted ServerIfCommon XML
 ' the client sends and reads (Licensing's RegistryCipher, TripleDES with the settings' IV and Key):
-' - every licence call (ADLogin, ADLicenseRequest, ADLicenseReget, BDLicenseRequest, BDLicenseInfo,
-'   GetOneOptionLicense) is refused with a server message; ADLicenseReturn and ReturnOneOptionLicense
-'   answer that there is nothing to return;
+' - every licence call (ADLogin, ADLicenseRequest, GetOneOptionLicense) is refused with a server message;
+'   ADLicenseReturn and ReturnOneOptionLicense answer that there is nothing to return;
 ' - GetClientDllVersion and CheckClientDllUpdate answer from NewestClientDllVersion (this stand-in's own
 '   setting), compared with the version the client sends.
 Imports System.IO
@@ -149,24 +148,12 @@ Public Class Server
                 response.ServerMsg = RefusedMsg
                 response.LicenseCode.ServerMsg = RefusedMsg
                 Return Encrypt(response.XmlSerialize())
-            Case "ADLicenseReget"
-                Read(Of ADLicenseRegetRequest)(arg, AddressOf ADLicenseRegetRequest.XmlDeserialize)
-                Dim response As New ADLicenseRegetResponse()
-                response.LoginResponse = LoginRefused()
-                response.ServerMsg = RefusedMsg
-                response.LicenseCode.ServerMsg = RefusedMsg
-                Return Encrypt(response.XmlSerialize())
             Case "ADLicenseReturn"
                 Read(Of ADLicenseReturnRequest)(arg, AddressOf ADLicenseReturnRequest.XmlDeserialize)
                 Dim response As New ADLicenseReturnResponse()
                 response.LoginResponse = LoginRefused()
                 response.LoginResponse.ServerMsg = NothingToReturnMsg
                 response.LicenseReturnResponse.ServerMsg = NothingToReturnMsg
-                Return Encrypt(response.XmlSerialize())
-            Case "BDLicenseRequest", "BDLicenseInfo"
-                Decrypt(arg)
-                Dim response As New BDLoginResponse(False)
-                response.ServerMsg = RefusedMsg
                 Return Encrypt(response.XmlSerialize())
             Case "GetOneOptionLicense"
                 Read(Of GetOneOptionLicenseRequest)(arg, AddressOf GetOneOptionLicenseRequest.XmlDeserialize)

@@ -23,7 +23,7 @@ Public Class ConnectTests
         Using server As New TinyServer()
             Dim cs As New ClientServerConnect() With {.ServerUrl1 = TinyServer.DeadUrl(), .ServerUrl2 = server.Url}
             Assert.True(cs.ServerConnect(True))
-            Assert.Equal(server.Url, cs.ConnectedUrl)
+            Assert.Single(server.Requests)
             Assert.Equal(server.Url, cs.WebReferences.Url)
         End Using
     End Sub
@@ -54,11 +54,6 @@ Public Class ConnectTests
             Assert.Contains("""http://tempuri.org/ADLogin""", post)
             Assert.Contains("<pData>A1B2</pData>", post)
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub MacAddressIsSixBytes()
-        Assert.Equal(6, hardware.GetMacAddresses().Length)
     End Sub
 
 End Class

@@ -22,20 +22,12 @@ Namespace CommonLibrary
         Public ServerRetryinterval As Integer = 1
 
         Private _webReferences As SCNetworkProtect.SCNetworkProtectService = Nothing
-        Private _connectedUrl As String = ""
         Private _tries As Integer = 0
 
         ''' <summary>応答したサーバーのURLに接続したWebサービス</summary>
         Public ReadOnly Property WebReferences() As SCNetworkProtect.SCNetworkProtectService
             Get
                 Return _webReferences
-            End Get
-        End Property
-
-        ''' <summary>応答したサーバーのURL (未接続は"")</summary>
-        Public ReadOnly Property ConnectedUrl() As String
-            Get
-                Return _connectedUrl
             End Get
         End Property
 
@@ -73,12 +65,10 @@ Namespace CommonLibrary
                     _webReferences = New SCNetworkProtect.SCNetworkProtectService()
                     _webReferences.Url = url
                     _webReferences.Timeout = ConnectTimeout * 6
-                    _connectedUrl = url
                     Return True
                 End If
             Next
             _webReferences = Nothing
-            _connectedUrl = ""
             Return False
         End Function
 

@@ -3,7 +3,7 @@
 '   SOAPAction:     "http://tempuri.org/<Method>"   e.g. "http://tempuri.org/ADLogin"
 '   Request body:   <Method xmlns="http://tempuri.org/"><pData>encrypted XML text</pData></Method>
 '   Response body:  <MethodResponse xmlns="http://tempuri.org/"><MethodResult>encrypted XML text</MethodResult></MethodResponse>
-' Methods: ADLogin, ADLicenseRequest, ADLicenseReget, ADLicenseReturn, BDLicenseRequest, BDLicenseInfo, GetClientDllVersion, CheckClientDllUpdate, GetOneOptionLicense, ReturnOneOptionLicense.
+' Methods: ADLogin, ADLicenseRequest, ADLicenseReturn, GetClientDllVersion, CheckClientDllUpdate, GetOneOptionLicense, ReturnOneOptionLicense.
 ' Url is always set by the caller (ClientServerConnect, from its ServerUrl1/ServerUrl2 settings).
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
@@ -30,27 +30,9 @@ Namespace CommonLibrary.SCNetworkProtect
             Return CType(results(0), String)
         End Function
 
-        <SoapDocumentMethod("http://tempuri.org/ADLicenseReget", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
-        Public Function ADLicenseReget(ByVal pData As String) As String
-            Dim results() As Object = Me.Invoke("ADLicenseReget", New Object() {pData})
-            Return CType(results(0), String)
-        End Function
-
         <SoapDocumentMethod("http://tempuri.org/ADLicenseReturn", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
         Public Function ADLicenseReturn(ByVal pData As String) As String
             Dim results() As Object = Me.Invoke("ADLicenseReturn", New Object() {pData})
-            Return CType(results(0), String)
-        End Function
-
-        <SoapDocumentMethod("http://tempuri.org/BDLicenseRequest", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
-        Public Function BDLicenseRequest(ByVal pData As String) As String
-            Dim results() As Object = Me.Invoke("BDLicenseRequest", New Object() {pData})
-            Return CType(results(0), String)
-        End Function
-
-        <SoapDocumentMethod("http://tempuri.org/BDLicenseInfo", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
-        Public Function BDLicenseInfo(ByVal pData As String) As String
-            Dim results() As Object = Me.Invoke("BDLicenseInfo", New Object() {pData})
             Return CType(results(0), String)
         End Function
 
