@@ -8,7 +8,7 @@ namespace SectionListCommand
 {
     /// <summary>
     /// Common's drawing helpers: hand-drawn dimensions (法墨 and hook dimensions), the hoop
-    /// label symbol, and the steel and rebar of a column section.
+    /// label symbol, the list sheet's steel-kind mark, and the steel and rebar of a column section.
     /// </summary>
     public partial class Common
     {
@@ -167,6 +167,17 @@ namespace SectionListCommand
             {
                 CreateText(doc, view, new XYZ(x + offsetX / 2, (topY + bottomY) / 2, 0), new XYZ(1, 0, 0), new XYZ(0, 0, 0), offsetX / scale, num, TextAlign.center, tnt);
             }
+        }
+        #endregion
+
+        #region 鋼材種別記号
+        /// <summary>
+        /// The steel-kind mark of kind (its type from GetSKindType) at sx, sy, as the list
+        /// sheet calls it; the member type does not change the mark.
+        /// </summary>
+        internal static CurveArray DrawSKindType(Document doc, CurveArray CA, string kind, double sx, double sy, int Scale, double SKindWidth, double TNT3Height2, int type)
+        {
+            return DrawSKindType(GetSKindType(kind), doc, CA, TNT3Height2, SKindWidth, Scale, sx, sy, kind.Length);
         }
         #endregion
 

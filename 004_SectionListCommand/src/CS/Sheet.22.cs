@@ -2049,46 +2049,46 @@ namespace SectionListCommand.CS
                                                 if (Info[m].Same_TB == true)
                                                 {
                                                     if (Info[m].Type == 4)
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.BSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_col.BSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.BSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     else
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.BSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_col.BSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.BSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                 }
                                                 else
                                                 {
                                                     if (Info[m].Type == 4)
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.TSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_col.TSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.TSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     else
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.TSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_col.TSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.TSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
 
                                                     if (Info[m].Type == 4)
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.BSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 1, prm_col.BSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.BSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 1, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     else
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_col.BSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 1, prm_col.BSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_col.BSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 1, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                 }
                                             }
                                             else
                                             {
                                                 if (Info[m].Same_LCR == 1)
                                                 {
-                                                    Common.DrawSKindType(Common.GetSKindType(prm_gir.LSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_gir.LSKind.Length);
+                                                    Common.DrawSKindType(doc, detailCurveArray2, prm_gir.LSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                 }
                                                 else if (Info[m].Same_LCR == 2)
                                                 {
-                                                    Common.DrawSKindType(Common.GetSKindType(prm_gir.LSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_gir.LSKind.Length);
+                                                    Common.DrawSKindType(doc, detailCurveArray2, prm_gir.LSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     if (JudgeType.IsS_Girder_Canti(Info[m].Type) == true)
                                                     {
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_gir.RSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 1, prm_gir.RSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_gir.RSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 1, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     }
                                                     else
                                                     {
-                                                        Common.DrawSKindType(Common.GetSKindType(prm_gir.CSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 1, prm_gir.CSKind.Length);
+                                                        Common.DrawSKindType(doc, detailCurveArray2, prm_gir.CSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 1, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                     }
                                                 }
                                                 else
                                                 {
-                                                    Common.DrawSKindType(Common.GetSKindType(prm_gir.LSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 0, prm_gir.LSKind.Length);
-                                                    Common.DrawSKindType(Common.GetSKindType(prm_gir.CSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 1, prm_gir.CSKind.Length);
-                                                    Common.DrawSKindType(Common.GetSKindType(prm_gir.RSKind), doc, detailCurveArray2, TextWidth_3Kakomi_S, wti, Scale, y2, PointS0.Y - Row_H / 2 - Row_H * 2, prm_gir.RSKind.Length);
+                                                    Common.DrawSKindType(doc, detailCurveArray2, prm_gir.LSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 0, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
+                                                    Common.DrawSKindType(doc, detailCurveArray2, prm_gir.CSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 1, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
+                                                    Common.DrawSKindType(doc, detailCurveArray2, prm_gir.RSKind, y2, PointS0.Y - Row_H / 2 - Row_H * 2, Scale, wti, TextWidth_3Kakomi_S, Info[m].Type);
                                                 }
                                             }
                                         }
