@@ -888,7 +888,7 @@ namespace SectionListCommand.CS
             string overlapToolTips;
 
             //初期値のセット
-            int tempStartIndexR = startIndexR < DGV_List.RowCount ? GetIndexR(DGV_List, startIndexR, LayoutTATEs) : -1;
+            int tempStartIndexR = GetIndexR(DGV_List, startIndexR, LayoutTATEs);
             // The last danmenCount rows are never visited.
             for (int i = startIndexR; i < DGV_List.RowCount - danmenCount; i++)
             {
