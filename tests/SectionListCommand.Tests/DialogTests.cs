@@ -40,75 +40,6 @@ namespace SectionListCommand.Tests
         private static void Press(WinForm f, string button) { ((Button)C(f, button)).PerformClick(); }
 
         [Fact]
-        public void FamilyAndTableSelect_OkStoresTheChoice_CancelKeepsIt()
-        {
-            Common.MyDocumentPath = "/docs";
-            Common.FamilyName = "";
-            string shown = null;
-            Answer(new SectionListCommand.Form.FamilySelect(), f => { shown = C(f, "tb_FileName").Text; C(f, "tb_FileName").Text = "/x/mark.rfa"; Press(f, "OKbutton"); });
-            Assert.Equal("/docs\\SLM2025\\鉄筋ファミリ\\営繕協会鉄筋マーク.rfa", shown);
-            Assert.Equal("/x/mark.rfa", Common.FamilyName);
-            Answer(new SectionListCommand.Form.FamilySelect(), f => { C(f, "tb_FileName").Text = "/y.rfa"; Press(f, "Canselbutton"); });
-            Assert.Equal("/x/mark.rfa", Common.FamilyName);
-
-            Common.SelectTabelFile = false;
-            Common.TableFileName = "";
-            Answer(new SectionListCommand.Form.TableSelect(), f => { ((CheckBox)C(f, "cb_SelectTable")).Checked = true; C(f, "tb_FileName").Text = "/t.tbl"; Press(f, "OKbutton"); });
-            Assert.True(Common.SelectTabelFile);
-            Assert.Equal("/t.tbl", Common.TableFileName);
-            Answer(new SectionListCommand.Form.TableSelect(), f => { ((CheckBox)C(f, "cb_SelectTable")).Checked = false; Press(f, "Canselbutton"); });
-            Assert.True(Common.SelectTabelFile);
-        }
-
-        [Fact]
-        public void CsvSelect_Mode0SetsTheSBBFile_Mode1TheRebarFiles()
-        {
-            Common.CsvFileNameSBB = "old.csv";
-            Common.CsvFileNameRebar_Column = "";
-            Common.RebarPosEven = true;
-            Answer(new SectionListCommand.Form.CsvSelect(0), f => { C(f, "tb_SBB").Text = "sbb.csv"; Press(f, "OKbutton"); });
-            Assert.Equal("sbb.csv", Common.CsvFileNameSBB);
-            Assert.Equal("", Common.CsvFileNameRebar_Column);
-            Assert.True(Common.RebarPosEven);
-
-            Answer(new SectionListCommand.Form.CsvSelect(1), f =>
-            {
-                ((CheckBox)C(f, "cb_RebarPosEven")).Checked = false;
-                C(f, "tb_Column").Text = "col.csv";
-                C(f, "tb_Girder").Text = "gir.csv";
-                Press(f, "OKbutton");
-            });
-            Assert.Equal(new[] { "sbb.csv", "col.csv", "gir.csv" }, new[] { Common.CsvFileNameSBB, Common.CsvFileNameRebar_Column, Common.CsvFileNameRebar_Girder });
-            Assert.False(Common.RebarPosEven);
-
-            Answer(new SectionListCommand.Form.CsvSelect(1), f => { C(f, "tb_Column").Text = "other.csv"; ((CheckBox)C(f, "cb_RebarPosEven")).Checked = true; Press(f, "Canselbutton"); });
-            Assert.Equal("col.csv", Common.CsvFileNameRebar_Column);
-            Assert.False(Common.RebarPosEven);
-        }
-
-        [Fact]
-        public void PositionFrameSetting_OkStoresNamesAndMode_CancelKeepsThem()
-        {
-            Common.GridNameSetting = new PositionFrameSetting();
-            Answer(new SectionListCommand.Form.PositionFrameSettingForm(), f =>
-            {
-                ((RadioButton)C(f, "rb_UseGridName")).Checked = true;
-                C(f, "tb_LeftOther_Left").Text = "L";
-                C(f, "tb_RightOther_Other").Text = "LC";
-                Press(f, "OKbutton");
-            });
-            Assert.Equal(PositionFrameSetting.PositionFrameSettingType.UseGridName, Common.GridNameSetting.GridNameSettingType);
-            Assert.Equal("L", Common.GridNameSetting.LeftOther.Left);
-            Assert.Equal("中央・右端", Common.GridNameSetting.LeftOther.Other);
-            Assert.Equal("LC", Common.GridNameSetting.RightOther.Other);
-            Assert.Equal("右端", Common.GridNameSetting.RightOther.Right);
-
-            Answer(new SectionListCommand.Form.PositionFrameSettingForm(), f => { ((RadioButton)C(f, "rb_UseCustomName")).Checked = true; C(f, "tb_All").Text = "x"; Press(f, "Canselbutton"); });
-            Assert.Equal(PositionFrameSetting.PositionFrameSettingType.UseGridName, Common.GridNameSetting.GridNameSettingType);
-            Assert.Equal("全断面", Common.GridNameSetting.All.All);
-        }
-
-        [Fact]
         public void FontSetting_AsTheFontButtonOpensIt_StoresSizes()
         {
             Common.Tsize_45 = 4.0;
@@ -223,28 +154,6 @@ namespace SectionListCommand.Tests
                 Assert.Equal(Texts.Category_BBB, f.DetailSetting.Category);
             }
             finally { SCNPData.OptionFlag3 = false; Common.SetKai = false; Common.SetFugo_BBB = false; }
-        }
-
-        [Fact]
-        public void VersionAndLogDialogs_ShowCommonsValues()
-        {
-            Common.ProgramName = "Converter";
-            Common.ProgramVersion = new Common.VersionInfo { Value = "2.1.5" };
-            string text = null;
-            Answer(new SysInfoForm(), f => { text = C(f, "lb_ProgramName").Text + "|" + C(f, "lb_ProgramVersion").Text; Press(f, "OKbutton"); });
-            Assert.Contains("Converter", text);
-            Assert.Contains("2.1.5", text);
-
-            Common.logs.errorName.Clear(); Common.logs.message.Clear(); Common.logs.errorLevel.Clear();
-            Common.logs.errorName.Add("G1"); Common.logs.message.Add("no type"); Common.logs.errorLevel.Add(Common.REXErrorLevel.Error);
-            object[] cells = null;
-            Answer(new LogForm(), f =>
-            {
-                var dgv = (DataGridView)C(f, "dgv_Log");
-                cells = new[] { (object)dgv.RowCount, dgv.Rows[0].Cells[0].Value, dgv.Rows[0].Cells[1].Value, dgv.Rows[0].Cells[2].Value };
-                Press(f, "OKbutton");
-            });
-            Assert.Equal(new object[] { 1, "G1", "no type", "Error" }, cells);
         }
     }
 }

@@ -290,6 +290,8 @@ namespace SectionListCommand.Tests
             Start();
             Drive(("MainForm2", f => Click(f, "位置名称設定PToolStripMenuItem")),
                 ("PositionFrameSettingForm", f => { C<RadioButton>(f, "rb_UseGridName").Checked = true; C<Button>(f, "OKbutton").PerformClick(); }),
+                ("MainForm2", f => Click(f, "位置名称設定PToolStripMenuItem")),
+                ("PositionFrameSettingForm", f => { C<RadioButton>(f, "rb_UseCustomName").Checked = true; C<Button>(f, "Canselbutton").PerformClick(); }),
                 CloseMain);
             Assert.Equal(PositionFrameSetting.PositionFrameSettingType.UseGridName, Common.GridNameSetting.GridNameSettingType);
         }
@@ -315,8 +317,12 @@ namespace SectionListCommand.Tests
             Start();
             Drive(("MainForm2", f => Click(f, "鉄筋ファミリ設定RToolStripMenuItem")),
                 ("FamilySelect", f => { C<TextBox>(f, "tb_FileName").Text = "/x/mark.rfa"; C<Button>(f, "OKbutton").PerformClick(); }),
+                ("MainForm2", f => Click(f, "鉄筋ファミリ設定RToolStripMenuItem")),
+                ("FamilySelect", f => { C<TextBox>(f, "tb_FileName").Text = "/y.rfa"; C<Button>(f, "Canselbutton").PerformClick(); }),
                 ("MainForm2", f => Click(f, "テーブル設定TToolStripMenuItem")),
                 ("TableSelect", f => { C<CheckBox>(f, "cb_SelectTable").Checked = true; C<TextBox>(f, "tb_FileName").Text = "/x/t.tbl"; C<Button>(f, "OKbutton").PerformClick(); }),
+                ("MainForm2", f => Click(f, "テーブル設定TToolStripMenuItem")),
+                ("TableSelect", f => { C<CheckBox>(f, "cb_SelectTable").Checked = false; C<Button>(f, "Canselbutton").PerformClick(); }),
                 CloseMain);
             Assert.Equal("/x/mark.rfa", Common.FamilyName);
             Assert.True(Common.SelectTabelFile);
@@ -334,6 +340,8 @@ namespace SectionListCommand.Tests
                     ("CsvSelect", f => { C<TextBox>(f, "tb_SBB").Text = "sbb.csv"; C<Button>(f, "OKbutton").PerformClick(); }),
                     ("MainForm2", f => Click(f, "鉄筋座標CSV設定ToolStripMenuItem")),
                     ("CsvSelect", f => { C<TextBox>(f, "tb_Column").Text = "col.csv"; C<Button>(f, "OKbutton").PerformClick(); }),
+                    ("MainForm2", f => Click(f, "鉄筋座標CSV設定ToolStripMenuItem")),
+                    ("CsvSelect", f => { C<TextBox>(f, "tb_Column").Text = "other.csv"; C<Button>(f, "Canselbutton").PerformClick(); }),
                     CloseMain);
                 Assert.Equal("sbb.csv", Common.CsvFileNameSBB);
                 Assert.Equal("col.csv", Common.CsvFileNameRebar_Column);
