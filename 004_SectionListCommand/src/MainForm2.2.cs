@@ -104,10 +104,10 @@ namespace SectionListCommand
             }
             else
             {
-                // Splits the stored full path at its last backslash, so SettingFileName must hold
-                // a path that contains a backslash; "C:\a\b.txt" gives "b.txt" and "C:\a".
-                sfd.FileName = Common.SettingFileName.Substring(Common.SettingFileName.LastIndexOf("\\") + 1);
-                sfd.InitialDirectory = Common.SettingFileName.Substring(0, Common.SettingFileName.LastIndexOf("\\"));
+                // Takes the stored full path's file name and folder by the platform's separators, so
+                // a path with '/' works too; "C:\a\b.txt" gives "b.txt" and "C:\a".
+                sfd.FileName = System.IO.Path.GetFileName(Common.SettingFileName);
+                sfd.InitialDirectory = System.IO.Path.GetDirectoryName(Common.SettingFileName);
             }
             sfd.Filter = "Textファイル(*.txt)|*.txt";
             sfd.FilterIndex = 0;
@@ -149,8 +149,8 @@ namespace SectionListCommand
             }
             else
             {
-                ofd.FileName = Common.SettingFileName.Substring(Common.SettingFileName.LastIndexOf("\\") + 1);
-                ofd.InitialDirectory = Common.SettingFileName.Substring(0, Common.SettingFileName.LastIndexOf("\\"));
+                ofd.FileName = System.IO.Path.GetFileName(Common.SettingFileName);
+                ofd.InitialDirectory = System.IO.Path.GetDirectoryName(Common.SettingFileName);
             }
             ofd.Filter = "Textファイル(*.txt)|*.txt";
             ofd.Title = "開くファイルを選択してください";
