@@ -244,14 +244,14 @@ namespace SectionListCommand
         #endregion
 
         #region 文字列・数値
-        /// <summary>The text without half-width and full-width spaces and tabs; null gives "".</summary>
+        /// <summary>The text without half-width and full-width spaces and tabs at either end (inner ones stay); null gives "".</summary>
         internal static string NoSpc(string s)
         {
             if (s == null)
             {
                 return "";
             }
-            return s.Replace(" ", "").Replace("\u3000", "").Replace("\t", "");
+            return s.Trim(' ', '\u3000', '\t');
         }
 
         /// <summary>

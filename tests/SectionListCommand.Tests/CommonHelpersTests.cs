@@ -39,7 +39,7 @@ namespace SectionListCommand.Tests
         [Fact]
         public void StringRulesParseTrimAndPad()
         {
-            Assert.Equal("a,b", Common.NoSpc(" a ,\u3000b\t"));
+            Assert.Equal("a ,\u3000b", Common.NoSpc(" a ,\u3000b\t"));
             Assert.Equal("", Common.NoSpc(null));
             Assert.Equal(25, Common.GetIntegerFromString("SD25"));
             Assert.Equal(0, Common.GetIntegerFromString("abc"));

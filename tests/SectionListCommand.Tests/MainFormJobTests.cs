@@ -275,8 +275,11 @@ namespace SectionListCommand.Tests
         {
             Start();
             string file = Path.Combine(dir, "別名.txt");
-            Drive(("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok, CloseMain);
+            // opened again, the saved default hatches (names with inner spaces) are found: no hatch warning stops the close
+            Drive(("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok,
+                ("MainForm2", f => Click(f, "ファイル読み込みToolStripMenuItem")), ("DialogForm", ChooseFile(file)), Ok, CloseMain);
             Assert.Contains("共通" + Texts.SettingLog_Title, File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS")));
+            Assert.Equal("斜め下 1.5 mm", Common.DrawSetting_Common.Hatch2);
             Assert.Equal(file, Common.SettingFileName);
             Assert.Equal(file, ProjectParameter(Texts.DefinitionName_FileName));
         }
