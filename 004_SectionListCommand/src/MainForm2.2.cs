@@ -105,7 +105,7 @@ namespace SectionListCommand
             else
             {
                 // Takes the stored full path's file name and folder by the platform's separators, so
-                // a path with '/' works too; "C:\a\b.txt" gives "b.txt" and "C:\a".
+                // a path with '/', as the file dialog gives it here, works too.
                 sfd.FileName = System.IO.Path.GetFileName(Common.SettingFileName);
                 sfd.InitialDirectory = System.IO.Path.GetDirectoryName(Common.SettingFileName);
             }

@@ -241,14 +241,16 @@ namespace SectionListCommand.Tests
         public void J4_OpenSettingsFile_LoadsItAndKeepsItsPathInTheProject()
         {
             Start();
-            string first = Path.Combine(dir, "最初.txt"), file = Path.Combine(dir, "設定.txt");
+            string first = Path.Combine(dir, "最初.txt"), file = Path.Combine(dir, "設定.txt"), empty = Path.Combine(dir, "空.txt");
+            File.WriteAllText(empty, "");
             File.WriteAllText(first, Texts.Category_GGG + Texts.SettingLog_H_Bikou + "22\r\n", Encoding.GetEncoding("Shift_JIS"));
             File.WriteAllText(file, "共通" + Texts.SettingLog_Title + "表示しない\r\n" + Texts.Category_GGG + Texts.SettingLog_H_Bikou + "33\r\n", Encoding.GetEncoding("Shift_JIS"));
             (string, Action<WinForm>) open = ("MainForm2", f => Click(f, "ファイル読み込みToolStripMenuItem"));
             decimal shown = 0;
-            // a second open, and Save As after an open, start their dialogs from the opened file's '/' path
+            // a second open (of an empty file too), and Save As after an open, start their dialogs from the opened file's '/' path
             Drive(open, ("DialogForm", ChooseFile(first)), Ok,
                 ("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(Path.Combine(dir, "別名.txt"))), Ok,
+                open, ("DialogForm", ChooseFile(empty)), Ok,
                 open, ("DialogForm", ChooseFile(file)), Ok,
                 ("MainForm2", f => { shown = C<NumericUpDown>(f, "nud_H_Bikou_GGG").Value; Click(f, "閉じるXToolStripMenuItem"); }));
             Assert.False(Common.DrawSetting_Common.Title);
