@@ -28,6 +28,7 @@ Partial Friend Class LicenseManager
     Friend Function SendLicenseRequest(ByVal SendData As String) As ServerIfCommon.ADLicenseResponse
         Dim response As ServerIfCommon.ADLicenseResponse
 
+        _licenseSuccess = False '再取得の成功は、その後の要求を出すまで
         cs.ServerRetryinterval = 1 'リトライしない
         changed = cs.ServerConnect(False)
         If Not changed Then

@@ -191,7 +191,6 @@ Partial Friend Class LicenseRegistry
                 If reg Is Nothing Then Return res
                 Dim names() As String = reg.GetSubKeyNames
                 For Each name As String In names
-                    If String.Compare(CStr(StringTable.DecodeStringAt1146Len2()) & name, CStr(StringTable.DecodeStringAt5228Len16()), True) <> 0 Then Continue For
                     Dim lreg As Microsoft.Win32.RegistryKey = LicenseRegistry.OpenRegistory(_registryKey & CStr(StringTable.DecodeStringAt5228Len16()), False, RegPlaceEnum.CurrentUser)
                     Try
                         Dim versions() As String = lreg.GetSubKeyNames

@@ -214,15 +214,12 @@ Public Class LoginForm
         SetEnablePassWordChange(CheckBox.Checked)
     End Sub
 
-    'フォーム表示後: 入力位置を決め、呼び出し側が設定したエラーメッセージを表示する
+    'フォーム表示後: 入力位置を決める
     Private Sub LoginForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
         If UserIdTextBox.Text = "" Then
             UserIdTextBox.Focus()
         Else
             PasswordTextBox.Focus()
-        End If
-        If ErrorMsg <> "" Then
-            MessageBox.Show(Me, ErrorMsg, My.Resources.String3, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
 

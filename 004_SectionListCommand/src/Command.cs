@@ -23,9 +23,7 @@ namespace SectionListCommand
             Common.RevitCommandData = commandData;
             Common.dllFolderPath = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location) + "\\";
             Common.MyDocumentPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments);
-            Common.OSName = Environment.OSVersion.VersionString;
             Common.ComandMode = Common.CommandType.Normal;
-            Common.decFlag = false;
             Common.IsLooping = false;
 
             bool[] options = null;

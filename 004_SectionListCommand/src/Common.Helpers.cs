@@ -198,12 +198,6 @@ namespace SectionListCommand
             return Math.Min(Math.Max(v, nud.Minimum), nud.Maximum);
         }
 
-        /// <summary>The value as a NumericUpDown value, held inside the control's Minimum and Maximum.</summary>
-        internal static decimal GetNUDValue(int value, System.Windows.Forms.NumericUpDown nud)
-        {
-            return Math.Min(Math.Max(value, nud.Minimum), nud.Maximum);
-        }
-
         /// <summary>
         /// Starts a gauge of count steps on the progress form (when one is shown) with the text.
         /// Each DecGuage call then counts one step down.
@@ -623,26 +617,10 @@ namespace SectionListCommand
 
         #region 共有パラメータ・ファミリ
         /// <summary>
-        /// The shared parameter file of the application. When none is set, the file under the
-        /// dll's Configuration folder is used; a missing file is created (empty) first.
+        /// The shared parameter file of the application, which its callers have set and created.
         /// </summary>
         internal static DefinitionFile getSharedParameterFile(RevitApplication app)
         {
-            string file = app.SharedParametersFilename;
-            if (string.IsNullOrEmpty(file))
-            {
-                file = Path.Combine(dllFolderPath ?? "", Texts.Path_ShareParamFile.Replace('\\', Path.DirectorySeparatorChar));
-                app.SharedParametersFilename = file;
-            }
-            if (!File.Exists(file))
-            {
-                string dir = Path.GetDirectoryName(file);
-                if (!string.IsNullOrEmpty(dir))
-                {
-                    Directory.CreateDirectory(dir);
-                }
-                File.Create(file).Close();
-            }
             return app.OpenSharedParameterFile();
         }
 

@@ -8,18 +8,18 @@ namespace SectionListCommand
     {
         /// <summary>
         /// What the run does. The auto-draw button's AutoDraw is the normal full drawing, and so are
-        /// the other names the mode is compared with (Initial, NormalCommand): the drawing code acts
-        /// only for Normal and LayoutDraw.
+        /// the other names the mode is compared with (Auto, LayoutAuto, Initial, NormalCommand): the
+        /// drawing code acts only for Normal and LayoutDraw.
         /// </summary>
         public enum CommandType
         {
             Normal,
             AutoDraw = Normal,
+            Auto = Normal,
+            LayoutAuto = Normal,
             Initial = Normal,
             NormalCommand = Normal,
             LayoutDraw,
-            LayoutAuto,
-            Auto,
             CalcLayout1,
             CalcLayout2,
             CalcLayout3,

@@ -19,10 +19,6 @@ Public Class ADLoginResponse
     ''' <summary>オプション情報リスト</summary>
     Public Options As New List(Of [Option])
 
-    Public Sub New(pStatus As Boolean)
-        Me.Status = pStatus
-    End Sub
-
     ''' <summary>
     ''' Used by XmlSerializer. Status stays False, so a reply missing Status reads as failure.
     ''' </summary>

@@ -26,15 +26,7 @@ Public Class Server
 
     Private _listener As HttpListener
     Private _thread As Thread
-    Private _url As String
     Private _cipher As Licensing.RegistryCipher
-
-    ''' <summary>Address of the service, e.g. http://127.0.0.1:PORT/SCNetworkProtect.asmx</summary>
-    Public ReadOnly Property Url() As String
-        Get
-            Return _url
-        End Get
-    End Property
 
     ''' <summary>Starts listening on 127.0.0.1:port (0: a free port) and returns the service address.</summary>
     Public Function Start(ByVal port As Integer) As String
@@ -47,11 +39,10 @@ Public Class Server
         _listener = New HttpListener()
         _listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         _listener.Start()
-        _url = "http://127.0.0.1:" & port & "/SCNetworkProtect.asmx"
         _thread = New Thread(AddressOf Listen)
         _thread.IsBackground = True
         _thread.Start()
-        Return _url
+        Return "http://127.0.0.1:" & port & "/SCNetworkProtect.asmx"
     End Function
 
     Public Sub [Stop]()

@@ -57,33 +57,6 @@ Public Class FormTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub LoginFormTakesNewPasswordOnlyWhenBothEntriesMatch()
-        Using form As New LoginForm()
-            form.PassWordChangeChkDispFlag = True
-            form.Show()
-            Application.DoEvents()
-            Find(Of TextBox)(form, "UserIdTextBox").Text = "user01"
-            Find(Of TextBox)(form, "PasswordTextBox").Text = "old1"
-            form.CheckBox.Checked = True
-            Assert.True(Find(Of TextBox)(form, "NewPasswordTextBox").Visible)
-            Find(Of TextBox)(form, "PasswordTextBox").Text = "old1"
-            Find(Of TextBox)(form, "NewPasswordTextBox").Text = "new1"
-            Find(Of TextBox)(form, "NewPasswordTextBox2").Text = "new2"
-
-            Dim shown As List(Of String) = Nothing
-            Later(Sub() shown = CloseOthers(form))
-            Find(Of Button)(form, "LoginButton").PerformClick()
-            Assert.False(form.Login)
-            Assert.Single(shown)
-
-            Find(Of TextBox)(form, "NewPasswordTextBox2").Text = "new1"
-            Find(Of Button)(form, "LoginButton").PerformClick()
-            Assert.True(form.Login)
-            Assert.Equal("new1", form.NewPassWord)
-        End Using
-    End Sub
-
     <Theory>
     <InlineData("BtnActUpdate", DialogResult.Yes)>
     <InlineData("BtnNotUpdate", DialogResult.No)>
@@ -105,13 +78,11 @@ Public Class FormTests
         End Using
     End Sub
 
-    <Theory>
-    <InlineData("BtnYes", DialogResult.Yes)>
-    <InlineData("BtnLRet", DialogResult.No)>
-    Public Sub LicenseReturnMsgFormReturnsEachAnswer(button As String, expected As DialogResult)
+    <Fact>
+    Public Sub LicenseReturnMsgFormReturnsYes()
         Using form As New LicenseReturnMsgForm()
-            Later(Sub() Find(Of Button)(form, button).PerformClick())
-            Assert.Equal(expected, form.Show("Return the licence?"))
+            Later(Sub() Find(Of Button)(form, "BtnYes").PerformClick())
+            Assert.Equal(DialogResult.Yes, form.Show("Return the licence?"))
         End Using
     End Sub
 

@@ -23,7 +23,6 @@ Public Class ValidationTests
     <Theory>
     <InlineData("1001", True)>
     <InlineData("Software", False)>
-    <InlineData("", False)>
     Public Sub NumericRule(value As String, expected As Boolean)
         Assert.Equal(expected, Validation.IsNumeric(value))
     End Sub

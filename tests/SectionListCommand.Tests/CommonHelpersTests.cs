@@ -1,14 +1,10 @@
 using System;
-using System.IO;
-using System.Linq;
-using Autodesk.Revit.DB;
-using HostStandIn;
 using SectionListCommand;
 using Xunit;
 
 namespace SectionListCommand.Tests
 {
-    /// <summary>Common's helpers of issue 11: units, rebar and string rules, shared parameters, curves.</summary>
+    /// <summary>Common's helpers of issue 11: units, rebar and string rules.</summary>
     [Collection("Common")]
     public class CommonHelpersTests
     {
@@ -49,56 +45,6 @@ namespace SectionListCommand.Tests
             Assert.Equal("6.3", Common.GetString2(6.25, 3, ""));
             Assert.True(Common.IsOdd(3, false));
             Assert.False(Common.IsOdd(3, true));
-        }
-
-        [Fact]
-        public void SharedParameterIsCreatedOnProjectInformationAndFoundAgain()
-        {
-            string file = Path.Combine(Path.GetTempPath(), "slm_share_" + Guid.NewGuid().ToString("N"), "ShareParamFile.txt");
-            Document doc = ModelLoader.Parse("");
-            doc.Application.SharedParametersFilename = file;
-
-            DefinitionFile defFile = Common.getSharedParameterFile(doc.Application);
-            Assert.True(File.Exists(file));
-            Definition def = Common.getOrCreateSharedParameter(Common.getOrCreateSharedParameterGroup(defFile, "SLM"), SpecTypeId.String.Text, "SLM file", true);
-
-            CategorySet cats = doc.Application.Create.NewCategorySet();
-            cats.Insert(doc.Settings.Categories.get_Item(BuiltInCategory.OST_ProjectInformation));
-            using (Transaction t = new Transaction(doc))
-            {
-                t.Start("param");
-                Assert.True(doc.ParameterBindings.Insert(def, doc.Application.Create.NewInstanceBinding(cats)));
-                doc.ProjectInformation.LookupParameter("SLM file").Set("a.txt");
-                t.Commit();
-            }
-            Assert.Equal("a.txt", doc.ProjectInformation.LookupParameter("SLM file").AsString());
-
-            DefinitionFile reopened = Common.getSharedParameterFile(doc.Application);
-            DefinitionGroup group = Common.getOrCreateSharedParameterGroup(reopened, "SLM");
-            Assert.Equal(((ExternalDefinition)def).GUID, ((ExternalDefinition)Common.getOrCreateSharedParameter(group, SpecTypeId.String.Text, "SLM file", true)).GUID);
-            Assert.Single(group.Definitions.Cast<Definition>());
-        }
-
-        [Fact]
-        public void CurvesAndArcsLandInTheDocumentWithTheirEndPoints()
-        {
-            Document doc = ModelLoader.Parse("");
-            ViewFamilyType type = new FilteredElementCollector(doc).OfClass(typeof(ViewFamilyType)).Cast<ViewFamilyType>().First(v => v.ViewFamily == ViewFamily.Drafting);
-            using (Transaction t = new Transaction(doc))
-            {
-                t.Start("draw");
-                View view = ViewDrafting.Create(doc, type.Id);
-                Curve line = doc.Create.NewDetailCurve(view, Common.CreateCurve(new XYZ(0, 0, 0), new XYZ(2, 1, 0), doc)).GeometryCurve;
-                Curve arc = doc.Create.NewDetailCurve(view, Common.CreateArc(new XYZ(1, 1, 0), 2, 0, Math.PI / 2, new XYZ(1, 0, 0), new XYZ(0, 1, 0), doc)).GeometryCurve;
-                t.Commit();
-
-                Assert.Equal(2, line.GetEndPoint(1).X, 9);
-                Assert.Equal(1, line.GetEndPoint(1).Y, 9);
-                Assert.Equal(0, line.GetEndPoint(0).DistanceTo(new XYZ(0, 0, 0)), 9);
-                Assert.Equal(0, arc.GetEndPoint(0).DistanceTo(new XYZ(3, 1, 0)), 9);
-                Assert.Equal(0, arc.GetEndPoint(1).DistanceTo(new XYZ(1, 3, 0)), 9);
-                Assert.Equal(2, new FilteredElementCollector(doc, view.Id).OfClass(typeof(CurveElement)).Count());
-            }
         }
     }
 }

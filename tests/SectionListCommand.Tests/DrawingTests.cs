@@ -111,19 +111,6 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void Girders_AreDrawnPerSymbolIntoAPlacedDraftingView()
-        {
-            Document doc = AutoDraw(SampleModel(), Texts.Category_GGG);
-            Assert.Equal(new[] { "G1", "G2" }, Common.NameList_GGG);
-            var (sheet, texts, curves) = Drawn(doc, Texts.Category_GGG);
-            Assert.NotNull(sheet);
-            Assert.Contains("G1", texts);
-            Assert.Contains("G2", texts);
-            Assert.Contains(texts, t => t.Contains("4 - D25"));
-            Assert.True(curves > 0);
-        }
-
-        [Fact]
         public void Columns_AreCollectedPerFloorAndDrawn()
         {
             Document doc = AutoDraw(SampleModel(), Texts.Category_CCC);

@@ -234,7 +234,10 @@ namespace SectionListCommand.Tests
             ViewSheet sheet = All<ViewSheet>().FirstOrDefault(s => s.Name.StartsWith(Texts.Category_GGG + "断面表"));
             Assert.NotNull(sheet);
             var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
-            Assert.Contains("G1", All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text));
+            var texts = All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text).ToList();
+            Assert.Contains("G1", texts);
+            Assert.Contains("G2", texts);
+            Assert.Contains(texts, t => t.Contains("4 - D25"));
         }
 
         [Fact]

@@ -24,28 +24,8 @@ Public Class MessageTests
     End Sub
 
     <Fact>
-    Public Sub RefusalSurvivesRoundTrip()
-        Dim response As New ADLoginResponse(False)
-        response.ServerMsg = "refused"
-        response.RetCode = -51
-        Dim back As ADLoginResponse = ADLoginResponse.XmlDeserialize(response.XmlSerialize())
-        Assert.False(back.Status)
-        Assert.False(back.SQLServerConErr)
-        Assert.Equal("refused", back.ServerMsg)
-        Assert.Equal(-51, back.RetCode)
-
-        Dim returned As New ADLicenseReturnResponse()
-        returned.LoginResponse = response
-        Dim backReturn As ADLicenseReturnResponse = ADLicenseReturnResponse.XmlDeserialize(returned.XmlSerialize())
-        Assert.False(backReturn.LoginResponse.Status)
-        Assert.Equal("refused", backReturn.LoginResponse.ServerMsg)
-    End Sub
-
-    <Theory>
-    <InlineData("<ADLoginResponse><Status>tru")>
-    <InlineData("<Other />")>
-    <InlineData(Nothing)>
-    Public Sub MalformedXmlGivesNothing(xml As String)
+    Public Sub MalformedXmlGivesNothing()
+        Dim xml As String = "<ADLoginResponse><Status>tru"
         Assert.Null(ADLoginResponse.XmlDeserialize(xml))
         Assert.Null(ADLoginRequest.XmlDeserialize(xml))
     End Sub

@@ -118,8 +118,8 @@ namespace SectionListCommand.CS
                 }
                 info.Level1 = Math.Min(l1, l2);
                 info.Level2 = Math.Max(l1, l2);
-                if (info.Level1 - 1 < check.Length) check[info.Level1 - 1] = true;
-                if (info.Level2 < check.Length) check[info.Level2] = true;
+                check[info.Level1 - 1] = true;
+                check[info.Level2] = true;
 
                 ColTypeStruct ct = new ColTypeStruct();
                 ct.Init();

@@ -69,7 +69,7 @@ namespace SectionListCommand.CS
             st.TN30 = ListTextType(types, " 3", 3, 0.8, 0);
             st.TN30_2 = ListTextType(types, " 3 囲み有", 3, 0.8, 1);
             st.TN40 = ListTextType(types, " 4.0", 4, 0.8, 0);
-            st.TN40_Flame = ListTextType(types, " 4.0 境界線あり", 4, 1, 1);
+            st.TN40_Flame = ListTextType(types, " 4.0 境界線あり", 4, 1, 1, 1);
             st.TN45 = ListTextType(types, " 4.5", 4, 0.8, 0);
             st.TN80 = ListTextType(types, " 8.0", 7, 0.8, 0);
             st.DimUD = GetDimensionType(doc, category, "上下");
@@ -98,10 +98,7 @@ namespace SectionListCommand.CS
                     double titleH = DrawSetting_Common.Title ? mm2ft(set.H_Title, 0) * ss : 0;
                     double kakomi = 100 * ss;
                     CurveArray box = new CurveArray();
-                    box.Append(CreateCurve(new XYZ(-kakomi, -kakomi, 0), new XYZ(kakomi, -kakomi, 0), doc));
-                    box.Append(CreateCurve(new XYZ(kakomi, -kakomi, 0), new XYZ(kakomi, kakomi, 0), doc));
-                    box.Append(CreateCurve(new XYZ(kakomi, kakomi, 0), new XYZ(-kakomi, kakomi, 0), doc));
-                    box.Append(CreateCurve(new XYZ(-kakomi, kakomi, 0), new XYZ(-kakomi, -kakomi, 0), doc));
+                    CreateRectangle(doc, box, new XYZ(-kakomi, -kakomi, 0), 2 * kakomi, 2 * kakomi);
                     TR.Commit();
 
                     TR.Start("ViewLayout");
@@ -116,7 +113,7 @@ namespace SectionListCommand.CS
                         TR.Start("ViewLayout");
                     }
 
-                    // 断面リスト本体：1シート1ビュー（DevideViewDrafting なら符号ごとのビュー）
+                    // 断面リスト本体：1シート1ビュー
                     string listName = (ComandMode == CommandType.LayoutDraw ? Texts.ViewDrafting_Layout : Texts.ViewDrafting_Auto) + si.name + Texts.DraftViewName;
                     View listView = GetViewDrafting(doc, listName);
                     double y = -titleH;
@@ -133,24 +130,10 @@ namespace SectionListCommand.CS
                             DecGuage(category + "断面リスト(" + sheetInd + "/" + sheetNum + ")作成中 ");
                             double w = mm2ft(col < Width.Length && Width[col] > 0 ? Width[col] : 50, 0) * ss;
                             int idx = DrawList[row, col] == null ? -1 : DrawList_InfoInd[row, col];
-                            View cellView = listView;
                             XYZ origin = new XYZ(x, y, 0);
-                            if (DevideViewDrafting && idx >= 0)
-                            {
-                                cellView = GetViewDrafting(doc, GetViewDraftingName_FromCategoryFugoKai(category, Info[idx].Name, Info[idx].Kai1 ?? "", Info[idx].Kai2 ?? ""));
-                                origin = new XYZ(0, 0, 0);
-                            }
                             double h = column
-                                ? DrawCell_Col(category, Info, idx, set, st, doc, cellView, origin, w, SheetRowInfo[row], frameLines)
-                                : DrawCell_Gir(category, Info, idx, set, st, doc, cellView, origin, w, SheetRowInfo[row], frameLines);
-                            if (cellView != listView)
-                            {
-                                CreateDetailCurve(doc, frameLines, cellView, DrawSetting_Common.LineKind9Id);
-                                PostViewDrafting(doc, cellView, TR, box, vshe, sheetMax, sheetMin,
-                                    ft2mm(akiL, 0) + ft2mm(x, 0) / ss + (ComandMode == CommandType.LayoutDraw ? si.Left : 0),
-                                    -(ft2mm(akiT, 0) - ft2mm(y, 0) / ss) - (ComandMode == CommandType.LayoutDraw ? si.Top : 0), w, h, ss, true, true);
-                                TR.Start("ViewLayout");
-                            }
+                                ? DrawCell_Col(category, Info, idx, set, st, doc, listView, origin, w, SheetRowInfo[row], frameLines)
+                                : DrawCell_Gir(category, Info, idx, set, st, doc, listView, origin, w, SheetRowInfo[row], frameLines);
                             rowH = Math.Max(rowH, h);
                             x += w;
                         }
@@ -269,7 +252,7 @@ namespace SectionListCommand.CS
                         out _, out _, out _, out _, out _, out _, out _, out _, 1, 0, category, 0, false, st.TN30, st.TN30_2);
                     WebReinforcementStruct web = new WebReinforcementStruct();
                     web.Init();
-                    rebarSizeHara = mm2ft(GetRebarSize(g.HaraKei.ToString()), 0) * ss / 10;
+                    rebarSizeHara = mm2ft(GetRebarKeisu(g.HaraKei.ToString(), ss), 0);
                     sizeHara = g.HaraKei.ToString();
                     DrawRebar_Gir(Info, idx, view, doc, set, st.TN25, info.Name, xl, xr, yt, yb,
                         mm2ft(GetRebarKeisu(g.TKei_F, ss), 0), mm2ft(GetRebarKeisu(g.BKei_F, ss), 0),
@@ -460,7 +443,7 @@ namespace SectionListCommand.CS
         /// <summary>
         /// 文字タイプ（頭文字 + suffix）を取得、無ければ最初の文字タイプを複製して作る。寸法・幅は毎回設定する。
         /// </summary>
-        private static TextNoteType ListTextType(List<TextNoteType> types, string suffix, double size, double width, int boundary)
+        private static TextNoteType ListTextType(List<TextNoteType> types, string suffix, double size, double width, int boundary, int bold = 0)
         {
             string name = DrawSetting_Common.KeyString_Text + suffix;
             TextNoteType t = types.FirstOrDefault(v => v.Name == name);
@@ -469,7 +452,7 @@ namespace SectionListCommand.CS
                 t = types[0].Duplicate(name) as TextNoteType;
                 types.Add(t);
             }
-            return SetTextNoteTypeParameter(t, size, width, 1, boundary, 0);
+            return SetTextNoteTypeParameter(t, size, width, 1, boundary, bold);
         }
 
         private static TekkotsuType_SimOP GirTekkotsuType(int type)

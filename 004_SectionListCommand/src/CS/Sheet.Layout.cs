@@ -42,10 +42,6 @@ namespace SectionListCommand.CS
                         names.Add(GetViewDraftingName_Koumoku(si, category));
                     }
                     // シート1枚の本体ビューは各 ViewLayout が名前を決めて GetViewDrafting で作る
-                    if (DevideViewDrafting)
-                    {
-                        names.AddRange(si.DrawElement.ViewDraftingNames);
-                    }
                     foreach (string name in names.Distinct())
                     {
                         ViewDrafting vd = FindViewDrafting(doc, name);
@@ -63,7 +59,7 @@ namespace SectionListCommand.CS
             }
             catch (Exception ex)
             {
-                AddError("", category + Texts.ErrorMessage_ViewDelNG + " エラーメッセージ:" + ex.Message, REXErrorLevel.Error);
+                AddError("", " エラーメッセージ:" + ex.Message, REXErrorLevel.Error);
                 return false;
             }
         }
@@ -223,12 +219,8 @@ namespace SectionListCommand.CS
                 return;
             }
             transaction.Start("CreateOuterLines");
-            XYZ a = new XYZ(c0.X - w, c0.Y - h, 0), b = new XYZ(c0.X + w, c0.Y - h, 0), c = new XYZ(c0.X + w, c0.Y + h, 0), d = new XYZ(c0.X - w, c0.Y + h, 0);
             CurveArray ca = new CurveArray();
-            ca.Append(CreateCurve(a, b, doc));
-            ca.Append(CreateCurve(b, c, doc));
-            ca.Append(CreateCurve(c, d, doc));
-            ca.Append(CreateCurve(d, a, doc));
+            CreateRectangle(doc, ca, new XYZ(c0.X - w, c0.Y - h, 0), 2 * w, 2 * h);
             CreateDetailCurve(doc, ca, sheet, DrawSetting_Common.LineKind1Id);
             transaction.Commit();
         }

@@ -84,22 +84,7 @@ namespace Autodesk.Revit.DB
     {
         internal Dimension() { }
         public Curve Curve { get; internal set; }
-        public ReferenceArray References { get; internal set; }
-        public DimensionType DimensionType => Document?.GetElement(TypeId) as DimensionType;
         public XYZ TextPosition { get; set; }
         public string ValueOverride { get; set; } = "";
-
-        /// <summary>The distance, along the dimension line, between the first and the last referenced curve.</summary>
-        public double? Value
-        {
-            get
-            {
-                var dir = (Curve as Line)?.Direction;
-                var pts = References.items.Select(r => (Document.GetElement(r.ElementId) as CurveElement)?.GeometryCurve?.GetEndPoint(0)).Where(p => p != null).ToList();
-                if (dir == null || pts.Count < 2) return null;
-                var along = pts.Select(p => p.X * dir.X + p.Y * dir.Y + p.Z * dir.Z).ToList();
-                return along.Max() - along.Min();
-            }
-        }
     }
 }

@@ -14,18 +14,15 @@ namespace Autodesk.Revit.DB
         private long nextId = 1000;
         internal Transaction OpenTransaction;
 
-        public Document(ApplicationServices.Application application, string title = "")
+        public Document(ApplicationServices.Application application)
         {
             Application = application;
-            Title = title;
             Create = new Creation.Document(this);
             ParameterBindings = new BindingMap(this);
             Settings = new Settings();
             ProjectInformation = Add(new ProjectInfo { Name = "Project Information" }, BuiltInCategory.OST_ProjectInformation);
         }
 
-        public string Title { get; }
-        public string PathName { get; internal set; } = "";
         public ApplicationServices.Application Application { get; }
         public Creation.Document Create { get; }
         public ProjectInfo ProjectInformation { get; }
@@ -72,7 +69,6 @@ namespace Autodesk.Revit.DB
             return true;
         }
 
-        public bool LoadFamily(string filename) => LoadFamily(filename, out _);
 
         // ---- stand-in helpers ----
 
@@ -128,10 +124,9 @@ namespace Autodesk.Revit.DB
         private List<Element> snapshot;
 
         public Transaction(Document document) { doc = document; }
-        public Transaction(Document document, string name) { doc = document; Name = name; }
-        public string Name { get; private set; }
+        public Transaction(Document document, string name) { doc = document; }
 
-        public TransactionStatus Start(string name) { Name = name; return Start(); }
+        public TransactionStatus Start(string name) => Start();
 
         public TransactionStatus Start()
         {
@@ -172,7 +167,6 @@ namespace Autodesk.Revit.DB
     {
         private readonly long category;
         public ElementCategoryFilter(BuiltInCategory category) { this.category = (long)category; }
-        public ElementCategoryFilter(ElementId categoryId) { category = categoryId.Value; }
         internal override bool Passes(Element e) => e.Category != null && e.Category.Id.Value == category;
     }
 
@@ -187,7 +181,6 @@ namespace Autodesk.Revit.DB
     {
         private readonly List<ElementFilter> filters;
         public LogicalOrFilter(IList<ElementFilter> filters) { this.filters = filters.ToList(); }
-        public LogicalOrFilter(ElementFilter filter1, ElementFilter filter2) { filters = new List<ElementFilter> { filter1, filter2 }; }
         internal override bool Passes(Element e) => filters.Any(f => f.Passes(e));
     }
 
@@ -215,7 +208,6 @@ namespace Autodesk.Revit.DB
         public FilteredElementCollector WhereElementIsNotElementType() => Where(e => !(e is ElementType));
 
         public IList<Element> ToElements() => this.ToList();
-        public ICollection<ElementId> ToElementIds() => this.Select(e => e.Id).ToList();
         public Element FirstElement() => this.FirstOrDefault();
         public ElementId FirstElementId() => FirstElement()?.Id ?? ElementId.InvalidElementId;
         public FilteredElementIterator GetElementIterator() => new FilteredElementIterator(this.ToList());
@@ -249,11 +241,6 @@ namespace Autodesk.Revit.DB
                 case Dimension d: d.Curve = d.Curve.Moved(translation); if (d.TextPosition != null) d.TextPosition = d.TextPosition + translation; break;
                 case null: throw new Exceptions.ArgumentsInconsistentException("The element does not exist: " + elementId);
             }
-        }
-
-        public static void MoveElements(Document document, ICollection<ElementId> elementIds, XYZ translation)
-        {
-            foreach (var id in elementIds) MoveElement(document, id, translation);
         }
     }
 }

@@ -210,9 +210,8 @@ namespace Autodesk.Revit.DB
 
     public class Category
     {
-        internal Category(BuiltInCategory builtIn, string name) { Id = new ElementId((long)builtIn); Name = name; }
+        internal Category(BuiltInCategory builtIn) { Id = new ElementId((long)builtIn); }
         public ElementId Id { get; }
-        public string Name { get; }
         public BuiltInCategory BuiltInCategory => (BuiltInCategory)Id.Value;
     }
 
@@ -222,7 +221,7 @@ namespace Autodesk.Revit.DB
         public Category get_Item(BuiltInCategory categoryId)
         {
             if (!items.TryGetValue((long)categoryId, out var c))
-                items[(long)categoryId] = c = new Category(categoryId, Enum.IsDefined(typeof(BuiltInCategory), categoryId) ? categoryId.ToString().Replace("OST_", "") : ((long)categoryId).ToString());
+                items[(long)categoryId] = c = new Category(categoryId);
             return c;
         }
     }

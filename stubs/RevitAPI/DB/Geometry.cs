@@ -17,7 +17,6 @@ namespace Autodesk.Revit.DB
         /// <summary>Set when the curve was read from an element's geometry with ComputeReferences.</summary>
         public Reference Reference { get; internal set; }
         public XYZ GetEndPoint(int index) => index == 0 ? start : end;
-        public abstract double Length { get; }
         /// <summary>A copy of this curve moved by the vector.</summary>
         public abstract Curve Moved(XYZ delta);
         internal Curve WithReference(Reference reference) { var c = Moved(XYZ.Zero); c.Reference = reference; return c; }
@@ -31,9 +30,7 @@ namespace Autodesk.Revit.DB
             if (endpoint1.DistanceTo(endpoint2) < 1e-9) throw new Exceptions.ArgumentsInconsistentException("The points are too close.");
             return new Line(endpoint1, endpoint2);
         }
-        public XYZ Direction { get { var d = end - start; return d / end.DistanceTo(start); } }
         public XYZ Origin => start;
-        public override double Length => start.DistanceTo(end);
         public override Curve Moved(XYZ delta) => new Line(start + delta, end + delta);
     }
 
@@ -57,7 +54,6 @@ namespace Autodesk.Revit.DB
         public XYZ XDirection { get; }
         public XYZ YDirection { get; }
         private XYZ PointAt(double a) => Center + XDirection * (Radius * Math.Cos(a)) + YDirection * (Radius * Math.Sin(a));
-        public override double Length => Radius * (EndAngle - StartAngle);
         public override Curve Moved(XYZ delta) => new Arc(Center + delta, Radius, StartAngle, EndAngle, XDirection, YDirection);
     }
 
@@ -82,10 +78,6 @@ namespace Autodesk.Revit.DB
         public double StartParameter { get; }
         public double EndParameter { get; }
         private XYZ PointAt(double a) => Center + XDirection * (RadiusX * Math.Cos(a)) + YDirection * (RadiusY * Math.Sin(a));
-        public override double Length
-        {
-            get { double l = 0; XYZ p = start; for (int i = 1; i <= 64; i++) { var q = PointAt(StartParameter + (EndParameter - StartParameter) * i / 64); l += p.DistanceTo(q); p = q; } return l; }
-        }
         public override Curve Moved(XYZ delta) => new Ellipse(Center + delta, RadiusX, RadiusY, XDirection, YDirection, StartParameter, EndParameter);
     }
 

@@ -43,7 +43,6 @@ namespace Autodesk.Revit.DB
         public Element Element { get; }
         public Definition Definition { get; }
         public StorageType StorageType { get; }
-        public bool HasValue { get; private set; }
 
         public double AsDouble() => StorageType == StorageType.Double ? d : 0;
         public int AsInteger() => StorageType == StorageType.Integer ? i : 0;
@@ -65,14 +64,14 @@ namespace Autodesk.Revit.DB
             return null;
         }
 
-        public bool Set(double value) { if (StorageType != StorageType.Double) return false; d = value; HasValue = true; return true; }
-        public bool Set(int value) { if (StorageType != StorageType.Integer) return false; i = value; HasValue = true; return true; }
-        public bool Set(string value) { if (StorageType != StorageType.String) return false; s = value; HasValue = true; return true; }
-        public bool Set(ElementId value) { if (StorageType != StorageType.ElementId || value is null) return false; id = value; HasValue = true; return true; }
+        public bool Set(double value) { if (StorageType != StorageType.Double) return false; d = value; return true; }
+        public bool Set(int value) { if (StorageType != StorageType.Integer) return false; i = value; return true; }
+        public bool Set(string value) { if (StorageType != StorageType.String) return false; s = value; return true; }
+        public bool Set(ElementId value) { if (StorageType != StorageType.ElementId || value is null) return false; id = value; return true; }
 
         internal Parameter CopyTo(Element owner)
         {
-            return new Parameter(owner, Definition, StorageType) { d = d, i = i, s = s, id = id, HasValue = HasValue };
+            return new Parameter(owner, Definition, StorageType) { d = d, i = i, s = s, id = id };
         }
     }
 
@@ -80,7 +79,6 @@ namespace Autodesk.Revit.DB
     {
         private readonly List<Parameter> items;
         internal ParameterSet(IEnumerable<Parameter> parameters) { items = parameters.ToList(); }
-        public int Size => items.Count;
         public IEnumerator GetEnumerator() => items.GetEnumerator();
     }
 
@@ -90,7 +88,6 @@ namespace Autodesk.Revit.DB
         public string Name { get; set; }
         public ForgeTypeId Type { get; set; }
         public bool Visible { get; set; } = true;
-        public Guid GUID { get; set; } = Guid.Empty;
     }
 
     /// <summary>A shared-parameter file: a plain text file of "GROUP name" and "PARAM group guid name datatype visible" lines.</summary>
@@ -129,7 +126,6 @@ namespace Autodesk.Revit.DB
         private readonly DefinitionFile file;
         private readonly List<DefinitionGroup> groups = new List<DefinitionGroup>();
         internal DefinitionGroups(DefinitionFile file) { this.file = file; }
-        public int Size => groups.Count;
         public DefinitionGroup get_Item(string name) => groups.FirstOrDefault(g => g.Name == name);
         public DefinitionGroup Create(string name)
         {
@@ -153,12 +149,11 @@ namespace Autodesk.Revit.DB
         private readonly DefinitionFile file;
         private readonly List<Definition> items = new List<Definition>();
         internal Definitions(DefinitionFile file) { this.file = file; }
-        public int Size => items.Count;
         internal void Add(Definition d) => items.Add(d);
         public Definition get_Item(string name) => items.FirstOrDefault(d => d.Name == name);
         public Definition Create(ExternalDefinitionCreationOptions options)
         {
-            var d = new ExternalDefinition(options.Name, options.Type, options.GUID == Guid.Empty ? Guid.NewGuid() : options.GUID, options.Visible);
+            var d = new ExternalDefinition(options.Name, options.Type, Guid.NewGuid(), options.Visible);
             items.Add(d);
             file.Save();
             return d;
@@ -169,7 +164,6 @@ namespace Autodesk.Revit.DB
     public class CategorySet : IEnumerable
     {
         private readonly List<Category> items = new List<Category>();
-        public int Size => items.Count;
         public bool Insert(Category category) { if (category == null || Contains(category)) return false; items.Add(category); return true; }
         public bool Contains(Category category) => items.Any(c => c.Id == category.Id);
         public IEnumerator GetEnumerator() => items.GetEnumerator();
@@ -191,9 +185,7 @@ namespace Autodesk.Revit.DB
         private readonly Document doc;
         private readonly Dictionary<Definition, Binding> map = new Dictionary<Definition, Binding>();
         internal BindingMap(Document doc) { this.doc = doc; }
-        public int Size => map.Count;
         public bool Contains(Definition definition) => map.Keys.Any(d => d.Name == definition.Name);
-        public Binding get_Item(Definition definition) => map.FirstOrDefault(p => p.Key.Name == definition.Name).Value;
         public bool Insert(Definition definition, Binding binding)
         {
             if (definition == null || !(binding is ElementBinding eb) || Contains(definition)) return false;

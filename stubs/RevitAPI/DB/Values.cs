@@ -8,9 +8,6 @@ namespace Autodesk.Revit.DB
     {
         public static readonly ElementId InvalidElementId = new ElementId(-1L);
         public ElementId(long id) { Value = id; }
-        public ElementId(int id) { Value = id; }
-        public ElementId(BuiltInCategory category) { Value = (long)category; }
-        public ElementId(BuiltInParameter parameter) { Value = (long)parameter; }
         public long Value { get; }
         public bool Equals(ElementId other) => !(other is null) && other.Value == Value;
         public override bool Equals(object obj) => Equals(obj as ElementId);
@@ -33,9 +30,7 @@ namespace Autodesk.Revit.DB
         public double DistanceTo(XYZ p) { var d = this - p; return Math.Sqrt(d.X * d.X + d.Y * d.Y + d.Z * d.Z); }
         public static XYZ operator +(XYZ a, XYZ b) => new XYZ(a.X + b.X, a.Y + b.Y, a.Z + b.Z);
         public static XYZ operator -(XYZ a, XYZ b) => new XYZ(a.X - b.X, a.Y - b.Y, a.Z - b.Z);
-        public static XYZ operator -(XYZ a) => new XYZ(-a.X, -a.Y, -a.Z);
         public static XYZ operator *(XYZ a, double d) => new XYZ(a.X * d, a.Y * d, a.Z * d);
-        public static XYZ operator *(double d, XYZ a) => a * d;
         public static XYZ operator /(XYZ a, double d) => new XYZ(a.X / d, a.Y / d, a.Z / d);
         public override string ToString() => "(" + X + ", " + Y + ", " + Z + ")";
     }
@@ -64,21 +59,14 @@ namespace Autodesk.Revit.DB
         public byte Blue { get; set; }
     }
 
-    /// <summary>A plain 2D rectangle in sheet units.</summary>
+    /// <summary>Named by an alias only.</summary>
     public class Rectangle
     {
-        public Rectangle(int left, int top, int right, int bottom) { Left = left; Top = top; Right = right; Bottom = bottom; }
-        public int Left { get; set; }
-        public int Top { get; set; }
-        public int Right { get; set; }
-        public int Bottom { get; set; }
     }
 
-    /// <summary>Converts between internal units (feet) and millimetres.</summary>
+    /// <summary>Named by an alias only.</summary>
     public static class UnitUtils
     {
-        public static double ConvertFromInternalUnits(double value, ForgeTypeId unit) => unit == UnitTypeId.Millimeters ? value * 304.8 : value;
-        public static double ConvertToInternalUnits(double value, ForgeTypeId unit) => unit == UnitTypeId.Millimeters ? value / 304.8 : value;
     }
 
     public class ForgeTypeId : IEquatable<ForgeTypeId>
@@ -86,7 +74,6 @@ namespace Autodesk.Revit.DB
         public ForgeTypeId() : this("") { }
         public ForgeTypeId(string typeId) { TypeId = typeId ?? ""; }
         public string TypeId { get; }
-        public bool Empty() => TypeId.Length == 0;
         public bool Equals(ForgeTypeId other) => !(other is null) && other.TypeId == TypeId;
         public override bool Equals(object obj) => Equals(obj as ForgeTypeId);
         public override int GetHashCode() => TypeId.GetHashCode();
@@ -106,12 +93,6 @@ namespace Autodesk.Revit.DB
         {
             public static ForgeTypeId Text { get; } = new ForgeTypeId("spec:string.text");
         }
-    }
-
-    public static class UnitTypeId
-    {
-        public static ForgeTypeId Millimeters { get; } = new ForgeTypeId("unit:millimeters");
-        public static ForgeTypeId Feet { get; } = new ForgeTypeId("unit:feet");
     }
 
     public enum StorageType { None = 0, Integer = 1, Double = 2, String = 3, ElementId = 4 }

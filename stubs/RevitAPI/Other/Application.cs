@@ -45,7 +45,6 @@ namespace Autodesk.Revit.UI
     {
         public UIDocument(Document document) { Document = document; }
         public Document Document { get; }
-        public View ActiveView { get => Document.ActiveView; set => Document.ActiveView = value; }
     }
 }
 

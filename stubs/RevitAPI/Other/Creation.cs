@@ -36,10 +36,8 @@ namespace Autodesk.Revit.Creation
         {
             if (view == null || line == null || references == null || references.Size < 2)
                 throw new Exceptions.ArgumentsInconsistentException("A dimension needs a view, a line and two references.");
-            var refs = new ReferenceArray();
-            foreach (Reference r in references) refs.Append(r);
             var typeId = dimensionType?.Id ?? new FilteredElementCollector(doc).OfClass(typeof(DimensionType)).FirstElementId();
-            var d = new Dimension { Curve = line, References = refs, TypeId = typeId, TextPosition = (line.GetEndPoint(0) + line.GetEndPoint(1)) / 2 };
+            var d = new Dimension { Curve = line, TypeId = typeId, TextPosition = (line.GetEndPoint(0) + line.GetEndPoint(1)) / 2 };
             return doc.AddInView(d, view, BuiltInCategory.OST_Dimensions);
         }
 

@@ -32,14 +32,12 @@ namespace HostStandIn
 
         public static Document Load(string path, Autodesk.Revit.ApplicationServices.Application application = null)
         {
-            var doc = Parse(File.ReadAllText(path, Encoding.UTF8), application, Path.GetFileNameWithoutExtension(path));
-            doc.PathName = Path.GetFullPath(path);
-            return doc;
+            return Parse(File.ReadAllText(path, Encoding.UTF8), application);
         }
 
-        public static Document Parse(string text, Autodesk.Revit.ApplicationServices.Application application = null, string title = "model")
+        public static Document Parse(string text, Autodesk.Revit.ApplicationServices.Application application = null)
         {
-            var doc = new Document(application ?? new Autodesk.Revit.ApplicationServices.Application(), title);
+            var doc = new Document(application ?? new Autodesk.Revit.ApplicationServices.Application());
             var blocks = new List<(string head, int line, List<(string key, string value, int line)> props)>();
             int n = 0;
             foreach (var raw in text.Replace("\r", "").Split('\n'))

@@ -61,71 +61,29 @@ Namespace CommonLibrary.SCNetworkProtect
         End Function
     End Class
 
-    ''' <summary>Result of an asynchronous call: the encrypted XML string the service answered.</summary>
-    Public Class StringResultCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-
-        Private ReadOnly results() As Object
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), String)
-            End Get
-        End Property
-    End Class
-
+    ''' <summary>Argument types that Reference.vb's completion delegates name; no asynchronous call is made.</summary>
     Public Class ADLoginCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Class ADLicenseRequestCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Class ADLicenseRegetCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Class ADLicenseReturnCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Class BDLicenseRequestCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Class BDLicenseInfoCompletedEventArgs
-        Inherits StringResultCompletedEventArgs
-
-        Friend Sub New(ByVal results() As Object, ByVal exception As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
+        Inherits EventArgs
     End Class
 
 End Namespace
