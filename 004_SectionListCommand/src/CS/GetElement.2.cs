@@ -91,6 +91,7 @@ namespace SectionListCommand.CS
             string TargetLocation = "";
             string strName = "";
             Boolean bCheckOK = true;
+            Boolean bFound = false;
             Infostruct clm = new Infostruct();
             string BuzaiKind = "";
 
@@ -171,6 +172,7 @@ namespace SectionListCommand.CS
                     if (strName == DetailInfo_SCC[i].Column[j].Name)
                     {
 
+                        bFound = true;
                         // LayoutJidou as the target level accepts the element whatever its
                         // reference level is.
                         if (TargetLocation == Texts.LayoutJidou)
@@ -195,7 +197,7 @@ namespace SectionListCommand.CS
                 }
 
                 // Stops at the first detail block where a column with this name was accepted.
-                if (bCheckOK)
+                if (bCheckOK && bFound)
                 {
                     break;
                 }
@@ -276,6 +278,15 @@ namespace SectionListCommand.CS
                 if (ft == FamilyType.NoType)
                 {
                     continue;
+                }
+                for (var i = 0; i < FamilySetting_Common.Fugo.Count; i++)
+                {
+                    var param = symbol.LookupParameter(FamilySetting_Common.Fugo[i]);
+                    if (param != null && param.AsString() != null && param.AsString() != "")
+                    {
+                        Clm.Name = param.AsString();
+                        break;
+                    }
                 }
                 if (Clm.Name == null || Clm.Name == "")
                 {
