@@ -1321,6 +1321,13 @@ namespace SectionListCommand.CS
                         LevelCheck_After_GGG[i] = true;
                     }
                 }
+                for (int i = 0; i < LevelCheck_GGG.Length; i++)
+                {
+                    if (newInfostruct.Level1 - 1 <= i && i <= newInfostruct.Level2)
+                    {
+                        LevelCheck_GGG[i] = true;
+                    }
+                }
                 Buffer_01.Add(newInfostruct);
             }
             LayoutData_GGG_ = Buffer_01;
@@ -1380,9 +1387,9 @@ namespace SectionListCommand.CS
                     }
                 }
                 Buffer_02.Add(newInfostruct);
-                // UpperGirder and FB hold whatever the last element of the second pass left in
-                // them, not values tied to this entry.
-                if (UpperGirder && !FB)
+                // Entries here were collected as upper non-foundation girders, so their span is
+                // recorded as occupied.
+                if (!newInfostruct.IsFoundationGirder())
                 {
                     if (JudgeType.IsS_Girder(newInfostruct.Type))
                     {
@@ -1461,6 +1468,13 @@ namespace SectionListCommand.CS
                     if (newInfostruct.Level2 == i)
                     {
                         LevelCheck_After_HECOS[i] = true;
+                    }
+                }
+                for (int i = 0; i < LevelCheck_HECOS.Length; i++)
+                {
+                    if (newInfostruct.Level1 - 1 <= i && i <= newInfostruct.Level2)
+                    {
+                        LevelCheck_HECOS[i] = true;
                     }
                 }
                 Buffer_03.Add(newInfostruct);
@@ -1631,10 +1645,10 @@ namespace SectionListCommand.CS
 
             if (Common.DrawSetting_HECOS.ListFile != Texts.SelectNotDraw)
             {
-                // HECOS, BBB, FGG, FBB and the non-OptionFlag3 SBB are laid out against LV_Origin,
-                // while GGG and SGG use their checked level lists.
+                // BBB, FGG, FBB and the non-OptionFlag3 SBB are laid out against LV_Origin,
+                // while GGG, SGG and HECOS use their checked level lists.
                 CalcRows_Col_Gir(Texts.Category_HECOS, LayoutData_HECOS_, out Common.Info_HECOS, LevelCheck_After_HECOS, Level1SelectData_HECOS, Common.NameList_HECOS,
-                                     out Common.DrawList_HECOS, out Common.DrawList_HECOS_InfoInd, out Common.SheetRowInfo_HECOS, out Common.Width_HECOS, Common.LV_Origin);
+                                     out Common.DrawList_HECOS, out Common.DrawList_HECOS_InfoInd, out Common.SheetRowInfo_HECOS, out Common.Width_HECOS, CheckedLevelNum_HECOS);
             }
 
             if (Common.DrawSetting_BBB.ListFile != Texts.SelectNotDraw)
