@@ -203,7 +203,7 @@ namespace SectionListCommand.CS
                             //初期化          
                             rowdata = new RowStruct();
                             rowdata.Level1 = i + Common.Idx1;             //行最上階の軸組図上の階数を記憶
-                            rowdata.Kai1 = LVList[i].Name;
+                            if (i < LVList.Count) rowdata.Kai1 = LVList[i].Name;
                             first = false;
                         }
                         else
@@ -329,10 +329,10 @@ namespace SectionListCommand.CS
                 //行データへの設定は１行目を飛ばす
                 if (i > Common.Idx0)
                 {
-                    // A bound of exactly 0 is treated as unset, and the value from Init is kept. A
+                    // A bound of exactly 0 or the seeded extreme value is treated as unset, and the value from Init is kept. A
                     // real level at elevation 0 is therefore also replaced by the default.
-                    SheetRowInfo[i].BottomLevel = RowList[i - Common.Idx1].BottomLevel == 0 ? SheetRowInfo[i].BottomLevel : RowList[i - Common.Idx1].BottomLevel;
-                    SheetRowInfo[i].TopLevel = RowList[i - Common.Idx1].TopLevel == 0 ? SheetRowInfo[i].TopLevel : RowList[i - Common.Idx1].TopLevel;
+                    SheetRowInfo[i].BottomLevel = RowList[i - Common.Idx1].BottomLevel == 0 || RowList[i - Common.Idx1].BottomLevel == double.MaxValue ? SheetRowInfo[i].BottomLevel : RowList[i - Common.Idx1].BottomLevel;
+                    SheetRowInfo[i].TopLevel = RowList[i - Common.Idx1].TopLevel == 0 || RowList[i - Common.Idx1].TopLevel == double.MinValue ? SheetRowInfo[i].TopLevel : RowList[i - Common.Idx1].TopLevel;
                     SheetRowInfo[i].Disp_Joint = RowList[i - Common.Idx1].Disp_Joint;
                 }
             }
@@ -658,9 +658,9 @@ namespace SectionListCommand.CS
                 param = symbol.LookupParameter(Common.FamilySetting_Common.Kai1[i]);
                 if (param != null)
                 {
-                    // AsString can return null for a non-string or unset parameter, and
-                    // ConvKaiName calls Contains on it.
-                    buffString = param.AsString();
+                    // AsString can return null for a non-string or unset parameter, so an
+                    // empty string is passed to ConvKaiName instead.
+                    buffString = param.AsString() ?? "";
                     clm.Kai1 = ConvKaiName(buffString);
                     break;
                 }
@@ -672,7 +672,7 @@ namespace SectionListCommand.CS
                 param = symbol.LookupParameter(Common.FamilySetting_Common.Kai2[i]);
                 if (param != null)
                 {
-                    buffString = param.AsString();
+                    buffString = param.AsString() ?? "";
                     clm.Kai2 = ConvKaiName(buffString);
                     break;
                 }
@@ -888,6 +888,7 @@ namespace SectionListCommand.CS
 
             buff.Add(namelist[0]);
             asort.Add(sort[0]);
+            int groupStart = 0;
 
             // Sorting only happens inside runs of neighbouring names that share the same letters.
             // The runs themselves keep their input order.
@@ -896,6 +897,7 @@ namespace SectionListCommand.CS
                 //異なる文字列の場合は、
                 if (ali[i] != ali[i - 1])
                 {
+                    groupStart = i;
                     buff.Add(namelist[i]);
                     asort.Add(sort[i]);
                 }
@@ -905,10 +907,10 @@ namespace SectionListCommand.CS
                     bool find = false;
                     int index = 0;
                     //昇順でソートさせていく
-                    for (int j = i - 1; j >= 0; j--)
+                    for (int j = i - 1; j >= groupStart; j--)
                     {
-                        // The scan walks backward over the whole buffer, not only the current
-                        // group. It stops at the first value that is less than or equal to the new
+                        // The scan walks backward over the current group only. It stops at the
+                        // first value that is less than or equal to the new
                         // one.
                         if (sort[i] >= asort[j])
                         {
