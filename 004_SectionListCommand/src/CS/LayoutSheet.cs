@@ -1030,9 +1030,9 @@ namespace SectionListCommand.CS
                                                 {
                                                     if (Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
                                                     {
-                                                        // In the Moji modes, column 1 of the row holds the
-                                                        // label that is compared.
-                                                        if (DGV_List.Rows[i].Cells[1].Value.ToString() == Common.LayoutSheets[m].DetailSettingList[l].Row[j].Name1)
+                                                        // In the Moji modes, the row label column (0 for Moji3,
+                                                        // 1 otherwise) holds the label that is compared.
+                                                        if (DGV_List.Rows[i].Cells[Common.LayoutModeMoji3 ? 0 : 1].Value.ToString() == Common.LayoutSheets[m].DetailSettingList[l].Row[j].Name1)
                                                         {
                                                             overlapCount += 1;
                                                             if (overlapToolTips != "")
