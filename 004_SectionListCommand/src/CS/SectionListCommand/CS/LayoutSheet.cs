@@ -920,10 +920,10 @@ namespace SectionListCommand.CS.SectionListCommand.CS
                                             {
                                                 if (Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
                                                 {
-                                                    // Text-list rows carry their label in cell 1, and
-                                                    // default columns carry theirs in row 1; both must
-                                                    // hold a value, since ToString is called on them.
-                                                    if (DGV_List.Rows[r0].Cells[1].Value.ToString() == Common.LayoutSheets[i].DetailSettingList[j].Row[k].Name1)
+                                                    // Text-list rows compare the row label found by
+                                                    // GetIndexR, and default columns carry theirs in row 1,
+                                                    // which must hold a value, since ToString is called on it.
+                                                    if (LayoutTATEs[indexR1] == Common.LayoutSheets[i].DetailSettingList[j].Row[k].Name1)
                                                     {
                                                         cy++;
                                                         if (message != "")
