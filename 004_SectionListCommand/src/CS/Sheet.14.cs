@@ -348,8 +348,8 @@ namespace SectionListCommand.CS
                                                       j, ref param, ref paramU, ref paramD, temp_Type, repeat, category, Info[k].Fc);
 
                                     // With OptionFlag3 set, a member only counts as the same as
-                                    // its neighbour if both edge types match. Note that either
-                                    // mismatch clears only bitmap_U.
+                                    // its neighbour if both edge types match. A mismatch above
+                                    // clears bitmap_U and one below clears bitmap_D.
                                     if (SCNPData.OptionFlag3)
                                     {
                                         int preIndex = -1;
@@ -368,7 +368,7 @@ namespace SectionListCommand.CS
                                         {
                                             if (Info[k].EdgeTypee_Inatance != Info[preIndex].EdgeTypee_Inatance || Info[k].EdgeTypes_Inatance != Info[preIndex].EdgeTypes_Inatance)
                                             {
-                                                bitmap_U = false;
+                                                bitmap_D = false;
                                             }
                                         }
                                     }
@@ -769,10 +769,10 @@ namespace SectionListCommand.CS
                     {
                         switch (Same_LCR)
                         {
-                            case 4:
+                            case 3: case 4:
                                 Width[j] = mul_Width * 3;
                                 break;
-                            case 2: case 3:
+                            case 2:
                                 Width[j] = mul_Width * 2;
                                 break;
                             default:
