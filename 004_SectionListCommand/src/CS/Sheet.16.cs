@@ -968,10 +968,10 @@ namespace SectionListCommand.CS
                 int wgAB = 1;
                 int hrAB = 0;
                 // The info indexes of the single source row are refilled row by row, wrapping at
-                // WidthList.Length, starting at row 1.
+                // WidthList.Length, mirrored like the rows of DrawList above.
                 for (int i = 0; i <= DrawList_InfoInd.GetUpperBound(1); i++)
                 {
-                    infoIndex[wgAB, hrAB] = DrawList_InfoInd[1, i];
+                    infoIndex[sheetCellCount + 1 - wgAB, hrAB] = DrawList_InfoInd[1, i];
                     if (hrAB == WidthList.Length - 1)
                     {
                         wgAB += 1;
