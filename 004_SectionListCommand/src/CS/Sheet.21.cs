@@ -581,8 +581,8 @@ namespace SectionListCommand.CS
                                 {
                                     drawFugo = false;
                                 }
-                                // An empty cell is still drawn as a frame. IsNotUse stays true for
-                                // the rest of the row, which suppresses the section drawing and,
+                                // An empty cell is still drawn as a frame. IsNotUse is true for
+                                // that cell only, which suppresses the section drawing and,
                                 // for some categories, the mark.
                                 if (DrawList[i, k] == null)
                                 {
@@ -590,6 +590,7 @@ namespace SectionListCommand.CS
                                 }
                                 else
                                 {
+                                    IsNotUse = false;
                                     // Entries that do not belong to this cell are skipped without
                                     // drawing anything.
                                     if (Info[j2].eID == null || DrawList[i, k] != Info[j2].eID) continue;
@@ -930,7 +931,7 @@ namespace SectionListCommand.CS
                                                     continue;
                                                 if (Info[j3].eID == null)
                                                     continue;
-                                                if (DrawList[i, k] != Info[j3].eID)
+                                                if (DrawList[i, k3] != Info[j3].eID)
                                                     continue;
 
                                                 if (category == Texts.Category_WWW || category == Texts.Category_BWW)
