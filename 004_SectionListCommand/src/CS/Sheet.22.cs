@@ -1126,7 +1126,7 @@ namespace SectionListCommand.CS
                                                     // / " only when it differs from the first.
                                                     if ((prm_wal.O_Yoko_O_D1 == prm_wal.O_Yoko_O_D1_2 && prm_wal.O_Yoko_O_D2 == prm_wal.O_Yoko_O_D2_2 &&
                                                         prm_wal.O_Yoko_O_Pitch == prm_wal.O_Yoko_O_Pitch_2) ||
-                                                        ((prm_wal.O_Yoko_O_D1 <= 0 && prm_wal.O_Yoko_O_D2 <= 0) || prm_wal.O_Yoko_O_Pitch <= 0))
+                                                        ((prm_wal.O_Yoko_O_D1_2 <= 0 && prm_wal.O_Yoko_O_D2_2 <= 0) || prm_wal.O_Yoko_O_Pitch_2 <= 0))
                                                     {
                                                         if (prm_wal.O_Yoko_O_D2 > 0)
                                                         {
@@ -1262,7 +1262,7 @@ namespace SectionListCommand.CS
                                                 {
                                                     if ((prm_wal.I_Yoko_O_D1 == prm_wal.I_Yoko_O_D1_2 && prm_wal.I_Yoko_O_D2 == prm_wal.I_Yoko_O_D2_2 &&
                                                         prm_wal.I_Yoko_O_Pitch == prm_wal.I_Yoko_O_Pitch_2) ||
-                                                        ((prm_wal.I_Yoko_O_D1 <= 0 && prm_wal.I_Yoko_O_D2 <= 0) || prm_wal.I_Yoko_O_Pitch <= 0))
+                                                        ((prm_wal.I_Yoko_O_D1_2 <= 0 && prm_wal.I_Yoko_O_D2_2 <= 0) || prm_wal.I_Yoko_O_Pitch_2 <= 0))
                                                     {
                                                         if (prm_wal.I_Yoko_O_D2 > 0)
                                                         {
