@@ -488,11 +488,10 @@ namespace SectionListCommand.CS
                                     }
 
                                     // A zero row height falls back to the steel height setting.
-                                    // tekkotsuHeight is already in feet here, and mm2ft is applied
-                                    // to it a second time.
+                                    // tekkotsuHeight is already in feet here and is only scaled.
                                     if (kanagukiWakuY == 0)
                                     {
-                                        kanagukiWakuY = mm2ft(tekkotsuHeight, 0);
+                                        kanagukiWakuY = tekkotsuHeight * ExchangeTextScale;
                                     }
 
                                     // An empty cell (a null DrawList entry) keeps the reset
@@ -799,13 +798,14 @@ namespace SectionListCommand.CS
                                                        true, true);
 
                                           trans.Start("ViewLayout");
+                                          TmpKoumoku = false;
                                       }
                                       else
                                       {
                                           // With the header turned off, any header viewport left
                                           // from a previous run is removed, but only once per
                                           // sheet, on the first row.
-                                          if (isFirstRow)
+                                          if (isFirstRow && !set.Koumoku)
                                           {
                                               Delete_ViewPort(ndk as ViewDrafting, doc);
                                           }
