@@ -869,8 +869,8 @@ namespace SectionListCommand.CS
 
                                                                 // A direct name match in col_rc overrides and
                                                                 // completes the RC match. Without it, columninfo_ss
-                                                                // copies columninfo_rc, which fails if that is also
-                                                                // null and sends the sheet to the catch block.
+                                                                // copies columninfo_rc, and stays null if that is
+                                                                // also null.
                                                                 if (idxRC >= 0)
                                                                 {
                                                                     FamilySymbol familyS = (doc.GetElement(col_rc[idxRC].eID) as FamilyInstance).Symbol;
@@ -885,7 +885,7 @@ namespace SectionListCommand.CS
                                                                 }
                                                                 else
                                                                 {
-                                                                    columninfo_ss = columninfo_rc.Clone();
+                                                                    columninfo_ss = columninfo_rc?.Clone();
                                                                 }
 
                                                                 if (idxS >= 0)
@@ -1291,7 +1291,7 @@ namespace SectionListCommand.CS
                                                         y = y - (ft2mm(ListParameter_Aki_T, 0) - ft2mm(position.V, 0) / ss);
 
 
-                                                        PostViewDrafting(doc, vd, TR, ca1, vshe, sheetMax, sheetMin, x, y, U, p2.Y - p1.Y, ss, true, true);
+                                                        PostViewDrafting(doc, vd, TR, ca1, vshe, sheetMax, sheetMin, x, y, U, -p1.Y, ss, true, true);
                                                         TR.Start("ViewLayout");
                                                         position = new UV(position.U + U, position.V);
                                                     }
@@ -1320,7 +1320,7 @@ namespace SectionListCommand.CS
                         //別ビューの場合はWakuWidthが0で置かれるので条件分岐で位置合わせ
                         else
                         {
-                            position = new UV(0, position.V + (p2.Y - p1.Y));
+                            position = new UV(0, position.V + p1.Y);
                         }
 
                     }
