@@ -679,7 +679,7 @@ namespace SectionListCommand.CS
 													//偶数
                                                     double cnt = (i - 1) / 2 + 1;
 													double moveEX = pitchYft * Math.Cos(angle1) * cnt;
-													double moveSY=stepY * cnt;
+													double moveSY=stepX * cnt;
 													double moveEY=pitchYft * Math.Sin(angle1) * cnt;
 													sx1=leftX;
 													sy1=bottomY+moveSY;
@@ -1301,7 +1301,7 @@ namespace SectionListCommand.CS
 								double edge2 = pt.X - BX2 / 2 + cutX + slideX;
 								double edge3 = pt.X + BX2 / 2 - cutX - slideX;
 								double edge4 = pt.X + BX2 / 2 - cover;
-								double edgeY = pt.Y - BY2 / 2 + cover;
+								double edgeY = pt.Y - BY2 / 2 + cutY + slideY;
 								List<RebarLayoutStructure> listHorizontal = new List<RebarLayoutStructure>();
 								List<RebarLayoutStructure> listVertical = new List<RebarLayoutStructure>();
 								if (mode == 0)
@@ -1311,38 +1311,42 @@ namespace SectionListCommand.CS
 									for (int i = 1; i <= NumY; i++)
 									{
 										double lx = minX + pitchV * (i - 1);
-										double ly = maxY;
-										if (lx > edge1 && lx < edge3)
+										double ly = minY;
+										if (lx < edge2)
 										{
-											ly -= (lx - edge1) * Math.Tan(ang1);
+											ly += (edge2 - lx) * Math.Tan(ang1);
 										}
-										if (lx > edge2 && lx < edge4)
+										if (lx > edge3)
 										{
-											ly -= (lx - edge2) * Math.Tan(ang1);
+											ly += (lx - edge3) * Math.Tan(ang1);
 										}
-										listVertical.Add(new RebarLayoutStructure(lx, minY, lx, ly));
+										listVertical.Add(new RebarLayoutStructure(lx, ly, lx, maxY));
 									}
 									for (int i = 1; i <= NumX; i++)
 									{
 										double ly = minY + pitchH * (i - 1);
 										double lx1 = minX;
 										double lx2 = maxX;
-										if (ly > edgeY)
+										if (ly < edgeY)
 										{
-											double shift = (ly - edgeY) / Math.Tan(ang1);
+											double shift = (edgeY - ly) / Math.Tan(ang1);
 											lx1 += shift;
 											lx2 -= shift;
 										}
 										listHorizontal.Add(new RebarLayoutStructure(lx1, ly, lx2, ly));
 									}
 								}
+								else
+								{
+									CalcRebarLayoutConsiderPile2(paramKiso, minX, maxX, minY, maxY, KuiPos, NumX, NumY, ref listHorizontal, ref listVertical, pt, set);
+								}
 								if (KeiY != "" && NumY > 0 && KindY != "")
 								{
-									XYZ q1 = new XYZ(pt.X - BX2 / 2 + cover, pt.Y - BY2 / 2 - cover, 0);
-									XYZ q2 = new XYZ(pt.X - BX2 / 2 + cutX + slideX, pt.Y + BY2 / 2 + cover, 0);
+									XYZ q1 = new XYZ(pt.X - BX2 / 2 + cover, pt.Y + BY2 / 2 - cover, 0);
+									XYZ q2 = new XYZ(pt.X - BX2 / 2 + cutX + slideX, pt.Y - BY2 / 2 + cover, 0);
 									XYZ q3 = new XYZ(pt.X - BX2 / 2 + cover, pt.Y - BY2 / 2 + cutY + slideY, 0);
 									XYZ q4 = new XYZ(pt.X + BX2 / 2 - cover, pt.Y - BY2 / 2 + cutY + slideY, 0);
-									XYZ q5 = new XYZ(pt.X + BX2 / 2 - cutX - slideX, pt.Y - BY2 / 2 - cover, 0);
+									XYZ q5 = new XYZ(pt.X + BX2 / 2 - cutX - slideX, pt.Y - BY2 / 2 + cover, 0);
 									XYZ q6 = new XYZ(pt.X + BX2 / 2 - cover, pt.Y + BY2 / 2 - cover, 0);
 									c1 = Common.CreateCurve(q2, q5, doc);
 									CA2.Append(c1);
