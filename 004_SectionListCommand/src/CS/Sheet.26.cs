@@ -340,13 +340,22 @@ namespace SectionListCommand.CS
 				}
 			}
 
+			KuiLayoutXpos.Sort(delegate (RebarLayoutStructure a, RebarLayoutStructure b)
+			{
+				return a.sx.CompareTo(b.sx);
+			});
+			KuiLayoutYpos.Sort(delegate (RebarLayoutStructure a, RebarLayoutStructure b)
+			{
+				return a.sy.CompareTo(b.sy);
+			});
+
 			List<RebarLayoutStructure> KisoAreaX = new List<RebarLayoutStructure>();
 			List<RebarLayoutStructure> KisoAreaY = new List<RebarLayoutStructure>();
 
 			// 基礎鉄筋決定
 			if (KuiLayoutXpos.Count == 0) { KisoAreaX.Add(new RebarLayoutStructure(SX, SY, EX, EY)); }
-			// The footing is cut into the areas between the blocked bands, using the bands in the
-			// order they were added. Only zero to three distinct bands are handled; more leaves
+			// The footing is cut into the areas between the blocked bands, using the bands in
+			// ascending order of position. Only zero to three distinct bands are handled; more leaves
 			// the area list empty.
 			if (KuiLayoutXpos.Count == 1)
 			{
