@@ -439,7 +439,7 @@ namespace SectionListCommand.CS
                         // value wins. A null AsString result is treated as "".
                         for (int i = 0; i < count; i++)
                         {
-                            Parameter parameter2 = symbol2.LookupParameter(Common.FamilySetting_Common.Fugo[i]);
+                            Parameter parameter2 = item.F.Symbol.LookupParameter(Common.FamilySetting_Common.Fugo[i]);
                             if (parameter2 != null)
                             {
                                 text = parameter2.AsString() ?? "";
