@@ -14,15 +14,14 @@ namespace SectionListCommand.CS
     {
         /// <summary>
         /// Sets the cell extents and bar data for one column or beam section, or for the B and T
-        /// sections side by side. D is overwritten as the loop counter, so its incoming value is
-        /// never read. When DanmenNum is 2, the outputs end up holding the second (T) section's
-        /// values, because each pass overwrites them. When DanmenNum is zero or less, the loop
-        /// never runs and every output keeps the zero or empty default below.
+        /// sections side by side. When DanmenNum is 2, D selects the section: 1 gives the first
+        /// (B) section and any other value gives the second (T) section. When DanmenNum is zero
+        /// or less, nothing is set and every output keeps the zero or empty default below.
         /// </summary>
         internal static void Get_Params_Col_Draw(List<Common.Infostruct> Info, int Infoind, int DanmenNum, int D, FamilyParamerterStruct_Col param1, double Scale, double H_Danmen12, double W_Danmen2, XYZ sp, XYZ ep, double DimensionCorrection, out double XPosLeft, out double XPosRight, out double YPosTop, out double YPosBottom, out double RebarSizeR_F, out double RebarSizeR_H, out string SizeR_F, out string SizeR_H, out int RebarNumMainZ_F1, out int RebarNumMainZ_H1, out int RebarNumMainZ_F2, out int RebarNumMainZ_H2, out int RebarNumMainY_F1, out int RebarNumMainY_H1, out int RebarNumMainY_F2, out int RebarNumMainY_H2, out int RebarNumHoopZ, out int RebarNumHoopY)
         {
             // Defaults are needed because every out parameter must be assigned before return, even
-            // if the loop does not run.
+            // if no section is set.
             XPosLeft = 0;
             XPosRight = 0;
             YPosTop = 0;
@@ -49,9 +48,9 @@ namespace SectionListCommand.CS
             RebarNumHoopZ = 0;
             RebarNumHoopY = 0;
 
-            // The loop covers single-section and two-section layouts. Each pass assigns every
+            // This covers single-section and two-section layouts. Each branch assigns every
             // output.
-            for (D = 1; D <= DanmenNum; D++)
+            if (DanmenNum >= 1)
             {
                 if (DanmenNum == 1)
                 {
