@@ -228,13 +228,13 @@ namespace SectionListCommand.CS
                     }
 
                     BDz_2 = Common.mm2ft(param.BDz / 2, 0);
-                    // The single-section branch matches only 106 and 107, while the two-section
-                    // branches also match 206 and 207.
-                    if (Info[Infoind].Type == 106)
+                    // The single-section branch matches 106/206 and 107/207, as the two-section
+                    // branches do.
+                    if (Info[Infoind].Type == 106 || Info[Infoind].Type == 206)
                     {
                         BZA_2 = Common.mm2ft((double)param.BDz - ((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
                     }
-                    else if (Info[Infoind].Type == 107)
+                    else if (Info[Infoind].Type == 107 || Info[Infoind].Type == 207)
                     {
                         BZA_2 = Common.mm2ft(((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
                     }
@@ -435,9 +435,9 @@ namespace SectionListCommand.CS
                     {
                         BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.TYA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.TYA, 0);
-                        // This branch subtracts TYB twice instead of BYB + TYB, so its spacing
-                        // differs from the square and round branches.
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.TYB + param.TYB, 0)) * 3 / 4;
+                        // This branch uses BYB + TYB, so its spacing matches the square and round
+                        // branches.
+                        BDy_1_1 = sp.X + Common.mm2ft((double)param.BYB, 0) + (W_Danmen2 - Common.mm2ft((double)param.BYB + param.TYB, 0)) * 3 / 4;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.TYB, 0);
                     }
                 }
