@@ -701,7 +701,7 @@ namespace SectionListCommand.CS
                             // joined and parsed instead. "F2-3" gives 23, because digits from
                             // separate groups merge. If the joined digits overflow int, or there
                             // are none, the result stays 0.
-                            if (returnValue == 0)
+                            if (returnValue == 0 && param.AsString() != null)
                             {
                                 MatchCollection matches = Regex.Matches(param.AsString(), "\\d");
                                 string val = "";
