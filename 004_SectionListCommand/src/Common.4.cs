@@ -1677,11 +1677,11 @@ namespace SectionListCommand {
                     else
                     {
                         // Without concrete layers, the sides reach YPosTop + hs only when hs > 0.
-                        // They start above the bottom slab depth.
+                        // Each side starts at its own bottom-slab lift.
                         bool bExtendUp = SCNPData.OptionFlag3 && (category == CS.Texts.Category_FGG || category == CS.Texts.Category_FBB) && hs > 0;
                         if (bExtendUp)
                         {
-                            StartPoint = new XYZ(XPosLeft, YPosBottom + slab_BTM, 0);
+                            StartPoint = new XYZ(XPosLeft, YPosBottom + slabBtm_TopPosition, 0);
                             if (girConc.SlabNumber == 1)
                             {
                                 EndPoint = new XYZ(XPosLeft, YPosTop + bottomSlab_sideConSize_minusR + hs, 0);
@@ -1695,7 +1695,7 @@ namespace SectionListCommand {
                         }
                         else
                         {
-                            StartPoint = new XYZ(XPosLeft, YPosBottom + slab_BTM, 0);
+                            StartPoint = new XYZ(XPosLeft, YPosBottom + slabBtm_TopPosition, 0);
                             EndPoint = new XYZ(XPosLeft, YPosTop - bottomSlab_sideConSize_minusL, 0);
                             curve = CreateCurve(StartPoint, EndPoint, doc);
                             Line_Single.Append(curve);
@@ -1721,14 +1721,14 @@ namespace SectionListCommand {
 
                         if (bExtendUp)
                         {
-                            StartPoint = new XYZ(XPosRight, YPosBottom + slab_BTM, 0);
+                            StartPoint = new XYZ(XPosRight, YPosBottom + slabBtm_S, 0);
                             EndPoint = new XYZ(XPosRight, YPosTop + hs, 0);
                             curve = CreateCurve(StartPoint, EndPoint, doc);
                             Line_Single.Append(curve);
                         }
                         else
                         {
-                            StartPoint = new XYZ(XPosRight, YPosBottom + slab_BTM, 0);
+                            StartPoint = new XYZ(XPosRight, YPosBottom + slabBtm_S, 0);
                             EndPoint = new XYZ(XPosRight, YPosTop - bottomSlab_sideConSize_minusR, 0);
                             curve = CreateCurve(StartPoint, EndPoint, doc);
                             Line_Single.Append(curve);
