@@ -1472,7 +1472,7 @@ namespace SectionListCommand
                             // its marks but gets no tie.
                             if (SCNPData.OptionFlag4)
                             {
-                                if (Kz > 0 && ZA > 0)
+                                if (Kz > 0 && ZA > 0 && organiso1 != null)
                                 {
                                     var ZiTmp_B = YPosBottom + Kz;
                                     var ZiTmp_E = ZiTmp_B + ZA;
