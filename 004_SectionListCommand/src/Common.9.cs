@@ -1045,9 +1045,9 @@ namespace SectionListCommand
                     //type=1では腹鉄筋
                     if (type == 1)
                     {
-                        // rebSize[num / 2] is read here before the null fallback runs, so a size
-                        // text that matched no symbol makes this Name access throw.
-                        if (rebSize[num / 2].Name.Contains(Futokei))
+                        // rebSize[num / 2] is read here before the null fallback runs; a slot left
+                        // null because the size text matched no symbol is treated as not Futokei.
+                        if (rebSize[num / 2] != null && rebSize[num / 2].Name.Contains(Futokei))
                         {
                             for (int j = 0; j <= SymbolList.Length - 1; j++)
                             {
