@@ -84,8 +84,11 @@ namespace SectionListCommand
                                 }
                             }
                             // Removes the start floor and the separator before it.
-                            strTmp = strTmp.Substring(0, strTmp.LastIndexOf(strLV));
-                            strTmp = strTmp.Substring(0, strTmp.Length - 1);
+                            if (startIndex >= 0)
+                            {
+                                strTmp = strTmp.Substring(0, strTmp.LastIndexOf(strLV));
+                                strTmp = strTmp.Substring(0, strTmp.Length - 1);
+                            }
                         }
                         else if (strTmp.EndsWith("_") == true)
                         {
