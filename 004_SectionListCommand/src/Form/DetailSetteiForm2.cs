@@ -273,8 +273,8 @@ namespace SectionListCommand.Form {
                                 int i1 = DGV_List.RowCount - 2;
                                 if (DetailSetting.Category == Texts.Category_SCC) i1 = DGV_List.RowCount - 3;
                                 for (int i = i0; i <= i1; i++) {
-                                    string f1 = DGV_List[1, i].Value.ToString();
-                                    string f2 = DGV_List[2, i].Value.ToString();
+                                    string f1 = Convert.ToString(DGV_List[1, i].Value);
+                                    string f2 = Convert.ToString(DGV_List[2, i].Value);
 
                                     // Only the two end floors of each row count, not the floors
                                     // between them.
@@ -519,6 +519,7 @@ namespace SectionListCommand.Form {
             }
 
             if (flg) {
+                GetDanmenUDInfo();
                 if (SetDataTODetailSetting()) {
                     this.DialogResult = DialogResult.OK;
                     Close();
