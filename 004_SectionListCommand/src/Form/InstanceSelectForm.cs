@@ -115,6 +115,7 @@ namespace SectionListCommand.Form
                     // this row is checked.
                     DGV_Danmen.Rows[1].Cells[ColmnCount].Value = "自動";
                     DGV_Danmen.Rows[1].Cells[ColmnCount].Style.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter;
+                    DGV_Danmen.Rows[1].Cells[ColmnCount].ReadOnly = true;
 
                     if (Common.InstanceNameDic.ContainsKey(Common.DetailSetting_buff.Column[i].Name))
                     {
@@ -135,6 +136,15 @@ namespace SectionListCommand.Form
                             DGV_Danmen.Rows[j].Cells[ColmnCount - 1].Style.BackColor = System.Drawing.Color.Gray;
                             DGV_Danmen.Rows[j].Cells[ColmnCount].ReadOnly = true;
                             DGV_Danmen.Rows[j].Cells[ColmnCount].Style.BackColor = System.Drawing.Color.Gray;
+                        }
+                    }
+                    else
+                    {
+                        for (int j = 2; j < DGV_Danmen.RowCount; j++)
+                        {
+                            DGV_Danmen.Rows[j].Cells[ColmnCount - 2].ReadOnly = true;
+                            DGV_Danmen.Rows[j].Cells[ColmnCount - 1].ReadOnly = true;
+                            DGV_Danmen.Rows[j].Cells[ColmnCount].ReadOnly = true;
                         }
                     }
                 }
