@@ -29,7 +29,7 @@ namespace SectionListCommand.Form
 			gb_OP3.Visible = SCNPData.OptionFlag3;
 			// The rate must give 1 to 100 here, or setting Value throws. The cast truncates, so
 			// 0.855 shows as 85.
-			nud_FugoRate.Value = (int)(Common.DrawSetting_Common.DanmenWidthRate * 100);
+			nud_FugoRate.Value = (int)((decimal)Common.DrawSetting_Common.DanmenWidthRate * 100);
 			cb_Rotate_CCC.Checked = Common.DrawSetting_Common.Rotate_CCC;
 
 			// ハッチングリスト
