@@ -258,7 +258,7 @@ namespace SectionListCommand
 
             para = doc.ProjectInformation.LookupParameter("変換バージョン");
 
-            if (para != null)
+            if (para != null && para.AsString() != null)
             {
                 retParam = para.AsString();
                 // "2.1.5" splits into three parts: Major 2, Minor 1, Revision 5. Build keeps the
@@ -351,7 +351,7 @@ namespace SectionListCommand
 
             if (para != null)
             {
-                string tmpDate = para.AsString();
+                string tmpDate = para.AsString() ?? "";
                
                 
                     if(tmpDate.Contains("_"))
