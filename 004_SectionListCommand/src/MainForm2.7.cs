@@ -281,7 +281,7 @@ namespace SectionListCommand
                                             RowS.HantenFlg = new List<bool>();
 
                                             //3.1.7.4までの設定では、次のデータが未存在(EndOfFile)
-                                            if (i < LineText.Length)
+                                            if (i + 1 < LineText.Length)
                                             {
                                                 i++;
                                                 // If the next line already holds a per-column "：断面数"
