@@ -212,7 +212,7 @@ namespace SectionListCommand
                 // The loop index selects the member category through the switch below. The many
                 // index tests that follow decide which fields each category writes, so the
                 // index-to-category mapping must stay in step with those tests.
-                for (int i = 0; i <= 10; i++)
+                for (int i = 0; i <= 11; i++)
                 {
                     string strS = "";
                     // Each pass starts from a fresh DrawSettingStruct. An index with no matching
