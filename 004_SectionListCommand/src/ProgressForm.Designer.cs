@@ -1236,7 +1236,7 @@ public class ProgressForm : System.Windows.Forms.Form
 						}
 						else
 						{
-							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_WWW, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_WWW, false, true, true);
+							SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, SheetList, Common.SheetInfo_BWW, WidthList1, WidthList2, SheetRowInfo, DrawList, DrawList_InfoInd, Info, set, doc, Common.ViewDraftingList_BWW, false, true, true);
 						}
 					}
 					else if (category == Texts.Category_SSS)
@@ -2539,7 +2539,7 @@ public class ProgressForm : System.Windows.Forms.Form
 										{
 											if (patamGir == null)
 											{
-												patamGir = Info[num2].ParamGir;
+												patamGir = list2[num79].ParamGir;
 											}
 											if (SCNPData.OptionFlag4)
 											{
