@@ -508,7 +508,7 @@ namespace SectionListCommand
                             break;
 
                         case 10:
-                            DGV1.Rows[rw].Cells[0] = cb_cell_hyoji_kyotu_10;
+                            DGV1.Rows[rw].Cells[0] = cb_cell_hyoji_kyotu_11;
                             break;
                     }
 
