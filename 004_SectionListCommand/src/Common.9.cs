@@ -1075,7 +1075,7 @@ namespace SectionListCommand
                     {
                         // For type 0 the test reads index (num - 1) / 2 but the replacement is
                         // written to num / 2; the two indexes agree only when num is odd.
-                        if (rebSize[(num - 1) / 2].Name.Contains(Futokei))
+                        if (rebSize[(num - 1) / 2] != null && rebSize[(num - 1) / 2].Name.Contains(Futokei))
                         {
                             for (int j = 0; j <= SymbolList.Length - 1; j++)
                             {
