@@ -66,6 +66,7 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
                 Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
+                Common.DrawSetting_AutoDraw.DrawBBB = categories.Contains(Texts.Category_BBB);
                 Common.InitLayoutMode(0);
                 Common.InitListFile();
                 Common.SetListFile();
@@ -145,6 +146,24 @@ namespace SectionListCommand.Tests
             {
                 SCNPData.OptionFlag3 = false;
             }
+        }
+
+        [Fact]
+        public void Beams_WrappedIntoSeveralRows_EachCellDrawsItsOwnMark()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("symbol StructuralFraming RC梁 : G1", StringComparison.Ordinal);
+            string g1 = model.Substring(at, model.IndexOf("symbol StructuralFraming RC梁 : G2", at, StringComparison.Ordinal) - at);
+            var beams = new System.Text.StringBuilder("\n");
+            for (int i = 1; i <= 16; i++)
+            {
+                beams.Append(g1.Replace(": G1", ": B" + i).Replace("= G1", "= B" + i));
+                beams.Append("instance RC梁 : B" + i + "\n  at = " + (i * 1000) + ",3000,4100\n  level = 2FL\n  参照レベル [INSTANCE_REFERENCE_LEVEL_PARAM] = @2FL\n  [INSTANCE_STRUCT_USAGE_PARAM] = 4\n");
+            }
+            Document doc = AutoDraw(model + beams, Texts.Category_BBB);
+            // Three rows of six cells on one sheet: every cell shows its own beam, row by row.
+            Assert.Equal(16, Common.NameList_BBB.Count);
+            Assert.Equal(Common.NameList_BBB, Drawn(doc, Texts.Category_BBB).texts.Where(t => t.StartsWith("B")));
         }
 
         [Fact]
