@@ -225,6 +225,14 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void J0_ConversionDateParameterWithoutValue_OpensTheWindow()
+        {
+            Start(SampleModel() + "\nprojectparameter " + Texts.DefinitionName_ConvertDate + "\n");
+            Drive(CloseMain);
+            Assert.Equal("", Common.DrawSetting_Common.ConvertDate);
+        }
+
+        [Fact]
         public void J1_AutoDraw_DrawsTheTickedCategoryOntoANewSheet()
         {
             Start();
@@ -273,6 +281,7 @@ namespace SectionListCommand.Tests
             string text = File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS"));
             Assert.Contains("共通" + Texts.SettingLog_Font + Common.DrawSetting_Common.font, text);
             Assert.Contains(Texts.Category_GGG + Texts.SettingLog_H_Bikou + Common.DrawSetting_GGG.H_Bikou, text);
+            Assert.Contains(Texts.Category_SSS + Texts.SettingLog_H_Row + Common.DrawSetting_SSS.H_Row, text);
         }
 
         [Fact]
