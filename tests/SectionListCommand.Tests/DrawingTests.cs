@@ -167,6 +167,18 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void GirderWithOddThickAndThinBarsInALayer_DrawsItsRebar()
+        {
+            // G1's centre top layers hold an odd count of thick D25 and of thin D22 bars: 3 + 1, then 1 + 1.
+            string model = SampleModel().Replace("  中央上端1段筋本数(太径) = 3\n  中央下端主筋径(太径) = D25",
+                "  中央上端1段筋本数(太径) = 3\n  中央上端主筋径(細径) = D22\n  中央上端1段筋本数(細径) = 1\n" +
+                "  中央上端2段筋本数(太径) = 1\n  中央上端2段筋本数(細径) = 1\n  中央下端主筋径(太径) = D25");
+            AutoDraw(model, Texts.Category_GGG);
+            Assert.Contains("G1", Common.NameList_GGG);
+            Assert.DoesNotContain(Texts.WarningMessage_DrawRebar + "(G1)", Common.logs.message);
+        }
+
+        [Fact]
         public void TickedCategoryWithoutElements_IsReportedAndGetsNoSheet()
         {
             string model = SampleModel();
