@@ -249,6 +249,22 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void J1_AutoDraw_UndergroundOuterWall_IsDrawnOnItsOwnSheetWithOneHorizontalBarSet()
+        {
+            Start(SampleModel() + "\nwalltype 標準壁 : BW25\n  layers = 250mm\n  符号 = BW25\n  地下外壁フラグ = 1\n" +
+                "  外ヨコ筋端D1 = D13\n  外ヨコ筋端Pitch = 200mm\n  内ヨコ筋端D1 = D13\n  内ヨコ筋端Pitch = 200mm\nwall 標準壁 : BW25\n  level = 1FL\n");
+            Drive(("MainForm2", f => { C<CheckBox>(f, "chb_Draw_BWW").Checked = true; Click(f, "bt_Draw_Auto"); }),
+                ("MessageBoxForm", Answer("No")),
+                ("LogForm", f => C<Button>(f, "OKbutton").PerformClick()));
+            ViewSheet sheet = All<ViewSheet>().FirstOrDefault(s => s.Name.StartsWith(Texts.Category_BWW + "断面表"));
+            Assert.NotNull(sheet);
+            var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
+            var texts = All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text).ToList();
+            Assert.Contains("BW25", texts);
+            Assert.Equal(2, texts.Count(t => t.Trim() == "D13 @200"));
+        }
+
+        [Fact]
         public void J4_OpenSettingsFile_LoadsItAndKeepsItsPathInTheProject()
         {
             Start();
