@@ -67,6 +67,7 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
                 Common.DrawSetting_AutoDraw.DrawBBB = categories.Contains(Texts.Category_BBB);
+                Common.DrawSetting_AutoDraw.DrawFF2 = categories.Contains(Texts.Category_FF2);
                 Common.InitLayoutMode(0);
                 Common.InitListFile();
                 Common.SetListFile();
@@ -211,6 +212,34 @@ namespace SectionListCommand.Tests
 
             Assert.True(Sheet.JudgeCreatedCategory(Texts.Category_GGG + "断面表 - 2"));
             Assert.False(Sheet.JudgeCreatedCategory("A-101"));
+        }
+
+        [Fact]
+        public void LShapedPileFooting_YBarsRunSquareToTheSlopedSide()
+        {
+            // An L-shaped (triangular) pile footing 3000 x 2000 with 11 bottom Y bars, laid square to its sloped side.
+            string model = SampleModel().Replace("  BX = 2400mm\n  BY = 2400mm\n", "  BX = 3000mm\n  BY = 2000mm\n  杭基礎タイプ = 11\n"
+                + "  杭頭径 = 600mm\n  杭心アキ寸法 = 600mm\n  X方向鉄筋の配筋範囲 = 1500mm\n  Y方向鉄筋の配筋範囲 = 1000mm\n"
+                + "  下端X方向鉄筋種別 = SD345\n  下端Y方向鉄筋種別 = SD345\n").Replace("下端Y方向鉄筋本数 = 12", "下端Y方向鉄筋本数 = 11");
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Document doc = AutoDraw(model, Texts.Category_FF2);
+                Assert.Equal(new[] { "F1" }, Common.NameList_FF2);
+                // the lines square to the sloped side (3000, -2000); of the 11 Y bars, the centre one and the five
+                // above it start on the left side
+                List<Line> square = All<CurveElement>(doc).Select(c => c.GeometryCurve).OfType<Line>().Where(l =>
+                {
+                    XYZ d = l.GetEndPoint(1) - l.GetEndPoint(0);
+                    return Math.Abs(d.X * 3 - d.Y * 2) < 1e-6 * d.GetLength();
+                }).ToList();
+                double left = square.Min(l => l.GetEndPoint(0).X);
+                Assert.Equal(6, square.Count(l => Math.Abs(l.GetEndPoint(0).X - left) < 1e-6));
+            }
+            finally
+            {
+                SCNPData.OptionFlag3 = false;
+            }
         }
     }
 }
