@@ -180,6 +180,16 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void SlabMarks_AreOrderedByNumberWithinTheirLetters()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("floortype 床 : S15", StringComparison.Ordinal);
+            string slab = model.Substring(at, model.IndexOf("# ---- foundation", at, StringComparison.Ordinal) - at);
+            AutoDraw(model + "\n" + slab.Replace("S15", "S3") + slab.Replace("S15", "CS5"), Texts.Category_SLA);
+            Assert.Equal(new[] { "CS5", "S3", "S15" }, Common.NameList_SLA);
+        }
+
+        [Fact]
         public void TickedCategoryWithoutElements_IsReportedAndGetsNoSheet()
         {
             string model = SampleModel();
