@@ -66,6 +66,8 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
                 Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
+                Common.DrawSetting_AutoDraw.DrawBBB = categories.Contains(Texts.Category_BBB);
+                Common.DrawSetting_AutoDraw.DrawFF2 = categories.Contains(Texts.Category_FF2);
                 Common.InitLayoutMode(0);
                 Common.InitListFile();
                 Common.SetListFile();
@@ -148,6 +150,46 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void Beams_WrappedIntoSeveralRows_EachCellDrawsItsOwnMark()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("symbol StructuralFraming RC梁 : G1", StringComparison.Ordinal);
+            string g1 = model.Substring(at, model.IndexOf("symbol StructuralFraming RC梁 : G2", at, StringComparison.Ordinal) - at);
+            var beams = new System.Text.StringBuilder("\n");
+            for (int i = 1; i <= 16; i++)
+            {
+                beams.Append(g1.Replace(": G1", ": B" + i).Replace("= G1", "= B" + i));
+                beams.Append("instance RC梁 : B" + i + "\n  at = " + (i * 1000) + ",3000,4100\n  level = 2FL\n  参照レベル [INSTANCE_REFERENCE_LEVEL_PARAM] = @2FL\n  [INSTANCE_STRUCT_USAGE_PARAM] = 4\n");
+            }
+            Document doc = AutoDraw(model + beams, Texts.Category_BBB);
+            // Three rows of six cells on one sheet: every cell shows its own beam, row by row.
+            Assert.Equal(16, Common.NameList_BBB.Count);
+            Assert.Equal(Common.NameList_BBB, Drawn(doc, Texts.Category_BBB).texts.Where(t => t.StartsWith("B")));
+        }
+
+        [Fact]
+        public void GirderWithOddThickAndThinBarsInALayer_DrawsItsRebar()
+        {
+            // G1's centre top layers hold an odd count of thick D25 and of thin D22 bars: 3 + 1, then 1 + 1.
+            string model = SampleModel().Replace("  中央上端1段筋本数(太径) = 3\n  中央下端主筋径(太径) = D25",
+                "  中央上端1段筋本数(太径) = 3\n  中央上端主筋径(細径) = D22\n  中央上端1段筋本数(細径) = 1\n" +
+                "  中央上端2段筋本数(太径) = 1\n  中央上端2段筋本数(細径) = 1\n  中央下端主筋径(太径) = D25");
+            AutoDraw(model, Texts.Category_GGG);
+            Assert.Contains("G1", Common.NameList_GGG);
+            Assert.DoesNotContain(Texts.WarningMessage_DrawRebar + "(G1)", Common.logs.message);
+        }
+
+        [Fact]
+        public void SlabMarks_AreOrderedByNumberWithinTheirLetters()
+        {
+            string model = SampleModel();
+            int at = model.IndexOf("floortype 床 : S15", StringComparison.Ordinal);
+            string slab = model.Substring(at, model.IndexOf("# ---- foundation", at, StringComparison.Ordinal) - at);
+            AutoDraw(model + "\n" + slab.Replace("S15", "S3") + slab.Replace("S15", "CS5"), Texts.Category_SLA);
+            Assert.Equal(new[] { "CS5", "S3", "S15" }, Common.NameList_SLA);
+        }
+
+        [Fact]
         public void TickedCategoryWithoutElements_IsReportedAndGetsNoSheet()
         {
             string model = SampleModel();
@@ -180,6 +222,34 @@ namespace SectionListCommand.Tests
 
             Assert.True(Sheet.JudgeCreatedCategory(Texts.Category_GGG + "断面表 - 2"));
             Assert.False(Sheet.JudgeCreatedCategory("A-101"));
+        }
+
+        [Fact]
+        public void LShapedPileFooting_YBarsRunSquareToTheSlopedSide()
+        {
+            // An L-shaped (triangular) pile footing 3000 x 2000 with 11 bottom Y bars, laid square to its sloped side.
+            string model = SampleModel().Replace("  BX = 2400mm\n  BY = 2400mm\n", "  BX = 3000mm\n  BY = 2000mm\n  杭基礎タイプ = 11\n"
+                + "  杭頭径 = 600mm\n  杭心アキ寸法 = 600mm\n  X方向鉄筋の配筋範囲 = 1500mm\n  Y方向鉄筋の配筋範囲 = 1000mm\n"
+                + "  下端X方向鉄筋種別 = SD345\n  下端Y方向鉄筋種別 = SD345\n").Replace("下端Y方向鉄筋本数 = 12", "下端Y方向鉄筋本数 = 11");
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Document doc = AutoDraw(model, Texts.Category_FF2);
+                Assert.Equal(new[] { "F1" }, Common.NameList_FF2);
+                // the lines square to the sloped side (3000, -2000); of the 11 Y bars, the centre one and the five
+                // above it start on the left side
+                List<Line> square = All<CurveElement>(doc).Select(c => c.GeometryCurve).OfType<Line>().Where(l =>
+                {
+                    XYZ d = l.GetEndPoint(1) - l.GetEndPoint(0);
+                    return Math.Abs(d.X * 3 - d.Y * 2) < 1e-6 * d.GetLength();
+                }).ToList();
+                double left = square.Min(l => l.GetEndPoint(0).X);
+                Assert.Equal(6, square.Count(l => Math.Abs(l.GetEndPoint(0).X - left) < 1e-6));
+            }
+            finally
+            {
+                SCNPData.OptionFlag3 = false;
+            }
         }
     }
 }

@@ -225,6 +225,14 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void J0_ConversionDateParameterWithoutValue_OpensTheWindow()
+        {
+            Start(SampleModel() + "\nprojectparameter " + Texts.DefinitionName_ConvertDate + "\n");
+            Drive(CloseMain);
+            Assert.Equal("", Common.DrawSetting_Common.ConvertDate);
+        }
+
+        [Fact]
         public void J1_AutoDraw_DrawsTheTickedCategoryOntoANewSheet()
         {
             Start();
@@ -238,6 +246,22 @@ namespace SectionListCommand.Tests
             Assert.Contains("G1", texts);
             Assert.Contains("G2", texts);
             Assert.Contains(texts, t => t.Contains("4 - D25"));
+        }
+
+        [Fact]
+        public void J1_AutoDraw_UndergroundOuterWall_IsDrawnOnItsOwnSheetWithOneHorizontalBarSet()
+        {
+            Start(SampleModel() + "\nwalltype 標準壁 : BW25\n  layers = 250mm\n  符号 = BW25\n  地下外壁フラグ = 1\n" +
+                "  外ヨコ筋端D1 = D13\n  外ヨコ筋端Pitch = 200mm\n  内ヨコ筋端D1 = D13\n  内ヨコ筋端Pitch = 200mm\nwall 標準壁 : BW25\n  level = 1FL\n");
+            Drive(("MainForm2", f => { C<CheckBox>(f, "chb_Draw_BWW").Checked = true; Click(f, "bt_Draw_Auto"); }),
+                ("MessageBoxForm", Answer("No")),
+                ("LogForm", f => C<Button>(f, "OKbutton").PerformClick()));
+            ViewSheet sheet = All<ViewSheet>().FirstOrDefault(s => s.Name.StartsWith(Texts.Category_BWW + "断面表"));
+            Assert.NotNull(sheet);
+            var views = All<Viewport>().Where(v => v.SheetId == sheet.Id).Select(v => v.ViewId).ToList();
+            var texts = All<TextNote>().Where(t => views.Contains(t.OwnerViewId)).Select(t => t.Text).ToList();
+            Assert.Contains("BW25", texts);
+            Assert.Equal(2, texts.Count(t => t.Trim() == "D13 @200"));
         }
 
         [Fact]
@@ -273,6 +297,7 @@ namespace SectionListCommand.Tests
             string text = File.ReadAllText(file, Encoding.GetEncoding("Shift_JIS"));
             Assert.Contains("共通" + Texts.SettingLog_Font + Common.DrawSetting_Common.font, text);
             Assert.Contains(Texts.Category_GGG + Texts.SettingLog_H_Bikou + Common.DrawSetting_GGG.H_Bikou, text);
+            Assert.Contains(Texts.Category_SSS + Texts.SettingLog_H_Row + Common.DrawSetting_SSS.H_Row, text);
         }
 
         [Fact]
