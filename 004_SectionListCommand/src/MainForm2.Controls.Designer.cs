@@ -1,5 +1,5 @@
 // Fields of MainForm2's controls, declared as a designer file declares them:
-// one for each control that InitializeComponent (MainForm2.2.Designer.cs, MainForm2.3.Designer.cs) creates.
+// one for each control that InitializeComponent (MainForm2.InitializeComponent.Designer.cs, MainForm2.CreateControls.Designer.cs) creates.
 namespace SectionListCommand
 {
     partial class MainForm2

@@ -29,7 +29,7 @@ namespace SectionListCommand.Form
             tb_EdgeCenter_Center.Text = s.EdgeCenter.Center;
             tb_RootTip_Root.Text = s.RootTip.Root;
             tb_RootTip_Tip.Text = s.RootTip.Tip;
-            // The root/tip names are saved only with OptionFlag2 (MainForm2.8.cs), so they are
+            // The root/tip names are saved only with OptionFlag2 (MainForm2.SaveDrawSetting.cs), so they are
             // shown only then.
             lb_RootTip.Visible = tb_RootTip_Root.Visible = tb_RootTip_Tip.Visible = SCNPData.OptionFlag2;
         }

@@ -104,7 +104,7 @@ namespace Autodesk.Revit.DB
     public enum ViewFamily { Invalid = 0, FloorPlan, StructuralPlan, Section, Elevation, Drafting, Sheet, ThreeDimensional }
 
     /// <summary>Built-in categories. -2008035 is the number the add-in compares a category id with
-    /// (Sheet.3.cs); the other numbers are the stand-in's own. A model file may name any category by number.</summary>
+    /// (Sheet.ColumnParams.cs); the other numbers are the stand-in's own. A model file may name any category by number.</summary>
     public enum BuiltInCategory : long
     {
         INVALID = -1,
@@ -128,7 +128,7 @@ namespace Autodesk.Revit.DB
         OST_FillPatterns = -2000701,
     }
 
-    /// <summary>Built-in parameters. -1002563 is the number the add-in casts (Sheet.3.cs); the other
+    /// <summary>Built-in parameters. -1002563 is the number the add-in casts (Sheet.ColumnParams.cs); the other
     /// numbers are the stand-in's own. A model file may name any built-in parameter by number.</summary>
     public enum BuiltInParameter : long
     {
