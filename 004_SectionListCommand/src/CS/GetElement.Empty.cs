@@ -1,9 +1,0 @@
-using Autodesk.Revit.DB;
-using Autodesk.Revit.DB.Structure;
-
-namespace SectionListCommand.CS
-{
-    internal partial class GetElement
-    {
-    }
-}
