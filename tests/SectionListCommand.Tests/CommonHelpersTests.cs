@@ -4,7 +4,7 @@ using Xunit;
 
 namespace SectionListCommand.Tests
 {
-    /// <summary>Common's helpers of issue 11: units, rebar and string rules.</summary>
+    /// <summary>Common's helpers: units, rebar and string rules.</summary>
     [Collection("Common")]
     public class CommonHelpersTests
     {

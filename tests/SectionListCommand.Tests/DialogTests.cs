@@ -10,7 +10,7 @@ using WinForm = System.Windows.Forms.Form;
 namespace SectionListCommand.Tests
 {
     /// <summary>
-    /// The dialogs of issue 13, each opened as its caller opens it (new, ShowDialog, Dispose) and
+    /// The dialogs, each opened as its caller opens it (new, ShowDialog, Dispose) and
     /// answered from a timer: a value entered and OK pressed, or Cancel pressed.
     /// </summary>
     [Collection("Common")]

@@ -14,7 +14,7 @@ using Xunit;
 namespace SectionListCommand.Tests
 {
     /// <summary>
-    /// Issue 12: the element collectors and the section-list drawing, run as the auto-draw job runs them
+    /// The element collectors and the section-list drawing, run as the auto-draw job runs them
     /// (MainForm2 loads the settings, the ticked categories are set as SetSetting_Auto sets them, then
     /// ProgressForm.Do_Command draws) on the host stand-in's sample model. Begins behind the licence check.
     /// </summary>

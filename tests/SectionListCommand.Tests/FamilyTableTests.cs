@@ -6,7 +6,7 @@ using Xunit;
 
 namespace SectionListCommand.Tests
 {
-    /// <summary>Issue 14: the settings table (.stb) that fills the family settings the collectors read.</summary>
+    /// <summary>The settings table (.stb) that fills the family settings the collectors read.</summary>
     [Collection("Common")]
     public class FamilyTableTests
     {

@@ -18,7 +18,7 @@ using WinForm = System.Windows.Forms.Form;
 namespace SectionListCommand.Tests
 {
     /// <summary>
-    /// Issue 14: each job of MainForm2 run end to end as a user runs it, begun behind the licence check as the
+    /// Each job of MainForm2 run end to end as a user runs it, begun behind the licence check as the
     /// start begins (the stand-in document from a model, the start's Common fields, new MainForm2, ShowDialog),
     /// the window's controls clicked and its dialogs answered from a timer.
     /// </summary>
@@ -177,7 +177,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J0_OpensWithTheListFramesAndTheSettingsOfTheModel()
+        public void MainWindow_OpensWithTheListFramesAndTheSettingsOfTheModel()
         {
             Start();
             string[] frames = null;
@@ -192,7 +192,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J7_CloseWithoutDrawing_StoresTheCloseOptionOnly()
+        public void CloseWithoutDrawing_StoresTheCloseOptionOnly()
         {
             Start();
             int views = All<View>().Count;
@@ -202,7 +202,7 @@ namespace SectionListCommand.Tests
             Assert.Equal(Common.DrawSetting_Common.CloseDisp ? "閉じる" : "閉じない", ProjectParameter(Texts.DefinitionName_CloseDisp));
         }
         [Fact]
-        public void J0_NoListFrameTitleBlock_SaysSoAndDoesNotShowTheWindow()
+        public void MainWindow_NoListFrameTitleBlock_SaysSoAndDoesNotShowTheWindow()
         {
             string model = SampleModel();
             int at = model.IndexOf("symbol TitleBlocks", StringComparison.Ordinal);
@@ -214,7 +214,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J0_SettingsFileOfTheProjectMissing_SaysSoAndTakesTheDefaults()
+        public void MainWindow_SettingsFileOfTheProjectMissing_SaysSoAndTakesTheDefaults()
         {
             Start(SampleModel() + "\nproject\n  SLM　設定ファイル = /nowhere/設定.txt\n");
             string said = null;
@@ -225,7 +225,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J0_ConversionDateParameterWithoutValue_OpensTheWindow()
+        public void MainWindow_ConversionDateParameterWithoutValue_OpensTheWindow()
         {
             Start(SampleModel() + "\nprojectparameter " + Texts.DefinitionName_ConvertDate + "\n");
             Drive(CloseMain);
@@ -233,7 +233,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J1_AutoDraw_DrawsTheTickedCategoryOntoANewSheet()
+        public void AutoDraw_DrawsTheTickedCategoryOntoANewSheet()
         {
             Start();
             Drive(("MainForm2", f => { C<CheckBox>(f, "chb_Draw_GGG").Checked = true; Click(f, "bt_Draw_Auto"); }),
@@ -249,7 +249,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J1_AutoDraw_UndergroundOuterWall_IsDrawnOnItsOwnSheetWithOneHorizontalBarSet()
+        public void AutoDraw_UndergroundOuterWall_IsDrawnOnItsOwnSheetWithOneHorizontalBarSet()
         {
             Start(SampleModel() + "\nwalltype 標準壁 : BW25\n  layers = 250mm\n  符号 = BW25\n  地下外壁フラグ = 1\n" +
                 "  外ヨコ筋端D1 = D13\n  外ヨコ筋端Pitch = 200mm\n  内ヨコ筋端D1 = D13\n  内ヨコ筋端Pitch = 200mm\nwall 標準壁 : BW25\n  level = 1FL\n");
@@ -265,7 +265,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J4_OpenSettingsFile_LoadsItAndKeepsItsPathInTheProject()
+        public void OpenSettingsFile_LoadsItAndKeepsItsPathInTheProject()
         {
             Start();
             string first = Path.Combine(dir, "最初.txt"), file = Path.Combine(dir, "設定.txt"), empty = Path.Combine(dir, "空.txt");
@@ -287,7 +287,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J5_Save_OverwritesTheOpenedSettingsFile()
+        public void Save_OverwritesTheOpenedSettingsFile()
         {
             Start();
             string file = Path.Combine(dir, "設定.txt");
@@ -301,7 +301,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J6_SaveAs_WritesTheChosenFileAndKeepsItsPathInTheProject()
+        public void SaveAs_WritesTheChosenFileAndKeepsItsPathInTheProject()
         {
             Start();
             string file = Path.Combine(dir, "別名.txt");
@@ -315,7 +315,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J8_CommonSettings_DecidedValuesReachTheCommonSettings()
+        public void CommonSettings_DecidedValuesReachTheCommonSettings()
         {
             Start();
             Drive(("MainForm2", f => Click(f, "MZKyotsu")),
@@ -325,7 +325,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J9_PositionNames_AreStoredForTheDrawing()
+        public void PositionNames_AreStoredForTheDrawing()
         {
             Start();
             Drive(("MainForm2", f => Click(f, "位置名称設定PToolStripMenuItem")),
@@ -337,7 +337,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J10_JointPositions_HeaderIsStored()
+        public void JointPositions_HeaderIsStored()
         {
             SCNPData.OptionFlag3 = true;
             try
@@ -352,7 +352,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J11_J12_RebarFamilyAndTableFile_AreStored()
+        public void RebarFamilyAndTableFile_AreStored()
         {
             Start();
             Drive(("MainForm2", f => Click(f, "鉄筋ファミリ設定RToolStripMenuItem")),
@@ -370,7 +370,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J13_J14_TheTwoCsvSettings_AreStored()
+        public void TheTwoCsvSettings_AreStored()
         {
             SCNPData.OptionFlag3 = true;
             try
@@ -390,7 +390,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J15_Manual_MissingFileIsReported()
+        public void Manual_MissingFileIsReported()
         {
             Start();
             string said = null;
@@ -399,7 +399,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J16_VersionInformation_ShowsTheProgram()
+        public void VersionInformation_ShowsTheProgram()
         {
             Start();
             string shown = null;
@@ -410,7 +410,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J17_CategorySettings_ReachTheDrawSettingsOnTabChange()
+        public void CategorySettings_ReachTheDrawSettingsOnTabChange()
         {
             Start();
             bool sameEnabled = false;
@@ -429,7 +429,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J18_SteelColumnOptions_AreStored()
+        public void SteelColumnOptions_AreStored()
         {
             SCNPData.OptionFlag3 = true;
             try
@@ -444,7 +444,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J19_FoundationOptions_AreStored()
+        public void FoundationOptions_AreStored()
         {
             SCNPData.OptionFlag3 = true;
             try
@@ -466,7 +466,7 @@ namespace SectionListCommand.Tests
         };
 
         [Fact]
-        public void J3_LayoutSheets_AreAddedWithTheirListsAndDeleted()
+        public void LayoutSheets_AreAddedWithTheirListsAndDeleted()
         {
             Start();
             int rows = -1, rowsAfterDelete = -1;
@@ -491,7 +491,7 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
-        public void J2_J3a_LayoutSheetWithANewGirderList_IsSetUpAndDrawnOnItsSheet()
+        public void LayoutSheetWithANewGirderList_IsSetUpAndDrawnOnItsSheet()
         {
             Start();
             int rows = 0, rowsAfterAdd = 0, rowsAfterDelete = 0;
