@@ -25,7 +25,7 @@ namespace remakeRVTaddin
       
       // "Args" is the manifest file path and "Args2" the add-in library path; if either parameter
       // is not passed, the value is null.
-      string folder = this.Context.Parameters["Args"];
+      string manifestPath = this.Context.Parameters["Args"];
       string dllpath = this.Context.Parameters["Args2"];
 string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
 
@@ -36,11 +36,11 @@ string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
       
 
       //manifestファイル更新処理，2016/2/24追加
-      if (File.Exists( folder))
+      if (File.Exists( manifestPath))
       {
           // The manifest is read as Shift_JIS but written back as UTF-8, so a non-ASCII path
           // changes byte form on rewrite.
-          text = File.ReadAllText(folder, Encoding.GetEncoding("Shift_JIS"));
+          text = File.ReadAllText(manifestPath, Encoding.GetEncoding("Shift_JIS"));
           textarray = (text.Replace("\r","").Split('\n'));
 
           tag_start = "<Assembly>";
@@ -70,7 +70,7 @@ string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
           {
               text_new = text_new + textarray[n] + Environment.NewLine;
           }
-          File.WriteAllText(folder, text_new, Encoding.GetEncoding("utf-8"));
+          File.WriteAllText(manifestPath, text_new, Encoding.GetEncoding("utf-8"));
       }
 
       //ここから先はaddin dllファイル(Args2)のngenコンパイル
