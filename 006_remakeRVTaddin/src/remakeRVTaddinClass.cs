@@ -80,8 +80,7 @@ string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
       {
         // The manifest has already been rewritten by this point, so an empty library path still
         // leaves an empty Assembly tag.
-        InstallException ex = new InstallException("No arguments specified");
-        throw ex;
+        throw new InstallException("No arguments specified");
       }
       //ここまで：引数チェック
 
@@ -89,7 +88,7 @@ string dotnet_dir = RuntimeEnvironment.GetRuntimeDirectory();
       ProcessStartInfo pinfo = null;
       // GetRuntimeDirectory ends with a separator on .NET Framework but not under Mono, so the
       // path is combined; the dll path is quoted to allow spaces.
-      pinfo = new ProcessStartInfo(Path.Combine(dotnet_dir.ToString(), "ngen.exe"), "\"" + dllpath + "\"");
+      pinfo = new ProcessStartInfo(Path.Combine(dotnet_dir, "ngen.exe"), "\"" + dllpath + "\"");
       pinfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden;
       try
       {
