@@ -1,16 +1,13 @@
 Imports ServerIfCommon
 Namespace Global.Resources2
     Friend Class CoreConstants
-        ''' <summary>
-        ''' Same value as Short.MaxValue.
-        ''' </summary>
-        Friend Const MaxShortValue As Short = 32767
+        Friend Const MaxShortValue As Short = Short.MaxValue
         Friend Const CeilingDate As Date = #12/31/2130#
         Friend Const CutoverDate As Date = #1/1/2011#
         ''' <summary>
-        ''' Same value as Integer.MaxValue and as ProductConstants.UnlimitedCount.
+        ''' Same value as ProductConstants.UnlimitedCount.
         ''' </summary>
-        Friend Const MaxIntValue As Integer = 2147483647
+        Friend Const MaxIntValue As Integer = Integer.MaxValue
 
         ''' <summary>
         ''' ｱｯﾌﾟ方法
