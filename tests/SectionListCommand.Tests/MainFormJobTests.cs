@@ -79,7 +79,7 @@ namespace SectionListCommand.Tests
                     var open = Application.OpenForms.Cast<WinForm>().Where(f => f.Visible && !f.IsDisposed).ToList();
                     if (clock.ElapsedMilliseconds > TimeoutMs || err != null)
                     {
-                        err = err ?? new TimeoutException("still open: " + string.Join(", ", open.Select(f => f.GetType().Name + " " + f.Text + (f.GetType().Name == "MessageBoxForm" ? " " + F<string>(f, "msgbox_text") : ""))));
+                        err = err ?? new TimeoutException("still open: " + string.Join(", ", open.Select(f => f.GetType().Name + " " + f.Text + (f.GetType().Name == "MessageBoxForm" ? " " + Field<string>(f, "msgbox_text") : ""))));
                         var all = Application.OpenForms.Cast<WinForm>().ToList();
                         for (int i = all.Count - 1; i >= 0; i--) all[i].Close();
                         return;
@@ -124,7 +124,7 @@ namespace SectionListCommand.Tests
             return seen;
         }
 
-        private static T F<T>(object o, string name)
+        private static T Field<T>(object o, string name)
         {
             for (Type t = o.GetType(); ; t = t.BaseType)
             {
@@ -135,7 +135,7 @@ namespace SectionListCommand.Tests
 
         private static void Click(WinForm f, string item)
         {
-            object c = F<object>(f, item);
+            object c = Field<object>(f, item);
             if (c is ToolStripItem m) m.PerformClick(); else ((Button)c).PerformClick();
         }
 
@@ -152,8 +152,8 @@ namespace SectionListCommand.Tests
             {
                 object dlg = typeof(CommonDialog).GetNestedType("DialogForm", BindingFlags.NonPublic)
                     .GetField("owner", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(f);
-                F<ComboBox>(dlg, "fileNameComboBox").Text = path;
-                F<Button>(dlg, "openSaveButton").PerformClick();
+                Field<ComboBox>(dlg, "fileNameComboBox").Text = path;
+                Field<Button>(dlg, "openSaveButton").PerformClick();
             };
         }
 
@@ -183,7 +183,7 @@ namespace SectionListCommand.Tests
             string[] frames = null;
             Drive(("MainForm2", f =>
             {
-                frames = F<ComboBox>(f, "cmb_List").Items.Cast<string>().ToArray();
+                frames = Field<ComboBox>(f, "cmb_List").Items.Cast<string>().ToArray();
                 Click(f, "閉じるXToolStripMenuItem");
             }));
             Assert.False(Common.noListFlg);
@@ -208,7 +208,7 @@ namespace SectionListCommand.Tests
             int at = model.IndexOf("symbol TitleBlocks", StringComparison.Ordinal);
             Start(model.Remove(at, model.IndexOf("#", at, StringComparison.Ordinal) - at));
             string said = null;
-            Drive(("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }));
+            Drive(("MessageBoxForm", f => { said = Field<string>(f, "msgbox_text"); Answer("Ok")(f); }));
             Assert.True(Common.noListFlg);
             Assert.Contains("リスト枠テンプレート", said);
         }
@@ -218,7 +218,7 @@ namespace SectionListCommand.Tests
         {
             Start(SampleModel() + "\nproject\n  SLM　設定ファイル = /nowhere/設定.txt\n");
             string said = null;
-            Drive(("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
+            Drive(("MessageBoxForm", f => { said = Field<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
             Assert.Contains("設定ファイルが見つかりませんでした", said);
             Assert.Equal("", Common.SettingFileName);
             Assert.Equal(Common.listNames[0], Common.DrawSetting_GGG.ListFile);
@@ -394,7 +394,7 @@ namespace SectionListCommand.Tests
         {
             Start();
             string said = null;
-            Drive(("MainForm2", f => Click(f, "ヘルプHToolStripMenuItem1")), ("MessageBoxForm", f => { said = F<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
+            Drive(("MainForm2", f => Click(f, "ヘルプHToolStripMenuItem1")), ("MessageBoxForm", f => { said = Field<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
             Assert.Equal("操作説明書が見つかりませんでした", said);
         }
 
@@ -435,7 +435,7 @@ namespace SectionListCommand.Tests
             try
             {
                 Start();
-                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = F<TabPage>(f, "tabPageSCC"); Click(f, "bt_Option_SCC"); }),
+                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = Field<TabPage>(f, "tabPageSCC"); Click(f, "bt_Option_SCC"); }),
                     ("OptionFormSCC", f => { C<NumericUpDown>(f, "nud_H_Bottom_SCC").Value = 12; C<Button>(f, "BT_OK").PerformClick(); }),
                     CloseMain);
                 Assert.Equal(12, Common.DrawSetting_SCC.H_Bottom);
@@ -450,7 +450,7 @@ namespace SectionListCommand.Tests
             try
             {
                 Start();
-                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = F<TabPage>(f, "tabPageFFF"); Click(f, "bt_Option_FFF"); }),
+                Drive(("MainForm2", f => { C<TabControl>(f, "tab_Main").SelectedIndex = 2; C<TabControl>(f, "lb_TopOffset_BBB").SelectedTab = Field<TabPage>(f, "tabPageFFF"); Click(f, "bt_Option_FFF"); }),
                     ("OptionFormFFF", f => { C<NumericUpDown>(f, "nud_H_Mortar").Value = 35; C<Button>(f, "BT_OK").PerformClick(); }),
                     CloseMain);
                 Assert.Equal(35, Common.DrawSetting_FF1.FFF_H_Mortar);
@@ -504,10 +504,10 @@ namespace SectionListCommand.Tests
                     var g = C<DataGridView>(f, "DGV_List");
                     rows = g.RowCount;
                     RightClickRowHeader(f, g, rows - 1);
-                    F<ToolStripMenuItem>(f, "TSMI_Rows_Add_D").PerformClick();
+                    Field<ToolStripMenuItem>(f, "TSMI_Rows_Add_D").PerformClick();
                     rowsAfterAdd = g.RowCount;
                     RightClickRowHeader(f, g, rows);
-                    F<ToolStripMenuItem>(f, "TSMI_Rows_Del").PerformClick();
+                    Field<ToolStripMenuItem>(f, "TSMI_Rows_Del").PerformClick();
                     rowsAfterDelete = g.RowCount;
                     C<Button>(f, "BT_OK").PerformClick();
                 })),
@@ -531,7 +531,7 @@ namespace SectionListCommand.Tests
         private static void WhenGridBuilt(WinForm f, Action act)
         {
             var t = new Timer { Interval = 50 };
-            t.Tick += (s, e) => { if (F<string[]>(f, "valuesHeaderC") == null) return; t.Dispose(); act(); };
+            t.Tick += (s, e) => { if (Field<string[]>(f, "valuesHeaderC") == null) return; t.Dispose(); act(); };
             t.Start();
         }
 
