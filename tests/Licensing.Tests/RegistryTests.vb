@@ -48,7 +48,7 @@ Public Class RegistryTests
         Assert.Equal("/opt/app/host.exe", path)
         Assert.Equal("False", noAutoStart)
 
-        Dim m As String = AppSettings.M
+        Dim setupKey As String = AppSettings.M
         AppSettings.M = AppSettings.RegistryKey & "\Setup"
         Try
             Assert.False(reread.IsStartupRegistered())
@@ -57,7 +57,7 @@ Public Class RegistryTests
             End Using
             Assert.True(reread.IsStartupRegistered())
         Finally
-            AppSettings.M = m
+            AppSettings.M = setupKey
         End Try
     End Sub
 
