@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stand-in for this assembly's hidden string table (see DESIGN.md "Hidden strings"): the table's data is not
+''' Stand-in for this assembly's hidden string table: the table's data is not
 ''' in the sources, so each accessor returns its own name as a neutral key. Nothing is decoded.
 ''' </summary>
 Friend NotInheritable Class StringTable
