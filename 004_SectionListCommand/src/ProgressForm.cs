@@ -61,11 +61,11 @@ public class ProgressForm : System.Windows.Forms.Form
 
 	private void Init()
 	{
-		int num = Width - 388;
-		int num2 = Height - 107;
+		int extraWidth = Width - 388;
+		int extraHeight = Height - 107;
 		base.TopMost = false;
-		MinimumSize = new Size(388 + num, 107 + num2);
-		Size = new Size(388 + num, 107 + num2);
+		MinimumSize = new Size(388 + extraWidth, 107 + extraHeight);
+		Size = new Size(388 + extraWidth, 107 + extraHeight);
 		Guage.Size = new Size(355, 23);
 		Guage.Location = new System.Drawing.Point(7, 10);
 		GuageLbl2.Location = new System.Drawing.Point(7, 38);
@@ -80,16 +80,16 @@ public class ProgressForm : System.Windows.Forms.Form
 		Common.DrawRangeListNew = new List<Common.DrawRangestruct>();
 		if (SCNPData.OptionFlag3)
 		{
-			bool flag = false;
+			bool drawSBB = false;
 			if (Common.ComandMode == Common.CommandType.Normal)
 			{
-				flag = Common.DrawSetting_AutoDraw.DrawSBB;
+				drawSBB = Common.DrawSetting_AutoDraw.DrawSBB;
 			}
 			else if (Common.ComandMode == Common.CommandType.LayoutDraw)
 			{
-				flag = Common.DrawSetting_SBB.ListFile != Texts.SelectNotDraw;
+				drawSBB = Common.DrawSetting_SBB.ListFile != Texts.SelectNotDraw;
 			}
-			if (flag)
+			if (drawSBB)
 			{
 				if (Common.CsvFileNameSBB == null || Common.CsvFileNameSBB == "" || !File.Exists(Common.CsvFileNameSBB))
 				{
@@ -123,25 +123,25 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 			}
 		}
-		string text = Common.DrawSetting_FGG.ListFile;
-		string text2 = Common.DrawSetting_FBB.ListFile;
-		string text3 = Common.DrawSetting_GGG.ListFile;
-		string text4 = Common.DrawSetting_BBB.ListFile;
-		string text5 = Common.DrawSetting_CCC.ListFile;
-		string text6 = Common.DrawSetting_SGG.ListFile;
-		string text7 = Common.DrawSetting_SBB.ListFile;
-		string text8 = Common.DrawSetting_SCC.ListFile;
-		string text9 = Common.DrawSetting_SLA.ListFile;
-		string text10 = Common.DrawSetting_WWW.ListFile;
-		string text11 = Common.DrawSetting_BWW.ListFile;
-		string text12 = Common.DrawSetting_SSS.ListFile;
-		string text13 = Common.DrawSetting_FF1.ListFile;
-		string text14 = Common.DrawSetting_FF2.ListFile;
-		string text15 = Common.DrawSetting_RCSS.ListFile;
-		string text16 = Common.DrawSetting_HECOS.ListFile;
+		string listFile_FGG = Common.DrawSetting_FGG.ListFile;
+		string listFile_FBB = Common.DrawSetting_FBB.ListFile;
+		string listFile_GGG = Common.DrawSetting_GGG.ListFile;
+		string listFile_BBB = Common.DrawSetting_BBB.ListFile;
+		string listFile_CCC = Common.DrawSetting_CCC.ListFile;
+		string listFile_SGG = Common.DrawSetting_SGG.ListFile;
+		string listFile_SBB = Common.DrawSetting_SBB.ListFile;
+		string listFile_SCC = Common.DrawSetting_SCC.ListFile;
+		string listFile_SLA = Common.DrawSetting_SLA.ListFile;
+		string listFile_WWW = Common.DrawSetting_WWW.ListFile;
+		string listFile_BWW = Common.DrawSetting_BWW.ListFile;
+		string listFile_SSS = Common.DrawSetting_SSS.ListFile;
+		string listFile_FF1 = Common.DrawSetting_FF1.ListFile;
+		string listFile_FF2 = Common.DrawSetting_FF2.ListFile;
+		string listFile_RCSS = Common.DrawSetting_RCSS.ListFile;
+		string listFile_HECOS = Common.DrawSetting_HECOS.ListFile;
 		if (!SCNPData.OptionFlag3)
 		{
-			text15 = (text14 = (text13 = Texts.SelectNotDraw));
+			listFile_RCSS = (listFile_FF2 = (listFile_FF1 = Texts.SelectNotDraw));
 		}
 		Common.DeleteIdList = new List<ElementId>();
 		if (Common.ComandMode == Common.CommandType.CalcLayout1 || Common.ComandMode == Common.CommandType.CalcLayout2)
@@ -248,74 +248,74 @@ public class ProgressForm : System.Windows.Forms.Form
 			{
 				if (Common.LayoutCalcCategory == Texts.Category_FGG)
 				{
-					Common.DrawSetting_FGG.ListFile = text;
+					Common.DrawSetting_FGG.ListFile = listFile_FGG;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FBB)
 				{
-					Common.DrawSetting_FBB.ListFile = text2;
+					Common.DrawSetting_FBB.ListFile = listFile_FBB;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_GGG)
 				{
-					Common.DrawSetting_GGG.ListFile = text3;
+					Common.DrawSetting_GGG.ListFile = listFile_GGG;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_BBB)
 				{
-					Common.DrawSetting_BBB.ListFile = text4;
+					Common.DrawSetting_BBB.ListFile = listFile_BBB;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_CCC)
 				{
-					Common.DrawSetting_CCC.ListFile = text5;
+					Common.DrawSetting_CCC.ListFile = listFile_CCC;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SGG)
 				{
-					Common.DrawSetting_SGG.ListFile = text6;
+					Common.DrawSetting_SGG.ListFile = listFile_SGG;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SBB)
 				{
-					Common.DrawSetting_SBB.ListFile = text7;
+					Common.DrawSetting_SBB.ListFile = listFile_SBB;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SCC)
 				{
-					Common.DrawSetting_SCC.ListFile = text8;
+					Common.DrawSetting_SCC.ListFile = listFile_SCC;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SLA)
 				{
-					Common.DrawSetting_SLA.ListFile = text9;
+					Common.DrawSetting_SLA.ListFile = listFile_SLA;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_WWW)
 				{
-					Common.DrawSetting_WWW.ListFile = text10;
+					Common.DrawSetting_WWW.ListFile = listFile_WWW;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_BWW)
 				{
-					Common.DrawSetting_BWW.ListFile = text11;
+					Common.DrawSetting_BWW.ListFile = listFile_BWW;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SSS)
 				{
-					Common.DrawSetting_SSS.ListFile = text12;
+					Common.DrawSetting_SSS.ListFile = listFile_SSS;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FF1)
 				{
-					Common.DrawSetting_FF1.ListFile = text13;
+					Common.DrawSetting_FF1.ListFile = listFile_FF1;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FF2)
 				{
-					Common.DrawSetting_FF2.ListFile = text14;
+					Common.DrawSetting_FF2.ListFile = listFile_FF2;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_RCSS)
 				{
-					Common.DrawSetting_RCSS.ListFile = text15;
+					Common.DrawSetting_RCSS.ListFile = listFile_RCSS;
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_HECOS)
 				{
-					Common.DrawSetting_HECOS.ListFile = text16;
+					Common.DrawSetting_HECOS.ListFile = listFile_HECOS;
 				}
 			}
 			else
 			{
 				if (Common.LayoutCalcCategory == Texts.Category_FGG)
 				{
-					Common.DrawSetting_FGG.ListFile = text;
+					Common.DrawSetting_FGG.ListFile = listFile_FGG;
 					if (Common.DrawSetting_FGG.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_FGG.ListFile = Common.listNames[0];
@@ -323,7 +323,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FBB)
 				{
-					Common.DrawSetting_FBB.ListFile = text2;
+					Common.DrawSetting_FBB.ListFile = listFile_FBB;
 					if (Common.DrawSetting_FBB.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_FBB.ListFile = Common.listNames[0];
@@ -331,7 +331,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_GGG)
 				{
-					Common.DrawSetting_GGG.ListFile = text3;
+					Common.DrawSetting_GGG.ListFile = listFile_GGG;
 					if (Common.DrawSetting_GGG.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_GGG.ListFile = Common.listNames[0];
@@ -339,7 +339,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_BBB)
 				{
-					Common.DrawSetting_BBB.ListFile = text4;
+					Common.DrawSetting_BBB.ListFile = listFile_BBB;
 					if (Common.DrawSetting_BBB.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_BBB.ListFile = Common.listNames[0];
@@ -347,7 +347,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_CCC)
 				{
-					Common.DrawSetting_CCC.ListFile = text5;
+					Common.DrawSetting_CCC.ListFile = listFile_CCC;
 					if (Common.DrawSetting_CCC.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_CCC.ListFile = Common.listNames[0];
@@ -355,7 +355,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SGG)
 				{
-					Common.DrawSetting_SGG.ListFile = text6;
+					Common.DrawSetting_SGG.ListFile = listFile_SGG;
 					if (Common.DrawSetting_SGG.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_SGG.ListFile = Common.listNames[0];
@@ -363,7 +363,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SBB)
 				{
-					Common.DrawSetting_SBB.ListFile = text7;
+					Common.DrawSetting_SBB.ListFile = listFile_SBB;
 					if (Common.DrawSetting_SBB.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_SBB.ListFile = Common.listNames[0];
@@ -371,7 +371,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SCC)
 				{
-					Common.DrawSetting_SCC.ListFile = text8;
+					Common.DrawSetting_SCC.ListFile = listFile_SCC;
 					if (Common.DrawSetting_SCC.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_SCC.ListFile = Common.listNames[0];
@@ -379,7 +379,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SLA)
 				{
-					Common.DrawSetting_SLA.ListFile = text9;
+					Common.DrawSetting_SLA.ListFile = listFile_SLA;
 					if (Common.DrawSetting_SLA.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_SLA.ListFile = Common.listNames[0];
@@ -387,7 +387,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_WWW)
 				{
-					Common.DrawSetting_WWW.ListFile = text10;
+					Common.DrawSetting_WWW.ListFile = listFile_WWW;
 					if (Common.DrawSetting_WWW.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_WWW.ListFile = Common.listNames[0];
@@ -395,7 +395,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_BWW)
 				{
-					Common.DrawSetting_BWW.ListFile = text11;
+					Common.DrawSetting_BWW.ListFile = listFile_BWW;
 					if (Common.DrawSetting_BWW.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_BWW.ListFile = Common.listNames[0];
@@ -403,7 +403,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_SSS)
 				{
-					Common.DrawSetting_SSS.ListFile = text12;
+					Common.DrawSetting_SSS.ListFile = listFile_SSS;
 					if (Common.DrawSetting_SSS.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_SSS.ListFile = Common.listNames[0];
@@ -411,7 +411,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FF1)
 				{
-					Common.DrawSetting_FF1.ListFile = text13;
+					Common.DrawSetting_FF1.ListFile = listFile_FF1;
 					if (Common.DrawSetting_FF1.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_FF1.ListFile = Common.listNames[0];
@@ -419,7 +419,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_FF2)
 				{
-					Common.DrawSetting_FF2.ListFile = text14;
+					Common.DrawSetting_FF2.ListFile = listFile_FF2;
 					if (Common.DrawSetting_FF2.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_FF2.ListFile = Common.listNames[0];
@@ -427,7 +427,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_RCSS)
 				{
-					Common.DrawSetting_RCSS.ListFile = text15;
+					Common.DrawSetting_RCSS.ListFile = listFile_RCSS;
 					if (Common.DrawSetting_RCSS.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_RCSS.ListFile = Common.listNames[0];
@@ -435,7 +435,7 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				if (Common.LayoutCalcCategory == Texts.Category_HECOS)
 				{
-					Common.DrawSetting_HECOS.ListFile = text16;
+					Common.DrawSetting_HECOS.ListFile = listFile_HECOS;
 					if (Common.DrawSetting_HECOS.ListFile == Texts.SelectNotDraw)
 					{
 						Common.DrawSetting_HECOS.ListFile = Common.listNames[0];
@@ -446,7 +446,7 @@ public class ProgressForm : System.Windows.Forms.Form
 		try
 		{
 			transaction.Start("Do_Command");
-			DateTime now = DateTime.Now;
+			DateTime getElemStart = DateTime.Now;
 			if (Common.ComandMode != Common.CommandType.CalcLayout3)
 			{
 				if (Common.ComandMode == Common.CommandType.CalcLayout2)
@@ -487,11 +487,11 @@ public class ProgressForm : System.Windows.Forms.Form
 					Common.AddError(Texts.ErrorMessage_Notice, "", Common.REXErrorLevel.Info);
 				}
 			}
-			TimeSpan timeSpan = DateTime.Now - now;
+			TimeSpan getElemSpan = DateTime.Now - getElemStart;
 			if (Common.TestTimer)
 			{
-				string text17 = MainForm2.IntToStr2(timeSpan.Hours) + "時間" + MainForm2.IntToStr2(timeSpan.Minutes) + "分" + MainForm2.IntToStr2(timeSpan.Seconds) + "秒";
-				Common.strGetElem = "部材抽出の所要時間：" + text17;
+				string getElemTime = MainForm2.IntToStr2(getElemSpan.Hours) + "時間" + MainForm2.IntToStr2(getElemSpan.Minutes) + "分" + MainForm2.IntToStr2(getElemSpan.Seconds) + "秒";
+				Common.strGetElem = "部材抽出の所要時間：" + getElemTime;
 			}
 			SectionListCommand.CS.Sheet.ListLoad(document);
 			Common.LoadFamily(document);
@@ -500,136 +500,136 @@ public class ProgressForm : System.Windows.Forms.Form
 				CreateSheet(document);
 			}
 			transaction.Commit();
-			List<int> list = new List<int>();
-			DateTime now2 = DateTime.Now;
+			List<int> emptyLayoutNumTATE = new List<int>();
+			DateTime sheetsStart = DateTime.Now;
 			if (Common.DrawFlg_FGG)
 			{
-				DateTime now3 = DateTime.Now;
-				CreateSheet(transaction, document, Common.DrawSetting_FGG, Common.DrawList_FGG, Common.DrawList_FGG_InfoInd, Common.NameList_FGG, Common.SheetList_FGG, Common.Info_FGG, Common.LayoutNumYOKO_FGG, list, Common.Width_FGG, null, Common.SheetRowInfo_FGG, Texts.Category_FGG);
-				TimeSpan timeSpan2 = DateTime.Now - now3;
+				DateTime startFGG = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_FGG, Common.DrawList_FGG, Common.DrawList_FGG_InfoInd, Common.NameList_FGG, Common.SheetList_FGG, Common.Info_FGG, Common.LayoutNumYOKO_FGG, emptyLayoutNumTATE, Common.Width_FGG, null, Common.SheetRowInfo_FGG, Texts.Category_FGG);
+				TimeSpan spanFGG = DateTime.Now - startFGG;
 				if (Common.TestTimer)
 				{
-					string text18 = MainForm2.IntToStr2(timeSpan2.Hours) + "時間" + MainForm2.IntToStr2(timeSpan2.Minutes) + "分" + MainForm2.IntToStr2(timeSpan2.Seconds) + "秒";
-					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + text18;
+					string timeFGG = MainForm2.IntToStr2(spanFGG.Hours) + "時間" + MainForm2.IntToStr2(spanFGG.Minutes) + "分" + MainForm2.IntToStr2(spanFGG.Seconds) + "秒";
+					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + timeFGG;
 				}
 			}
 			if (Common.DrawFlg_FBB)
 			{
-				DateTime now4 = DateTime.Now;
-				CreateSheet(transaction, document, Common.DrawSetting_FBB, Common.DrawList_FBB, Common.DrawList_FBB_InfoInd, Common.NameList_FBB, Common.SheetList_FBB, Common.Info_FBB, Common.LayoutNumYOKO_FBB, list, Common.Width_FBB, null, Common.SheetRowInfo_FBB, Texts.Category_FBB);
-				TimeSpan timeSpan3 = DateTime.Now - now4;
+				DateTime startFBB = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_FBB, Common.DrawList_FBB, Common.DrawList_FBB_InfoInd, Common.NameList_FBB, Common.SheetList_FBB, Common.Info_FBB, Common.LayoutNumYOKO_FBB, emptyLayoutNumTATE, Common.Width_FBB, null, Common.SheetRowInfo_FBB, Texts.Category_FBB);
+				TimeSpan spanFBB = DateTime.Now - startFBB;
 				if (Common.TestTimer)
 				{
-					string text19 = MainForm2.IntToStr2(timeSpan3.Hours) + "時間" + MainForm2.IntToStr2(timeSpan3.Minutes) + "分" + MainForm2.IntToStr2(timeSpan3.Seconds) + "秒";
-					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + text19;
+					string timeFBB = MainForm2.IntToStr2(spanFBB.Hours) + "時間" + MainForm2.IntToStr2(spanFBB.Minutes) + "分" + MainForm2.IntToStr2(spanFBB.Seconds) + "秒";
+					Common.strCreateSheet_FGG = "CreateSheet(基礎梁)：" + timeFBB;
 				}
 			}
 			if (Common.DrawFlg_GGG)
 			{
-				DateTime now5 = DateTime.Now;
+				DateTime startGGG = DateTime.Now;
 				CreateSheet(transaction, document, Common.DrawSetting_GGG, Common.DrawList_GGG, Common.DrawList_GGG_InfoInd, Common.NameList_GGG, Common.SheetList_GGG, Common.Info_GGG, Common.LayoutNumYOKO_GGG, Common.LayoutNumTATE_GGG, Common.Width_GGG, null, Common.SheetRowInfo_GGG, Texts.Category_GGG);
-				TimeSpan timeSpan4 = DateTime.Now - now5;
+				TimeSpan spanGGG = DateTime.Now - startGGG;
 				if (Common.TestTimer)
 				{
-					string text20 = MainForm2.IntToStr2(timeSpan4.Hours) + "時間" + MainForm2.IntToStr2(timeSpan4.Minutes) + "分" + MainForm2.IntToStr2(timeSpan4.Seconds) + "秒";
-					Common.strCreateSheet_GGG = "CreateSheet(大梁)：" + text20;
+					string timeGGG = MainForm2.IntToStr2(spanGGG.Hours) + "時間" + MainForm2.IntToStr2(spanGGG.Minutes) + "分" + MainForm2.IntToStr2(spanGGG.Seconds) + "秒";
+					Common.strCreateSheet_GGG = "CreateSheet(大梁)：" + timeGGG;
 				}
 			}
 			if (Common.DrawFlg_BBB)
 			{
-				DateTime now6 = DateTime.Now;
-				CreateSheet(transaction, document, Common.DrawSetting_BBB, Common.DrawList_BBB, Common.DrawList_BBB_InfoInd, Common.NameList_BBB, Common.SheetList_BBB, Common.Info_BBB, Common.LayoutNumYOKO_BBB, list, Common.Width_BBB, null, Common.SheetRowInfo_BBB, Texts.Category_BBB);
-				TimeSpan timeSpan5 = DateTime.Now - now6;
+				DateTime startBBB = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_BBB, Common.DrawList_BBB, Common.DrawList_BBB_InfoInd, Common.NameList_BBB, Common.SheetList_BBB, Common.Info_BBB, Common.LayoutNumYOKO_BBB, emptyLayoutNumTATE, Common.Width_BBB, null, Common.SheetRowInfo_BBB, Texts.Category_BBB);
+				TimeSpan spanBBB = DateTime.Now - startBBB;
 				if (Common.TestTimer)
 				{
-					string text21 = MainForm2.IntToStr2(timeSpan5.Hours) + "時間" + MainForm2.IntToStr2(timeSpan5.Minutes) + "分" + MainForm2.IntToStr2(timeSpan5.Seconds) + "秒";
-					Common.strCreateSheet_BBB = "CreateSheet(小梁)：" + text21;
+					string timeBBB = MainForm2.IntToStr2(spanBBB.Hours) + "時間" + MainForm2.IntToStr2(spanBBB.Minutes) + "分" + MainForm2.IntToStr2(spanBBB.Seconds) + "秒";
+					Common.strCreateSheet_BBB = "CreateSheet(小梁)：" + timeBBB;
 				}
 			}
 			if (Common.DrawFlg_CCC)
 			{
-				DateTime now7 = DateTime.Now;
+				DateTime startCCC = DateTime.Now;
 				CreateSheet(transaction, document, Common.DrawSetting_CCC, Common.DrawList_CCC, Common.DrawList_CCC_InfoInd, Common.NameList_CCC, Common.SheetList_CCC, Common.Info_CCC, Common.LayoutNumYOKO_CCC, Common.LayoutNumTATE_CCC, Common.Width_CCC, null, Common.SheetRowInfo_CCC, Texts.Category_CCC);
-				TimeSpan timeSpan6 = DateTime.Now - now7;
+				TimeSpan spanCCC = DateTime.Now - startCCC;
 				if (Common.TestTimer)
 				{
-					string text22 = MainForm2.IntToStr2(timeSpan6.Hours) + "時間" + MainForm2.IntToStr2(timeSpan6.Minutes) + "分" + MainForm2.IntToStr2(timeSpan6.Seconds) + "秒";
-					Common.strCreateSheet_CCC = "CreateSheet(柱)：" + text22;
+					string timeCCC = MainForm2.IntToStr2(spanCCC.Hours) + "時間" + MainForm2.IntToStr2(spanCCC.Minutes) + "分" + MainForm2.IntToStr2(spanCCC.Seconds) + "秒";
+					Common.strCreateSheet_CCC = "CreateSheet(柱)：" + timeCCC;
 				}
 			}
 			if (Common.DrawFlg_SCC)
 			{
-				DateTime now8 = DateTime.Now;
-				CreateSheet(transaction, document, Common.DrawSetting_SCC, Common.DrawList_SCC, Common.DrawList_SCC_InfoInd, Common.NameList_SCC, Common.SheetList_SCC, Common.Info_SCC, Common.LayoutNumYOKO_SCC, list, Common.Width_SCC, null, Common.SheetRowInfo_SCC, Texts.Category_SCC);
-				TimeSpan timeSpan7 = DateTime.Now - now8;
+				DateTime startSCC = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_SCC, Common.DrawList_SCC, Common.DrawList_SCC_InfoInd, Common.NameList_SCC, Common.SheetList_SCC, Common.Info_SCC, Common.LayoutNumYOKO_SCC, emptyLayoutNumTATE, Common.Width_SCC, null, Common.SheetRowInfo_SCC, Texts.Category_SCC);
+				TimeSpan spanSCC = DateTime.Now - startSCC;
 				if (Common.TestTimer)
 				{
-					string text23 = MainForm2.IntToStr2(timeSpan7.Hours) + "時間" + MainForm2.IntToStr2(timeSpan7.Minutes) + "分" + MainForm2.IntToStr2(timeSpan7.Seconds) + "秒";
-					Common.strCreateSheet_SCC = "CreateSheet(鉄骨柱)：" + text23;
+					string timeSCC = MainForm2.IntToStr2(spanSCC.Hours) + "時間" + MainForm2.IntToStr2(spanSCC.Minutes) + "分" + MainForm2.IntToStr2(spanSCC.Seconds) + "秒";
+					Common.strCreateSheet_SCC = "CreateSheet(鉄骨柱)：" + timeSCC;
 				}
 			}
 			if (Common.DrawFlg_SGG)
 			{
-				DateTime now9 = DateTime.Now;
+				DateTime startSGG = DateTime.Now;
 				CreateSheet(transaction, document, Common.DrawSetting_SGG, Common.DrawList_SGG, Common.DrawList_SGG_InfoInd, Common.NameList_SGG, Common.SheetList_SGG, Common.Info_SGG, Common.LayoutNumYOKO_SGG, Common.LayoutNumTATE_SGG, Common.Width_SGG, null, Common.SheetRowInfo_SGG, Texts.Category_SGG);
-				TimeSpan timeSpan8 = DateTime.Now - now9;
+				TimeSpan spanSGG = DateTime.Now - startSGG;
 				if (Common.TestTimer)
 				{
-					string text24 = MainForm2.IntToStr2(timeSpan8.Hours) + "時間" + MainForm2.IntToStr2(timeSpan8.Minutes) + "分" + MainForm2.IntToStr2(timeSpan8.Seconds) + "秒";
-					Common.strCreateSheet_SGG = "CreateSheet(鉄骨大梁)：" + text24;
+					string timeSGG = MainForm2.IntToStr2(spanSGG.Hours) + "時間" + MainForm2.IntToStr2(spanSGG.Minutes) + "分" + MainForm2.IntToStr2(spanSGG.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(鉄骨大梁)：" + timeSGG;
 				}
 			}
 			if (Common.DrawFlg_SBB)
 			{
-				DateTime now10 = DateTime.Now;
-				CreateSheet(transaction, document, Common.DrawSetting_SBB, Common.DrawList_SBB, Common.DrawList_SBB_InfoInd, Common.NameList_SBB, Common.SheetList_SBB, Common.Info_SBB, Common.LayoutNumYOKO_SBB, list, Common.Width_SBB, null, Common.SheetRowInfo_SBB, Texts.Category_SBB);
-				TimeSpan timeSpan9 = DateTime.Now - now10;
+				DateTime startSBB = DateTime.Now;
+				CreateSheet(transaction, document, Common.DrawSetting_SBB, Common.DrawList_SBB, Common.DrawList_SBB_InfoInd, Common.NameList_SBB, Common.SheetList_SBB, Common.Info_SBB, Common.LayoutNumYOKO_SBB, emptyLayoutNumTATE, Common.Width_SBB, null, Common.SheetRowInfo_SBB, Texts.Category_SBB);
+				TimeSpan spanSBB = DateTime.Now - startSBB;
 				if (Common.TestTimer)
 				{
-					string text25 = MainForm2.IntToStr2(timeSpan9.Hours) + "時間" + MainForm2.IntToStr2(timeSpan9.Minutes) + "分" + MainForm2.IntToStr2(timeSpan9.Seconds) + "秒";
-					Common.strCreateSheet_SGG = "CreateSheet(鉄骨小梁)：" + text25;
+					string timeSBB = MainForm2.IntToStr2(spanSBB.Hours) + "時間" + MainForm2.IntToStr2(spanSBB.Minutes) + "分" + MainForm2.IntToStr2(spanSBB.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(鉄骨小梁)：" + timeSBB;
 				}
 			}
 			if (Common.DrawFlg_SLA)
 			{
-				CreateSheet(transaction, document, Common.DrawSetting_SLA, Common.DrawList_SLA, Common.DrawList_SLA_InfoInd, Common.NameList_SLA, Common.SheetList_SLA, Common.Info_SLA, Common.LayoutNumYOKO_SLA, list, Common.Width_SLA, null, Common.SheetRowInfo_SLA, Texts.Category_SLA);
+				CreateSheet(transaction, document, Common.DrawSetting_SLA, Common.DrawList_SLA, Common.DrawList_SLA_InfoInd, Common.NameList_SLA, Common.SheetList_SLA, Common.Info_SLA, Common.LayoutNumYOKO_SLA, emptyLayoutNumTATE, Common.Width_SLA, null, Common.SheetRowInfo_SLA, Texts.Category_SLA);
 			}
 			if (Common.DrawFlg_WWW)
 			{
-				CreateSheet(transaction, document, Common.DrawSetting_WWW, Common.DrawList_WWW, Common.DrawList_WWW_InfoInd, Common.NameList_WWW, Common.SheetList_WWW, Common.Info_WWW, Common.LayoutNumYOKO_WWW, list, Common.Width_WWW1, Common.Width_WWW2, Common.SheetRowInfo_WWW, Texts.Category_WWW);
+				CreateSheet(transaction, document, Common.DrawSetting_WWW, Common.DrawList_WWW, Common.DrawList_WWW_InfoInd, Common.NameList_WWW, Common.SheetList_WWW, Common.Info_WWW, Common.LayoutNumYOKO_WWW, emptyLayoutNumTATE, Common.Width_WWW1, Common.Width_WWW2, Common.SheetRowInfo_WWW, Texts.Category_WWW);
 			}
 			if (Common.DrawFlg_BWW)
 			{
-				CreateSheet(transaction, document, Common.DrawSetting_BWW, Common.DrawList_BWW, Common.DrawList_BWW_InfoInd, Common.NameList_BWW, Common.SheetList_BWW, Common.Info_BWW, Common.LayoutNumYOKO_BWW, list, Common.Width_BWW, null, Common.SheetRowInfo_BWW, Texts.Category_BWW);
+				CreateSheet(transaction, document, Common.DrawSetting_BWW, Common.DrawList_BWW, Common.DrawList_BWW_InfoInd, Common.NameList_BWW, Common.SheetList_BWW, Common.Info_BWW, Common.LayoutNumYOKO_BWW, emptyLayoutNumTATE, Common.Width_BWW, null, Common.SheetRowInfo_BWW, Texts.Category_BWW);
 			}
 			if (Common.DrawFlg_FF1)
 			{
-				CreateSheet(transaction, document, Common.DrawSetting_FF1, Common.DrawList_FF1, Common.DrawList_FF1_InfoInd, Common.NameList_FF1, Common.SheetList_FF1, Common.Info_FF1, Common.LayoutNumYOKO_FF1, list, Common.Width_FF1, null, Common.SheetRowInfo_FF1, Texts.Category_FF1);
+				CreateSheet(transaction, document, Common.DrawSetting_FF1, Common.DrawList_FF1, Common.DrawList_FF1_InfoInd, Common.NameList_FF1, Common.SheetList_FF1, Common.Info_FF1, Common.LayoutNumYOKO_FF1, emptyLayoutNumTATE, Common.Width_FF1, null, Common.SheetRowInfo_FF1, Texts.Category_FF1);
 			}
 			if (Common.DrawFlg_FF2)
 			{
-				CreateSheet(transaction, document, Common.DrawSetting_FF2, Common.DrawList_FF2, Common.DrawList_FF2_InfoInd, Common.NameList_FF2, Common.SheetList_FF2, Common.Info_FF2, Common.LayoutNumYOKO_FF2, list, Common.Width_FF2, null, Common.SheetRowInfo_FF2, Texts.Category_FF2);
+				CreateSheet(transaction, document, Common.DrawSetting_FF2, Common.DrawList_FF2, Common.DrawList_FF2_InfoInd, Common.NameList_FF2, Common.SheetList_FF2, Common.Info_FF2, Common.LayoutNumYOKO_FF2, emptyLayoutNumTATE, Common.Width_FF2, null, Common.SheetRowInfo_FF2, Texts.Category_FF2);
 			}
 			if (Common.DrawFlg_RCSS)
 			{
-				DateTime now11 = DateTime.Now;
+				DateTime startRCSS = DateTime.Now;
 				CreateSheet(transaction, document, Common.DrawSetting_RCSS, Common.DrawList_RCSS, Common.DrawList_RCSS_InfoInd, Common.NameList_RCSS, Common.SheetList_RCSS, Common.Info_RCSS, Common.LayoutNumYOKO_RCSS, Common.LayoutNumTATE_RCSS, Common.Width_RCSS, null, Common.SheetRowInfo_RCSS, Texts.Category_RCSS);
-				TimeSpan timeSpan10 = DateTime.Now - now11;
+				TimeSpan spanRCSS = DateTime.Now - startRCSS;
 				if (Common.TestTimer)
 				{
-					string text26 = MainForm2.IntToStr2(timeSpan10.Hours) + "時間" + MainForm2.IntToStr2(timeSpan10.Minutes) + "分" + MainForm2.IntToStr2(timeSpan10.Seconds) + "秒";
-					Common.strCreateSheet_SGG = "CreateSheet(RCSS)：" + text26;
+					string timeRCSS = MainForm2.IntToStr2(spanRCSS.Hours) + "時間" + MainForm2.IntToStr2(spanRCSS.Minutes) + "分" + MainForm2.IntToStr2(spanRCSS.Seconds) + "秒";
+					Common.strCreateSheet_SGG = "CreateSheet(RCSS)：" + timeRCSS;
 				}
 			}
 			if (Common.DrawFlg_HECOS)
 			{
 				CreateSheet(transaction, document, Common.DrawSetting_HECOS, Common.DrawList_HECOS, Common.DrawList_HECOS_InfoInd, Common.NameList_HECOS, Common.SheetList_HECOS, Common.Info_HECOS, Common.LayoutNumYOKO_HECOS, Common.LayoutNumTATE_HECOS, Common.Width_HECOS, null, Common.SheetRowInfo_HECOS, Texts.Category_HECOS);
 			}
-			TimeSpan timeSpan11 = DateTime.Now - now2;
+			TimeSpan sheetsSpan = DateTime.Now - sheetsStart;
 			if (Common.TestTimer)
 			{
-				string text27 = MainForm2.IntToStr2(timeSpan11.Hours) + "時間" + MainForm2.IntToStr2(timeSpan11.Minutes) + "分" + MainForm2.IntToStr2(timeSpan11.Seconds) + "秒";
-				Common.strCreateSheet = "断面表作図の所要時間：" + text27;
+				string sheetsTime = MainForm2.IntToStr2(sheetsSpan.Hours) + "時間" + MainForm2.IntToStr2(sheetsSpan.Minutes) + "分" + MainForm2.IntToStr2(sheetsSpan.Seconds) + "秒";
+				Common.strCreateSheet = "断面表作図の所要時間：" + sheetsTime;
 			}
 			if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
 			{
@@ -638,7 +638,7 @@ public class ProgressForm : System.Windows.Forms.Form
 			if (Common.ComandMode == Common.CommandType.Normal || Common.ComandMode == Common.CommandType.LayoutDraw)
 			{
 				transaction.Start("Do_Command");
-				int num = 1;
+				int sheetNumber = 1;
 				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FGG, document);
 				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_FBB, document);
 				SectionListCommand.CS.Sheet.Delete_Sheet(Common.SheetList_GGG, document);
@@ -659,23 +659,23 @@ public class ProgressForm : System.Windows.Forms.Form
 				{
 					SectionListCommand.CS.Sheet.SetLayoutSheetNumber(document);
 				}
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FGG, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FBB, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_GGG, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BBB, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_CCC, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SGG, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SBB, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SCC, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SLA, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_WWW, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BWW, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SSS, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF1, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF2, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_RCSS, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_HECOS, document, ref num);
-				SectionListCommand.CS.Sheet.ChangeSheetNumber("", document, ref num, layoutFlag: true);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FGG, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FBB, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_GGG, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BBB, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_CCC, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SGG, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SBB, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SCC, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SLA, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_WWW, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_BWW, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_SSS, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF1, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_FF2, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_RCSS, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber(Texts.Category_HECOS, document, ref sheetNumber);
+				SectionListCommand.CS.Sheet.ChangeSheetNumber("", document, ref sheetNumber, layoutFlag: true);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FGG, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_FBB, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_GGG, document, ref Common.DrawSetting_Common.SheetNumber);
@@ -693,12 +693,12 @@ public class ProgressForm : System.Windows.Forms.Form
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_RCSS, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber(Texts.Category_HECOS, document, ref Common.DrawSetting_Common.SheetNumber);
 				SectionListCommand.CS.Sheet.SetSheetNumber("", document, ref Common.DrawSetting_Common.SheetNumber, layoutFlag: true);
-				IEnumerable<FamilySymbol> enumerable = from elem in new FilteredElementCollector(document).OfClass(typeof(FamilySymbol)).OfCategory(BuiltInCategory.OST_TitleBlocks)
+				IEnumerable<FamilySymbol> titleBlocks = from elem in new FilteredElementCollector(document).OfClass(typeof(FamilySymbol)).OfCategory(BuiltInCategory.OST_TitleBlocks)
 					let type = elem as FamilySymbol
 					select type;
 				for (int i = 1; i <= 12; i++)
 				{
-					ViewSheet sheetTemp = ViewSheet.Create(document, enumerable.First().Id);
+					ViewSheet sheetTemp = ViewSheet.Create(document, titleBlocks.First().Id);
 					document.Delete(sheetTemp.Id);
 					document.Regenerate();
 				}
@@ -757,22 +757,22 @@ public class ProgressForm : System.Windows.Forms.Form
 				Common.SheetList_RCSS.Clear();
 				Common.SheetList_HECOS.Clear();
 				Common.SheetList_Layout.Clear();
-				Common.DrawSetting_FGG.ListFile = text;
-				Common.DrawSetting_FBB.ListFile = text2;
-				Common.DrawSetting_GGG.ListFile = text3;
-				Common.DrawSetting_BBB.ListFile = text4;
-				Common.DrawSetting_CCC.ListFile = text5;
-				Common.DrawSetting_SGG.ListFile = text6;
-				Common.DrawSetting_SBB.ListFile = text7;
-				Common.DrawSetting_SCC.ListFile = text8;
-				Common.DrawSetting_SLA.ListFile = text9;
-				Common.DrawSetting_WWW.ListFile = text10;
-				Common.DrawSetting_BWW.ListFile = text11;
-				Common.DrawSetting_SSS.ListFile = text12;
-				Common.DrawSetting_FF1.ListFile = text13;
-				Common.DrawSetting_FF2.ListFile = text14;
-				Common.DrawSetting_RCSS.ListFile = text15;
-				Common.DrawSetting_HECOS.ListFile = text16;
+				Common.DrawSetting_FGG.ListFile = listFile_FGG;
+				Common.DrawSetting_FBB.ListFile = listFile_FBB;
+				Common.DrawSetting_GGG.ListFile = listFile_GGG;
+				Common.DrawSetting_BBB.ListFile = listFile_BBB;
+				Common.DrawSetting_CCC.ListFile = listFile_CCC;
+				Common.DrawSetting_SGG.ListFile = listFile_SGG;
+				Common.DrawSetting_SBB.ListFile = listFile_SBB;
+				Common.DrawSetting_SCC.ListFile = listFile_SCC;
+				Common.DrawSetting_SLA.ListFile = listFile_SLA;
+				Common.DrawSetting_WWW.ListFile = listFile_WWW;
+				Common.DrawSetting_BWW.ListFile = listFile_BWW;
+				Common.DrawSetting_SSS.ListFile = listFile_SSS;
+				Common.DrawSetting_FF1.ListFile = listFile_FF1;
+				Common.DrawSetting_FF2.ListFile = listFile_FF2;
+				Common.DrawSetting_RCSS.ListFile = listFile_RCSS;
+				Common.DrawSetting_HECOS.ListFile = listFile_HECOS;
 			}
 		}
 	}
