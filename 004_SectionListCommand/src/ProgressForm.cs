@@ -790,122 +790,122 @@ public class ProgressForm : System.Windows.Forms.Form
 		}
 		try
 		{
-			List<Common.DetailSettingStruct> list = new List<Common.DetailSettingStruct>();
-			List<string> list2 = new List<string>();
-			List<string> list3 = new List<string>();
+			List<Common.DetailSettingStruct> detailInfo = new List<Common.DetailSettingStruct>();
+			List<string> layoutFugouNames = new List<string>();
+			List<string> layoutFloorNames = new List<string>();
 			if (category == Texts.Category_FGG)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_FGG);
-				list = Common.DetailInfo_FGG;
-				list2 = Common.LayoutFugouNames_FGG;
-				list3 = Common.LayoutFloorNames_FGG;
+				detailInfo = Common.DetailInfo_FGG;
+				layoutFugouNames = Common.LayoutFugouNames_FGG;
+				layoutFloorNames = Common.LayoutFloorNames_FGG;
 			}
 			else if (category == Texts.Category_FBB)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_FBB);
-				list = Common.DetailInfo_FBB;
-				list2 = Common.LayoutFugouNames_FBB;
-				list3 = Common.LayoutFloorNames_FBB;
+				detailInfo = Common.DetailInfo_FBB;
+				layoutFugouNames = Common.LayoutFugouNames_FBB;
+				layoutFloorNames = Common.LayoutFloorNames_FBB;
 			}
 			else if (category == Texts.Category_GGG)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_GGG);
-				list = Common.DetailInfo_GGG;
-				list2 = Common.LayoutFugouNames_GGG;
-				list3 = Common.LayoutFloorNames_GGG;
+				detailInfo = Common.DetailInfo_GGG;
+				layoutFugouNames = Common.LayoutFugouNames_GGG;
+				layoutFloorNames = Common.LayoutFloorNames_GGG;
 			}
 			else if (category == Texts.Category_BBB)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_BBB);
-				list = Common.DetailInfo_BBB;
-				list2 = Common.LayoutFugouNames_BBB;
-				list3 = Common.LayoutFloorNames_BBB;
+				detailInfo = Common.DetailInfo_BBB;
+				layoutFugouNames = Common.LayoutFugouNames_BBB;
+				layoutFloorNames = Common.LayoutFloorNames_BBB;
 			}
 			else if (category == Texts.Category_CCC)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_CCC);
-				list = Common.DetailInfo_CCC;
-				list2 = Common.LayoutFugouNames_CCC;
-				list3 = Common.LayoutFloorNames_CCC;
+				detailInfo = Common.DetailInfo_CCC;
+				layoutFugouNames = Common.LayoutFugouNames_CCC;
+				layoutFloorNames = Common.LayoutFloorNames_CCC;
 			}
 			else if (category == Texts.Category_SGG)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_SGG);
-				list = Common.DetailInfo_SGG;
-				list2 = Common.LayoutFugouNames_SGG;
-				list3 = Common.LayoutFloorNames_SGG;
+				detailInfo = Common.DetailInfo_SGG;
+				layoutFugouNames = Common.LayoutFugouNames_SGG;
+				layoutFloorNames = Common.LayoutFloorNames_SGG;
 			}
 			else if (category == Texts.Category_SBB)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_SBB);
-				list = Common.DetailInfo_SBB;
-				list2 = Common.LayoutFugouNames_SBB;
-				list3 = Common.LayoutFloorNames_SBB;
+				detailInfo = Common.DetailInfo_SBB;
+				layoutFugouNames = Common.LayoutFugouNames_SBB;
+				layoutFloorNames = Common.LayoutFloorNames_SBB;
 			}
 			else if (category == Texts.Category_SCC)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_SCC);
-				list = Common.DetailInfo_SCC;
-				list2 = Common.LayoutFugouNames_SCC;
-				list3 = Common.LayoutFloorNames_SCC;
+				detailInfo = Common.DetailInfo_SCC;
+				layoutFugouNames = Common.LayoutFugouNames_SCC;
+				layoutFloorNames = Common.LayoutFloorNames_SCC;
 			}
 			else if (category == Texts.Category_WWW)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_WWW);
-				list = Common.DetailInfo_WWW;
-				list2 = Common.LayoutFugouNames_WWW;
-				list3 = Common.LayoutFloorNames_WWW;
+				detailInfo = Common.DetailInfo_WWW;
+				layoutFugouNames = Common.LayoutFugouNames_WWW;
+				layoutFloorNames = Common.LayoutFloorNames_WWW;
 			}
 			else if (category == Texts.Category_BWW)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_BWW);
-				list = Common.DetailInfo_BWW;
-				list2 = Common.LayoutFugouNames_BWW;
-				list3 = Common.LayoutFloorNames_BWW;
+				detailInfo = Common.DetailInfo_BWW;
+				layoutFugouNames = Common.LayoutFugouNames_BWW;
+				layoutFloorNames = Common.LayoutFloorNames_BWW;
 			}
 			else if (category == Texts.Category_SLA)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_SLA);
-				list = Common.DetailInfo_SLA;
-				list2 = Common.LayoutFugouNames_SLA;
-				list3 = Common.LayoutFloorNames_SLA;
+				detailInfo = Common.DetailInfo_SLA;
+				layoutFugouNames = Common.LayoutFugouNames_SLA;
+				layoutFloorNames = Common.LayoutFloorNames_SLA;
 			}
 			else if (category == Texts.Category_SSS)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_SSS);
-				list = Common.DetailInfo_SSS;
-				list2 = Common.LayoutFugouNames_SSS;
-				list3 = Common.LayoutFloorNames_SSS;
+				detailInfo = Common.DetailInfo_SSS;
+				layoutFugouNames = Common.LayoutFugouNames_SSS;
+				layoutFloorNames = Common.LayoutFloorNames_SSS;
 			}
 			else if (category == Texts.Category_FF1)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_FF1);
-				list = Common.DetailInfo_FF1;
-				list2 = Common.LayoutFugouNames_FF1;
-				list3 = Common.LayoutFloorNames_FF1;
+				detailInfo = Common.DetailInfo_FF1;
+				layoutFugouNames = Common.LayoutFugouNames_FF1;
+				layoutFloorNames = Common.LayoutFloorNames_FF1;
 			}
 			else if (category == Texts.Category_FF2)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_FF2);
-				list = Common.DetailInfo_FF2;
-				list2 = Common.LayoutFugouNames_FF2;
-				list3 = Common.LayoutFloorNames_FF2;
+				detailInfo = Common.DetailInfo_FF2;
+				layoutFugouNames = Common.LayoutFugouNames_FF2;
+				layoutFloorNames = Common.LayoutFloorNames_FF2;
 			}
 			else if (category == Texts.Category_RCSS)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_RCSS);
-				list = Common.DetailInfo_RCSS;
-				list2 = Common.LayoutFugouNames_RCSS;
-				list3 = Common.LayoutFloorNames_RCSS;
+				detailInfo = Common.DetailInfo_RCSS;
+				layoutFugouNames = Common.LayoutFugouNames_RCSS;
+				layoutFloorNames = Common.LayoutFloorNames_RCSS;
 			}
 			else if (category == Texts.Category_HECOS)
 			{
 				Common.SortDetailInfo(ref Common.DetailInfo_HECOS);
-				list = Common.DetailInfo_HECOS;
-				list2 = Common.LayoutFugouNames_HECOS;
-				list3 = Common.LayoutFloorNames_HECOS;
+				detailInfo = Common.DetailInfo_HECOS;
+				layoutFugouNames = Common.LayoutFugouNames_HECOS;
+				layoutFloorNames = Common.LayoutFloorNames_HECOS;
 			}
-			if (Common.ComandMode == Common.CommandType.Normal && (list == null || (set.LayoutMode == 1 && list.Count == 0)))
+			if (Common.ComandMode == Common.CommandType.Normal && (detailInfo == null || (set.LayoutMode == 1 && detailInfo.Count == 0)))
 			{
 				Common.AddError(Texts.ErrorMessage_Warning, category + Texts.WarningMessage_NotDraw1, Common.REXErrorLevel.Warning);
 				return true;
@@ -914,32 +914,32 @@ public class ProgressForm : System.Windows.Forms.Form
 			{
 				if (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_BBB || (category == Texts.Category_SBB && !SCNPData.OptionFlag3))
 				{
-					for (int i = 0; i < list.Count; i++)
+					for (int i = 0; i < detailInfo.Count; i++)
 					{
-						for (int j = 0; j < list[i].Row.Count; j++)
+						for (int j = 0; j < detailInfo[i].Row.Count; j++)
 						{
-							for (int k = 0; k < list[i].Row[j].Type_Instance_Name.Count; k++)
+							for (int k = 0; k < detailInfo[i].Row[j].Type_Instance_Name.Count; k++)
 							{
-								if (!(list[i].Row[j].Type_Instance_Name[k] == "自動"))
+								if (!(detailInfo[i].Row[j].Type_Instance_Name[k] == "自動"))
 								{
-									int num = -1;
-									int num2 = 1;
+									int drawCol = -1;
+									int drawRow = 1;
 									for (int l = 0; l < NameList.Count; l++)
 									{
-										if (NameList[l] == list[i].Column[j * list[i].ColumnCount + k].Name)
+										if (NameList[l] == detailInfo[i].Column[j * detailInfo[i].ColumnCount + k].Name)
 										{
-											num = l;
+											drawCol = l;
 											break;
 										}
 									}
-									if (num >= 0 && num2 >= 0)
+									if (drawCol >= 0 && drawRow >= 0)
 									{
 										for (int m = 0; m < Info.Count; m++)
 										{
-											if (Info[m].TypeName == list[i].Row[j].Type_Instance_Name[k])
+											if (Info[m].TypeName == detailInfo[i].Row[j].Type_Instance_Name[k])
 											{
-												DrawList[num2, num] = Info[m].eID;
-												DrawList_InfoInd[num2, num] = m;
+												DrawList[drawRow, drawCol] = Info[m].eID;
+												DrawList_InfoInd[drawRow, drawCol] = m;
 												break;
 											}
 										}
@@ -951,40 +951,40 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				else
 				{
-					for (int n = 0; n < list.Count; n++)
+					for (int n = 0; n < detailInfo.Count; n++)
 					{
-						for (int num3 = 0; num3 < list[n].Row.Count; num3++)
+						for (int rowNo = 0; rowNo < detailInfo[n].Row.Count; rowNo++)
 						{
-							for (int num4 = 0; num4 < list[n].Row[num3].Type_Instance_Name.Count; num4++)
+							for (int colNo = 0; colNo < detailInfo[n].Row[rowNo].Type_Instance_Name.Count; colNo++)
 							{
-								if (!(list[n].Row[num3].Type_Instance_Name[num4] == "自動"))
+								if (!(detailInfo[n].Row[rowNo].Type_Instance_Name[colNo] == "自動"))
 								{
-									int num5 = -1;
-									int num6 = -1;
-									for (int num7 = 0; num7 < NameList.Count; num7++)
+									int nameCol = -1;
+									int floorRow = -1;
+									for (int nameNo = 0; nameNo < NameList.Count; nameNo++)
 									{
-										if (NameList[num7] == list[n].Column[num4].Name)
+										if (NameList[nameNo] == detailInfo[n].Column[colNo].Name)
 										{
-											num5 = num7;
+											nameCol = nameNo;
 											break;
 										}
 									}
-									for (int num8 = 1; num8 < SheetRowInfo.Count(); num8++)
+									for (int sheetRowNo = 1; sheetRowNo < SheetRowInfo.Count(); sheetRowNo++)
 									{
-										if (SheetRowInfo[num8].floorName1 == list[n].Row[num3].Name1)
+										if (SheetRowInfo[sheetRowNo].floorName1 == detailInfo[n].Row[rowNo].Name1)
 										{
-											num6 = num8;
+											floorRow = sheetRowNo;
 											break;
 										}
 									}
-									if (num5 >= 0 && num6 >= 0)
+									if (nameCol >= 0 && floorRow >= 0)
 									{
-										for (int num9 = 0; num9 < Info.Count; num9++)
+										for (int infoNo = 0; infoNo < Info.Count; infoNo++)
 										{
-											if (Info[num9].TypeName == list[n].Row[num3].Type_Instance_Name[num4])
+											if (Info[infoNo].TypeName == detailInfo[n].Row[rowNo].Type_Instance_Name[colNo])
 											{
-												DrawList[num6, num5] = Info[num9].eID;
-												DrawList_InfoInd[num6, num5] = num9;
+												DrawList[floorRow, nameCol] = Info[infoNo].eID;
+												DrawList_InfoInd[floorRow, nameCol] = infoNo;
 												break;
 											}
 										}
@@ -1114,7 +1114,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_CCC, SheetList, set, Common.ViewDraftingList_CCC, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_CCC, SheetList, set, Common.ViewDraftingList_CCC, category, doc);
 						}
 						else
 						{
@@ -1125,7 +1125,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_GGG, SheetList, set, Common.ViewDraftingList_GGG, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_GGG, SheetList, set, Common.ViewDraftingList_GGG, category, doc);
 						}
 						else
 						{
@@ -1136,7 +1136,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_BBB, SheetList, set, Common.ViewDraftingList_BBB, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_BBB, SheetList, set, Common.ViewDraftingList_BBB, category, doc);
 						}
 						else
 						{
@@ -1147,7 +1147,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FGG, SheetList, set, Common.ViewDraftingList_FGG, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_FGG, SheetList, set, Common.ViewDraftingList_FGG, category, doc);
 						}
 						else
 						{
@@ -1158,7 +1158,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FBB, SheetList, set, Common.ViewDraftingList_FBB, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_FBB, SheetList, set, Common.ViewDraftingList_FBB, category, doc);
 						}
 						else
 						{
@@ -1169,7 +1169,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SCC, SheetList, set, Common.ViewDraftingList_SCC, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_SCC, SheetList, set, Common.ViewDraftingList_SCC, category, doc);
 						}
 						else
 						{
@@ -1180,7 +1180,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SGG, SheetList, set, Common.ViewDraftingList_SGG, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_SGG, SheetList, set, Common.ViewDraftingList_SGG, category, doc);
 						}
 						else
 						{
@@ -1191,7 +1191,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SBB, SheetList, set, Common.ViewDraftingList_SBB, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_SBB, SheetList, set, Common.ViewDraftingList_SBB, category, doc);
 						}
 						else if (SCNPData.OptionFlag3)
 						{
@@ -1206,7 +1206,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SLA, SheetList, set, Common.ViewDraftingList_SLA, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_SLA, SheetList, set, Common.ViewDraftingList_SLA, category, doc);
 						}
 						else
 						{
@@ -1217,7 +1217,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_WWW, SheetList, set, Common.ViewDraftingList_WWW, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_WWW, SheetList, set, Common.ViewDraftingList_WWW, category, doc);
 						}
 						else if (Common.ComandMode == Common.CommandType.Normal && SCNPData.OptionFlag3)
 						{
@@ -1232,7 +1232,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_BWW, SheetList, set, Common.ViewDraftingList_BWW, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_BWW, SheetList, set, Common.ViewDraftingList_BWW, category, doc);
 						}
 						else
 						{
@@ -1243,7 +1243,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_SSS, SheetList, set, Common.ViewDraftingList_SSS, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_SSS, SheetList, set, Common.ViewDraftingList_SSS, category, doc);
 						}
 						else
 						{
@@ -1254,7 +1254,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FF1, SheetList, set, Common.ViewDraftingList_FF1, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_FF1, SheetList, set, Common.ViewDraftingList_FF1, category, doc);
 						}
 						else
 						{
@@ -1265,7 +1265,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_FF2, SheetList, set, Common.ViewDraftingList_FF2, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_FF2, SheetList, set, Common.ViewDraftingList_FF2, category, doc);
 						}
 						else
 						{
@@ -1276,7 +1276,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_RCSS, SheetList, set, Common.ViewDraftingList_RCSS, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_RCSS, SheetList, set, Common.ViewDraftingList_RCSS, category, doc);
 						}
 						else
 						{
@@ -1287,7 +1287,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if ((Common.ComandMode == Common.CommandType.Normal && set.LayoutMode == 1) || Common.ComandMode == Common.CommandType.LayoutDraw)
 						{
-							CreateLayout(list, list2, list3, Info, SheetRowInfo, Common.SheetInfo_HECOS, SheetList, set, Common.ViewDraftingList_HECOS, category, doc);
+							CreateLayout(detailInfo, layoutFugouNames, layoutFloorNames, Info, SheetRowInfo, Common.SheetInfo_HECOS, SheetList, set, Common.ViewDraftingList_HECOS, category, doc);
 						}
 						else
 						{
@@ -3017,13 +3017,13 @@ public class ProgressForm : System.Windows.Forms.Form
 
 	private void SetFloorName(List<Common.Infostruct> buff_Info, Common.DetailSettingStruct _detailInfo)
 	{
-		int num = -1;
+		int cellNo = -1;
 		for (int i = 0; i < _detailInfo.Row.Count; i++)
 		{
 			for (int j = 0; j < _detailInfo.ColumnCount; j++)
 			{
-				num++;
-				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, false, _detailInfo.Column[num].Name, _detailInfo.Row[i].Name1, "自動");
+				cellNo++;
+				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, false, _detailInfo.Column[cellNo].Name, _detailInfo.Row[i].Name1, "自動");
 				if (infoFromName_Kai != null)
 				{
 					infoFromName_Kai.FloorName = _detailInfo.Row[i].Name1;
@@ -3265,7 +3265,7 @@ public class ProgressForm : System.Windows.Forms.Form
 	private void SetPositionInfo(List<Common.Infostruct> buff_Info, Common.DetailSettingStruct _detailInfo)
 	{
 		bool kai_Only;
-		int num;
+		int colCount;
 		if (_detailInfo.Category == Texts.Category_GGG || _detailInfo.Category == Texts.Category_HECOS || _detailInfo.Category == Texts.Category_SGG)
 		{
 			kai_Only = true;
@@ -3276,18 +3276,18 @@ public class ProgressForm : System.Windows.Forms.Form
 		}
 		if (_detailInfo.Category == Texts.Category_FGG || _detailInfo.Category == Texts.Category_FBB || _detailInfo.Category == Texts.Category_BBB || _detailInfo.Category == Texts.Category_SBB)
 		{
-			num = _detailInfo.ColumnCount;
+			colCount = _detailInfo.ColumnCount;
 		}
 		else
 		{
-			num = _detailInfo.Column.Count;
+			colCount = _detailInfo.Column.Count;
 		}
-		int num2 = -1;
-		int[] array = new int[num];
-		int[] array2 = new int[num];
+		int cellCol = -1;
+		int[] lastSameLCR = new int[colCount];
+		int[] lastDanNum = new int[colCount];
 		if (_detailInfo.Category == Texts.Category_SGG)
 		{
-			for (int i = 0; i < num; i++)
+			for (int i = 0; i < colCount; i++)
 			{
 				Common.PositionName1_SGG[i] = "";
 				Common.PositionName2_SGG[i] = "";
@@ -3297,17 +3297,17 @@ public class ProgressForm : System.Windows.Forms.Form
 		}
 		for (int j = 0; j < _detailInfo.Row.Count; j++)
 		{
-			for (int k = 0; k < num; k++)
+			for (int k = 0; k < colCount; k++)
 			{
 				if (_detailInfo.Category == Texts.Category_FGG || _detailInfo.Category == Texts.Category_FBB || _detailInfo.Category == Texts.Category_BBB || _detailInfo.Category == Texts.Category_SBB)
 				{
-					num2++;
+					cellCol++;
 				}
 				else
 				{
-					num2 = k;
+					cellCol = k;
 				}
-				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, kai_Only, _detailInfo.Column[num2].Name, _detailInfo.Row[j].Name1, "自動");
+				Common.Infostruct infoFromName_Kai = Common.GetInfoFromName_Kai1(buff_Info, kai_Only, _detailInfo.Column[cellCol].Name, _detailInfo.Row[j].Name1, "自動");
 				if (infoFromName_Kai != null)
 				{
 					infoFromName_Kai.PositionName1 = _detailInfo.Row[j].PositionName1[k];
@@ -3366,15 +3366,15 @@ public class ProgressForm : System.Windows.Forms.Form
 					infoFromName_Kai.DanNum = _detailInfo.Row[j].DanmenCount[k];
 					if (!infoFromName_Kai.Same_U)
 					{
-						array[k] = infoFromName_Kai.Same_LCR;
-						array2[k] = infoFromName_Kai.DanNum;
+						lastSameLCR[k] = infoFromName_Kai.Same_LCR;
+						lastDanNum[k] = infoFromName_Kai.DanNum;
 					}
 					else
 					{
-						infoFromName_Kai.Same_LCR = array[k];
-						infoFromName_Kai.DanNum = array2[k];
+						infoFromName_Kai.Same_LCR = lastSameLCR[k];
+						infoFromName_Kai.DanNum = lastDanNum[k];
 					}
-					if (_detailInfo.Category == Texts.Category_SGG && _detailInfo.Column[num2].DanmenKaiNeme == _detailInfo.Row[j].Name1)
+					if (_detailInfo.Category == Texts.Category_SGG && _detailInfo.Column[cellCol].DanmenKaiNeme == _detailInfo.Row[j].Name1)
 					{
 						Common.Same_LCR_SGG[k] = infoFromName_Kai.Same_LCR;
 						Common.ParamGir_SGG[k] = infoFromName_Kai.ParamGir;
@@ -3395,15 +3395,15 @@ public class ProgressForm : System.Windows.Forms.Form
 
 	private void CreateSheet(Document doc)
 	{
-		for (int num = 0; num < Common.LayoutSheets.Count; num++)
+		for (int layoutNo = 0; layoutNo < Common.LayoutSheets.Count; layoutNo++)
 		{
-			if (!Common.LayoutSheets[num].DrawFlag)
+			if (!Common.LayoutSheets[layoutNo].DrawFlag)
 			{
 				continue;
 			}
-			for (int i = 0; i < Common.LayoutSheets[num].DetailSettingList.Count; i++)
+			for (int i = 0; i < Common.LayoutSheets[layoutNo].DetailSettingList.Count; i++)
 			{
-				SectionListCommand.CS.Sheet.Create_Sheet(Common.LayoutSheets[num].SheetFamilyName, 0, Common.LayoutSheets[num].DetailSettingList[i].Category, doc, 1, Common.LayoutSheets[num]);
+				SectionListCommand.CS.Sheet.Create_Sheet(Common.LayoutSheets[layoutNo].SheetFamilyName, 0, Common.LayoutSheets[layoutNo].DetailSettingList[i].Category, doc, 1, Common.LayoutSheets[layoutNo]);
 			}
 		}
 	}
