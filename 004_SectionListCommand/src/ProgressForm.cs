@@ -1318,12 +1318,12 @@ public class ProgressForm : System.Windows.Forms.Form
 		{
 			return;
 		}
-		List<Common.SheetInfo> list = new List<Common.SheetInfo>();
+		List<Common.SheetInfo> layoutSheetInfo = new List<Common.SheetInfo>();
 		Common.SheetInfo buff_SheetInfo = default(Common.SheetInfo);
-		List<Common.Infostruct> list2 = new List<Common.Infostruct>();
+		List<Common.Infostruct> layoutInfo = new List<Common.Infostruct>();
 		Common.Infostruct infostruct = new Common.Infostruct();
-		List<ElementId> list3 = new List<ElementId>();
-		int num = 0;
+		List<ElementId> layoutSheetList = new List<ElementId>();
+		int infoCount = 0;
 		bool drawTitle = Common.DrawSetting_Common.Title;
 		Common.LayoutModeF = false;
 		Common.LayoutModeMoji1 = false;
@@ -1357,16 +1357,16 @@ public class ProgressForm : System.Windows.Forms.Form
 			_layoutFloorNames.Insert(0, "");
 			for (int i = 0; i < _layoutFloorNames.Count; i++)
 			{
-				bool flag = false;
+				bool infoFound = false;
 				for (int j = 0; j < Info.Count; j++)
 				{
 					if (_layoutFloorNames[i] == Info[j].Name)
 					{
-						flag = true;
+						infoFound = true;
 						break;
 					}
 				}
-				if (!flag)
+				if (!infoFound)
 				{
 					_layoutFloorNames[i] = "";
 				}
@@ -1378,141 +1378,141 @@ public class ProgressForm : System.Windows.Forms.Form
 		{
 			for (int k = 0; k < _layoutFloorNames.Count; k++)
 			{
-				bool flag2 = false;
+				bool levelFound = false;
 				for (int l = 0; l < Common.LV_Origin.Count; l++)
 				{
 					if (_layoutFloorNames[k] == Common.LV_Origin[l].Name)
 					{
-						flag2 = true;
+						levelFound = true;
 						break;
 					}
 				}
-				if (!flag2)
+				if (!levelFound)
 				{
 					_layoutFloorNames[k] = "";
 				}
 			}
 			for (int m = 0; m < _layoutFugouNames.Count; m++)
 			{
-				bool flag3 = false;
+				bool fugoFound = false;
 				for (int n = 0; n < Info.Count; n++)
 				{
 					if (_layoutFugouNames[m] == Info[n].Name)
 					{
-						flag3 = true;
+						fugoFound = true;
 						break;
 					}
 				}
-				if (!flag3)
+				if (!fugoFound)
 				{
 					_layoutFugouNames[m] = "";
 				}
 			}
 		}
-		for (int num2 = 0; num2 < SheetInfo.Count; num2++)
+		for (int sheetIndex = 0; sheetIndex < SheetInfo.Count; sheetIndex++)
 		{
-			Common.DrawSetting_Common.Title = _detailInfo[num2].Title;
-			list3.Clear();
-			list.Clear();
-			list2.Clear();
-			num = 0;
+			Common.DrawSetting_Common.Title = _detailInfo[sheetIndex].Title;
+			layoutSheetList.Clear();
+			layoutSheetInfo.Clear();
+			layoutInfo.Clear();
+			infoCount = 0;
 			Common.H_Item = h_Item;
-			buff_SheetInfo.eID = SheetInfo[num2].eID;
-			buff_SheetInfo.SheetNo = SheetInfo[num2].SheetNo;
-			buff_SheetInfo.name = SheetInfo[num2].name;
-			int num3;
+			buff_SheetInfo.eID = SheetInfo[sheetIndex].eID;
+			buff_SheetInfo.SheetNo = SheetInfo[sheetIndex].SheetNo;
+			buff_SheetInfo.name = SheetInfo[sheetIndex].name;
+			int rowCount;
 			if (category == Texts.Category_SGG)
 			{
-				num3 = _detailInfo[num2].Row.Count - 1;
-				set.H_Danmen = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou;
+				rowCount = _detailInfo[sheetIndex].Row.Count - 1;
+				set.H_Danmen = (int)_detailInfo[sheetIndex].Row[_detailInfo[sheetIndex].Row.Count - 1].Sunpou;
 			}
 			else if (category == Texts.Category_SCC)
 			{
-				num3 = _detailInfo[num2].Row.Count - 2;
-				set.H_Danmen = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 2].Sunpou;
-				set.H_Danmen2 = (int)_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou;
+				rowCount = _detailInfo[sheetIndex].Row.Count - 2;
+				set.H_Danmen = (int)_detailInfo[sheetIndex].Row[_detailInfo[sheetIndex].Row.Count - 2].Sunpou;
+				set.H_Danmen2 = (int)_detailInfo[sheetIndex].Row[_detailInfo[sheetIndex].Row.Count - 1].Sunpou;
 			}
 			else if (Common.LayoutModeMoji4)
 			{
-				num3 = 0;
+				rowCount = 0;
 			}
 			else
 			{
-				num3 = _detailInfo[num2].Row.Count;
+				rowCount = _detailInfo[sheetIndex].Row.Count;
 			}
-			double num4 = _detailInfo[num2].WakuHeight;
+			double areaHeight = _detailInfo[sheetIndex].WakuHeight;
 			if (Common.DrawSetting_Common.Title)
 			{
-				num4 -= set.H_Title;
+				areaHeight -= set.H_Title;
 			}
 			if (category == Texts.Category_CCC || category == Texts.Category_HECOS || category == Texts.Category_GGG || category == Texts.Category_RCSS)
 			{
 				if (set.FugoWaku)
 				{
-					num4 -= set.H_Fugo;
+					areaHeight -= set.H_Fugo;
 				}
 			}
 			else if (category == Texts.Category_SGG)
 			{
 				if (set.FugoWaku)
 				{
-					num4 -= set.H_Fugo;
+					areaHeight -= set.H_Fugo;
 				}
 				if (set.IchiWaku)
 				{
-					num4 -= set.H_Ichi;
+					areaHeight -= set.H_Ichi;
 				}
 				if (SCNPData.OptionFlag3 && set.IchiWaku)
 				{
-					num4 -= set.H_Ichi;
+					areaHeight -= set.H_Ichi;
 				}
 				if (set.DanmenWaku)
 				{
-					num4 -= set.H_Danmen;
+					areaHeight -= set.H_Danmen;
 				}
 				if (set.BikouWaku)
 				{
-					num4 -= set.H_Bikou;
+					areaHeight -= set.H_Bikou;
 				}
 			}
 			else if (category == Texts.Category_SCC)
 			{
 				if (set.FugoWaku)
 				{
-					num4 -= set.H_Fugo;
+					areaHeight -= set.H_Fugo;
 				}
 				if (set.DanmenWaku)
 				{
-					num4 -= set.H_Danmen;
+					areaHeight -= set.H_Danmen;
 				}
 				if (set.Danmen2Waku == 0 || set.Danmen2Waku == 2)
 				{
-					num4 -= set.H_Danmen2;
+					areaHeight -= set.H_Danmen2;
 				}
 				if (set.BikouWaku)
 				{
-					num4 -= set.H_Bikou;
+					areaHeight -= set.H_Bikou;
 				}
-				num4 -= 8.0 + Common.SCC_Btm_Height;
+				areaHeight -= 8.0 + Common.SCC_Btm_Height;
 			}
 			else if (category == Texts.Category_WWW && SCNPData.OptionFlag3)
 			{
 				if (set.FugoWaku)
 				{
-					num4 -= set.H_Koumoku;
-					num4 -= set.H_Fugo;
+					areaHeight -= set.H_Koumoku;
+					areaHeight -= set.H_Fugo;
 				}
 				if (set.RebarWaku)
 				{
-					num4 -= set.H_Rebar * 3.0;
+					areaHeight -= set.H_Rebar * 3.0;
 				}
 				if (set.BikouWaku)
 				{
-					num4 -= set.H_Bikou;
+					areaHeight -= set.H_Bikou;
 				}
 			}
-			double num5 = _detailInfo[num2].WakuWidth;
-			Common.WakuWidth = Common.mm2ft(_detailInfo[num2].WakuWidth);
+			double areaWidth = _detailInfo[sheetIndex].WakuWidth;
+			Common.WakuWidth = Common.mm2ft(_detailInfo[sheetIndex].WakuWidth);
 			set.DrawArea = true;
 			if (category == Texts.Category_SLA || category == Texts.Category_WWW || category == Texts.Category_BWW)
 			{
@@ -1520,29 +1520,29 @@ public class ProgressForm : System.Windows.Forms.Form
 				{
 					if (set.Koumoku)
 					{
-						num5 -= set.W_Koumoku;
+						areaWidth -= set.W_Koumoku;
 					}
 				}
 				else
 				{
 					if (set.FugoWaku)
 					{
-						num5 -= set.W_Fugo;
+						areaWidth -= set.W_Fugo;
 					}
 					if (set.DepthWaku)
 					{
-						num5 -= set.W_Depth;
+						areaWidth -= set.W_Depth;
 					}
 					if (category == Texts.Category_SLA || category == Texts.Category_BWW)
 					{
 						if (set.IchiWaku)
 						{
-							num5 -= set.W_Ichi;
+							areaWidth -= set.W_Ichi;
 						}
 					}
 					if (set.BikouWaku)
 					{
-						num5 -= set.W_Bikou;
+						areaWidth -= set.W_Bikou;
 					}
 				}
 			}
@@ -1550,48 +1550,48 @@ public class ProgressForm : System.Windows.Forms.Form
 			{
 				if (set.FugoWaku)
 				{
-					num5 -= set.W_Fugo;
+					areaWidth -= set.W_Fugo;
 				}
 				if (set.BuzaiWaku)
 				{
-					num5 -= set.W_Buzai;
+					areaWidth -= set.W_Buzai;
 				}
 				if (set.BikouWaku)
 				{
-					num5 -= set.W_Bikou;
+					areaWidth -= set.W_Bikou;
 				}
 			}
 			else
 			{
 				if (set.Koumoku)
 				{
-					num5 -= set.W_Koumoku;
+					areaWidth -= set.W_Koumoku;
 				}
 				if (category == Texts.Category_SCC && SCNPData.OptionFlag3 && set.SugataSCCWaku)
 				{
-					num5 -= Common.JointSetting.W_JOINT;
+					areaWidth -= Common.JointSetting.W_JOINT;
 				}
 			}
-			int num6;
+			int colCount;
 			if (Common.LayoutModeF)
 			{
-				num6 = _detailInfo[num2].ColumnCount;
+				colCount = _detailInfo[sheetIndex].ColumnCount;
 			}
 			else
 			{
-				num6 = ((!Common.LayoutModeMoji1 && !Common.LayoutModeMoji2 && !Common.LayoutModeMoji3) ? _detailInfo[num2].Column.Count : ((!Common.LayoutModeMoji4) ? 1 : _detailInfo[num2].Column.Count));
+				colCount = ((!Common.LayoutModeMoji1 && !Common.LayoutModeMoji2 && !Common.LayoutModeMoji3) ? _detailInfo[sheetIndex].Column.Count : ((!Common.LayoutModeMoji4) ? 1 : _detailInfo[sheetIndex].Column.Count));
 			}
-			bool flag4 = false;
-			bool flag5 = false;
-			SheetRowInfo = new Common.SheetRowInfo[num3 + 1];
-			for (int num7 = 0; num7 < SheetRowInfo.Count(); num7++)
+			bool hasSRC = false;
+			bool hasSteel = false;
+			SheetRowInfo = new Common.SheetRowInfo[rowCount + 1];
+			for (int initRow = 0; initRow < SheetRowInfo.Count(); initRow++)
 			{
-				SheetRowInfo[num7] = default(Common.SheetRowInfo);
-				SheetRowInfo[num7].Init();
+				SheetRowInfo[initRow] = default(Common.SheetRowInfo);
+				SheetRowInfo[initRow].Init();
 			}
-			string[] array = new string[num6];
-			double[] array2 = new double[num6];
-			double[] array3 = new double[num6];
+			string[] fugoNames = new string[colCount];
+			double[] widthList1 = new double[colCount];
+			double[] widthList2 = new double[colCount];
 			if (Common.LayoutModeMoji4)
 			{
 				buff_SheetInfo.HendIdx = 0;
@@ -1600,212 +1600,212 @@ public class ProgressForm : System.Windows.Forms.Form
 			else
 			{
 				buff_SheetInfo.HendIdx = 1;
-				buff_SheetInfo.HstartIdx = num3;
+				buff_SheetInfo.HstartIdx = rowCount;
 			}
-			buff_SheetInfo.WendIdx = num6 - 1;
+			buff_SheetInfo.WendIdx = colCount - 1;
 			buff_SheetInfo.WstartIdx = 0;
-			buff_SheetInfo.Top = SheetInfo[num2].Top;
-			buff_SheetInfo.Left = SheetInfo[num2].Left;
-			buff_SheetInfo.DanSGG = _detailInfo[num2].DanSGG;
-			ElementId[,] array4 = new ElementId[num3 + 1, num6];
-			int[,] array5 = new int[num3 + 1, num6];
-			string text = "";
-			string text2 = "";
-			string text3 = "";
-			double num8 = 0.0;
+			buff_SheetInfo.Top = SheetInfo[sheetIndex].Top;
+			buff_SheetInfo.Left = SheetInfo[sheetIndex].Left;
+			buff_SheetInfo.DanSGG = _detailInfo[sheetIndex].DanSGG;
+			ElementId[,] drawList = new ElementId[rowCount + 1, colCount];
+			int[,] drawList_InfoInd = new int[rowCount + 1, colCount];
+			string fugoName = "";
+			string kaiName1 = "";
+			string kaiName2 = "";
+			double sunpoHeight = 0.0;
 			if (Common.LayoutModeF)
 			{
-				for (int num9 = 0; num9 < Info.Count; num9++)
+				for (int scanInfo = 0; scanInfo < Info.Count; scanInfo++)
 				{
-					int count = _detailInfo[num2].Column.Count;
-					int num10 = 0;
-					int num11 = 1;
-					for (int num12 = 1; num12 <= count; num12++)
+					int scanCellCount = _detailInfo[sheetIndex].Column.Count;
+					int scanCol = 0;
+					int scanRow = 1;
+					for (int scanCell = 1; scanCell <= scanCellCount; scanCell++)
 					{
-						string b = ((_detailInfo[num2].Column[num12 - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[num2].Column[num12 - 1].Name, _layoutFugouNames));
-						if (Info[num9].Name == b)
+						string scanFugo = ((_detailInfo[sheetIndex].Column[scanCell - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[sheetIndex].Column[scanCell - 1].Name, _layoutFugouNames));
+						if (Info[scanInfo].Name == scanFugo)
 						{
-							int num13 = num3 - num11 + 1;
-							int num14 = num10;
-							if (array4[num13, num14] == null)
+							int scanDrawRow = rowCount - scanRow + 1;
+							int scanDrawCol = scanCol;
+							if (drawList[scanDrawRow, scanDrawCol] == null)
 							{
-								if (Info[num9].IsSRCGirder())
+								if (Info[scanInfo].IsSRCGirder())
 								{
-									if (!SheetRowInfo[num13].containsSRC)
+									if (!SheetRowInfo[scanDrawRow].containsSRC)
 									{
-										flag4 = true;
+										hasSRC = true;
 										break;
 									}
 								}
-								else if (Info[num9].IsSteelGirder() && !SheetRowInfo[num13].containsSRC)
+								else if (Info[scanInfo].IsSteelGirder() && !SheetRowInfo[scanDrawRow].containsSRC)
 								{
-									flag5 = true;
+									hasSteel = true;
 									break;
 								}
 							}
 						}
-						if (num10 == num6 - 1)
+						if (scanCol == colCount - 1)
 						{
-							num10 = 0;
-							num11++;
+							scanCol = 0;
+							scanRow++;
 						}
 						else
 						{
-							num10++;
+							scanCol++;
 						}
 					}
 				}
-				for (int num102 = 0; num102 < Info.Count; num102++)
+				for (int infoNo = 0; infoNo < Info.Count; infoNo++)
 				{
-					int count2 = _detailInfo[num2].Column.Count;
-					int num103 = 0;
-					int num104 = 1;
-					for (int num105 = 1; num105 <= count2; num105++)
+					int cellCount = _detailInfo[sheetIndex].Column.Count;
+					int detailCol = 0;
+					int detailRow = 1;
+					for (int cellNo = 1; cellNo <= cellCount; cellNo++)
 					{
-						string b2 = ((_detailInfo[num2].Column[num105 - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[num2].Column[num105 - 1].Name, _layoutFugouNames));
-						if (Info[num102].Name == b2)
+						string cellFugo = ((_detailInfo[sheetIndex].Column[cellNo - 1].Name == "") ? "" : GetKai_FgoName(_detailInfo[sheetIndex].Column[cellNo - 1].Name, _layoutFugouNames));
+						if (Info[infoNo].Name == cellFugo)
 						{
-							int num15 = num3 - num104 + 1;
-							int num16 = num103;
-							if (array4[num15, num16] == null)
+							int drawRow = rowCount - detailRow + 1;
+							int drawCol = detailCol;
+							if (drawList[drawRow, drawCol] == null)
 							{
 								bool typeMismatch = false;
 								if (SCNPData.OptionFlag3)
 								{
-									int num17 = (num105 - 1) / _detailInfo[num2].ColumnCount;
-									int num18 = num105 - 1 - num17 * _detailInfo[num2].ColumnCount;
-									typeMismatch = _detailInfo[num2].Row[num17].Type_Instance_Name[num18] != "自動" && _detailInfo[num2].Row[num17].Type_Instance_Name[num18] != Info[num102].TypeName;
+									int typeRow = (cellNo - 1) / _detailInfo[sheetIndex].ColumnCount;
+									int typeCol = cellNo - 1 - typeRow * _detailInfo[sheetIndex].ColumnCount;
+									typeMismatch = _detailInfo[sheetIndex].Row[typeRow].Type_Instance_Name[typeCol] != "自動" && _detailInfo[sheetIndex].Row[typeRow].Type_Instance_Name[typeCol] != Info[infoNo].TypeName;
 								}
 								if (!typeMismatch)
 								{
-									array4[num15, num16] = Info[num102].eID;
-									infostruct = Info[num102];
+									drawList[drawRow, drawCol] = Info[infoNo].eID;
+									infostruct = Info[infoNo];
 									infostruct.Kai1 = "1";
 									infostruct.Kai2 = "1";
-									infostruct.RowInd = num15;
-									list2.Add(infostruct);
-									array5[num15, num16] = num;
-									num++;
+									infostruct.RowInd = drawRow;
+									layoutInfo.Add(infostruct);
+									drawList_InfoInd[drawRow, drawCol] = infoCount;
+									infoCount++;
 								}
 							}
 						}
-						if (flag4 && !SheetRowInfo[num3 - num104 + 1].containsSRC)
+						if (hasSRC && !SheetRowInfo[rowCount - detailRow + 1].containsSRC)
 						{
-							SheetRowInfo[num3 - num104 + 1].SetContainsSRC(flag: true);
+							SheetRowInfo[rowCount - detailRow + 1].SetContainsSRC(flag: true);
 						}
-						if (flag5 && !SheetRowInfo[num3 - num104 + 1].containsS)
+						if (hasSteel && !SheetRowInfo[rowCount - detailRow + 1].containsS)
 						{
-							SheetRowInfo[num3 - num104 + 1].SetContainsS(flag: true);
+							SheetRowInfo[rowCount - detailRow + 1].SetContainsS(flag: true);
 						}
-						if (num103 == num6 - 1)
+						if (detailCol == colCount - 1)
 						{
-							num103 = 0;
-							num104++;
+							detailCol = 0;
+							detailRow++;
 						}
 						else
 						{
-							num103++;
+							detailCol++;
 						}
 					}
 				}
 			}
 			else if (Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
 			{
-				int num19 = 0;
-				string text4;
-				for (int num20 = 0; num20 < Info.Count; num20++)
+				int nameCount = 0;
+				string cellName;
+				for (int mojiInfo = 0; mojiInfo < Info.Count; mojiInfo++)
 				{
-					num19 = ((!Common.LayoutModeMoji4) ? _detailInfo[num2].Row.Count : _detailInfo[num2].Column.Count);
-					for (int num21 = 1; num21 <= num19; num21++)
+					nameCount = ((!Common.LayoutModeMoji4) ? _detailInfo[sheetIndex].Row.Count : _detailInfo[sheetIndex].Column.Count);
+					for (int nameNo = 1; nameNo <= nameCount; nameNo++)
 					{
 						if (Common.LayoutModeMoji4)
 						{
-							text4 = ((!(_detailInfo[num2].Column[num21 - 1].Name == "")) ? GetKai_FgoName(_detailInfo[num2].Column[num21 - 1].Name, _layoutFugouNames) : "");
+							cellName = ((!(_detailInfo[sheetIndex].Column[nameNo - 1].Name == "")) ? GetKai_FgoName(_detailInfo[sheetIndex].Column[nameNo - 1].Name, _layoutFugouNames) : "");
 						}
 						else
 						{
-							text4 = ((!(_detailInfo[num2].Row[num21 - 1].Name1 == "")) ? (Common.LayoutModeMoji3 ? _detailInfo[num2].Row[num21 - 1].Name1 : GetKai_FgoName(_detailInfo[num2].Row[num21 - 1].Name1, _layoutFugouNames)) : "");
+							cellName = ((!(_detailInfo[sheetIndex].Row[nameNo - 1].Name1 == "")) ? (Common.LayoutModeMoji3 ? _detailInfo[sheetIndex].Row[nameNo - 1].Name1 : GetKai_FgoName(_detailInfo[sheetIndex].Row[nameNo - 1].Name1, _layoutFugouNames)) : "");
 						}
-						if (!(Info[num20].Name == text4))
+						if (!(Info[mojiInfo].Name == cellName))
 						{
 							continue;
 						}
-						int num22;
-						int num23;
+						int mojiRow;
+						int mojiCol;
 						if (Common.LayoutModeMoji4)
 						{
-							num22 = 0;
-							num23 = num21 - 1;
+							mojiRow = 0;
+							mojiCol = nameNo - 1;
 						}
 						else
 						{
-							num22 = num19 - num21 + 1;
-							num23 = 0;
+							mojiRow = nameCount - nameNo + 1;
+							mojiCol = 0;
 						}
-						if (array4[num22, num23] == null)
+						if (drawList[mojiRow, mojiCol] == null)
 						{
-							array4[num22, num23] = Info[num20].eID;
-							infostruct = Info[num20];
+							drawList[mojiRow, mojiCol] = Info[mojiInfo].eID;
+							infostruct = Info[mojiInfo];
 							infostruct.Kai1 = "1";
 							infostruct.Kai2 = "1";
 							if (Common.LayoutModeMoji3)
 							{
-								infostruct.Name_Draw = _detailInfo[num2].Row[num21 - 1].Name2;
+								infostruct.Name_Draw = _detailInfo[sheetIndex].Row[nameNo - 1].Name2;
 							}
-							infostruct.RowInd = num22;
-							list2.Add(infostruct);
-							array5[num22, num23] = num;
-							num++;
+							infostruct.RowInd = mojiRow;
+							layoutInfo.Add(infostruct);
+							drawList_InfoInd[mojiRow, mojiCol] = infoCount;
+							infoCount++;
 							if (1 <= infostruct.Type && infostruct.Type <= 100)
 							{
-								num8 = ((!infostruct.Same_TB) ? (num8 + 2.0 * set.H_Sunpo) : (num8 + set.H_Sunpo));
+								sunpoHeight = ((!infostruct.Same_TB) ? (sunpoHeight + 2.0 * set.H_Sunpo) : (sunpoHeight + set.H_Sunpo));
 							}
 							else if (infostruct.Same_LCR == 1)
 							{
-								num8 += set.H_Sunpo;
+								sunpoHeight += set.H_Sunpo;
 							}
 							else if (infostruct.Same_LCR == 31 || infostruct.Same_LCR == 32 || infostruct.Same_LCR == 4)
 							{
-								num8 += 3.0 * set.H_Sunpo;
+								sunpoHeight += 3.0 * set.H_Sunpo;
 							}
 							else
 							{
-								num8 += 2.0 * set.H_Sunpo;
+								sunpoHeight += 2.0 * set.H_Sunpo;
 							}
 						}
 					}
 				}
 				if (Common.LayoutModeMoji3)
 				{
-					num8 += set.H_Sunpo * (double)(num19 - num);
+					sunpoHeight += set.H_Sunpo * (double)(nameCount - infoCount);
 				}
-				buff_SheetInfo.SSSSunpoHeight = num8;
-				num8 = 0.0;
+				buff_SheetInfo.SSSSunpoHeight = sunpoHeight;
+				sunpoHeight = 0.0;
 			}
 			else
 			{
-				for (int num24 = 0; num24 < Info.Count; num24++)
+				for (int kaiScanInfo = 0; kaiScanInfo < Info.Count; kaiScanInfo++)
 				{
-					for (int num25 = 0; num25 < num3; num25++)
+					for (int kaiScanRow = 0; kaiScanRow < rowCount; kaiScanRow++)
 					{
-						for (int num26 = 0; num26 < num6; num26++)
+						for (int kaiScanCol = 0; kaiScanCol < colCount; kaiScanCol++)
 						{
-							text2 = GetKai_FgoName(_detailInfo[num2].Row[num25].Name1, _layoutFloorNames);
-							text = GetKai_FgoName(_detailInfo[num2].Column[num26].Name, _layoutFugouNames);
-							if (Info[num24].Name == text && Info[num24].Kai1 == text2)
+							kaiName1 = GetKai_FgoName(_detailInfo[sheetIndex].Row[kaiScanRow].Name1, _layoutFloorNames);
+							fugoName = GetKai_FgoName(_detailInfo[sheetIndex].Column[kaiScanCol].Name, _layoutFugouNames);
+							if (Info[kaiScanInfo].Name == fugoName && Info[kaiScanInfo].Kai1 == kaiName1)
 							{
-								int num27 = num3 - num25;
-								int num28 = num26;
-								if (array4[num27, num28] == null)
+								int kaiScanDrawRow = rowCount - kaiScanRow;
+								int kaiScanDrawCol = kaiScanCol;
+								if (drawList[kaiScanDrawRow, kaiScanDrawCol] == null)
 								{
-									if (Info[num24].IsSRCColumn() || Info[num24].IsSRCGirder())
+									if (Info[kaiScanInfo].IsSRCColumn() || Info[kaiScanInfo].IsSRCGirder())
 									{
-										flag4 = true;
+										hasSRC = true;
 										break;
 									}
-									if (Info[num24].IsSteelColumn() || Info[num24].IsSteelGirder())
+									if (Info[kaiScanInfo].IsSteelColumn() || Info[kaiScanInfo].IsSteelGirder())
 									{
-										flag5 = true;
+										hasSteel = true;
 										break;
 									}
 								}
@@ -1813,383 +1813,383 @@ public class ProgressForm : System.Windows.Forms.Form
 						}
 					}
 				}
-				bool flag6 = false;
-				for (int num29 = 0; num29 < Info.Count; num29++)
+				bool hasDiffSection = false;
+				for (int kaiInfo = 0; kaiInfo < Info.Count; kaiInfo++)
 				{
-					for (int num30 = 0; num30 < num3; num30++)
+					for (int kaiRow = 0; kaiRow < rowCount; kaiRow++)
 					{
-						flag6 = false;
-						for (int num31 = 0; num31 < num6; num31++)
+						hasDiffSection = false;
+						for (int kaiCol = 0; kaiCol < colCount; kaiCol++)
 						{
-							text2 = GetKai_FgoName(_detailInfo[num2].Row[num30].Name1, _layoutFloorNames);
-							text3 = GetKai_FgoName(_detailInfo[num2].Row[num30].Name2, _layoutFloorNames);
-							text = GetKai_FgoName(_detailInfo[num2].Column[num31].Name, _layoutFugouNames);
-							if (!(text == "") && Info[num29].Name == text && Info[num29].Kai1 == text2)
+							kaiName1 = GetKai_FgoName(_detailInfo[sheetIndex].Row[kaiRow].Name1, _layoutFloorNames);
+							kaiName2 = GetKai_FgoName(_detailInfo[sheetIndex].Row[kaiRow].Name2, _layoutFloorNames);
+							fugoName = GetKai_FgoName(_detailInfo[sheetIndex].Column[kaiCol].Name, _layoutFugouNames);
+							if (!(fugoName == "") && Info[kaiInfo].Name == fugoName && Info[kaiInfo].Kai1 == kaiName1)
 							{
-								int num32 = num3 - num30;
-								int num33 = num31;
-								if (array4[num32, num33] == null)
+								int kaiDrawRow = rowCount - kaiRow;
+								int kaiDrawCol = kaiCol;
+								if (drawList[kaiDrawRow, kaiDrawCol] == null)
 								{
-									if ((!(category == Texts.Category_GGG) && !(category == Texts.Category_SGG)) || !SCNPData.OptionFlag3 || !(_detailInfo[num2].Row[num30].Type_Instance_Name[num31] != "自動") || !(_detailInfo[num2].Row[num30].Type_Instance_Name[num31] != Info[num29].TypeName) || !SCNPData.OptionFlag3)
+									if ((!(category == Texts.Category_GGG) && !(category == Texts.Category_SGG)) || !SCNPData.OptionFlag3 || !(_detailInfo[sheetIndex].Row[kaiRow].Type_Instance_Name[kaiCol] != "自動") || !(_detailInfo[sheetIndex].Row[kaiRow].Type_Instance_Name[kaiCol] != Info[kaiInfo].TypeName) || !SCNPData.OptionFlag3)
 									{
-										array4[num32, num33] = Info[num29].eID;
-										infostruct = Info[num29];
-										infostruct.Kai1 = text2;
-										infostruct.Kai2 = text3;
-										infostruct.RowInd = num32;
-										list2.Add(infostruct);
-										array5[num32, num33] = num;
-										num++;
+										drawList[kaiDrawRow, kaiDrawCol] = Info[kaiInfo].eID;
+										infostruct = Info[kaiInfo];
+										infostruct.Kai1 = kaiName1;
+										infostruct.Kai2 = kaiName2;
+										infostruct.RowInd = kaiDrawRow;
+										layoutInfo.Add(infostruct);
+										drawList_InfoInd[kaiDrawRow, kaiDrawCol] = infoCount;
+										infoCount++;
 										if (!infostruct.Same_TB)
 										{
-											flag6 = true;
+											hasDiffSection = true;
 										}
 									}
 								}
 							}
 						}
-						if (flag4 && !SheetRowInfo[num3 - num30].containsSRC)
+						if (hasSRC && !SheetRowInfo[rowCount - kaiRow].containsSRC)
 						{
-							SheetRowInfo[num3 - num30].SetContainsSRC(flag: true);
+							SheetRowInfo[rowCount - kaiRow].SetContainsSRC(flag: true);
 						}
-						if (flag5 && !SheetRowInfo[num3 - num30].containsS)
+						if (hasSteel && !SheetRowInfo[rowCount - kaiRow].containsS)
 						{
-							SheetRowInfo[num3 - num30].SetContainsS(flag: true);
+							SheetRowInfo[rowCount - kaiRow].SetContainsS(flag: true);
 						}
-						if (flag6)
+						if (hasDiffSection)
 						{
-							SheetRowInfo[num3 - num30].SetHasDifferentSection(flag: true);
+							SheetRowInfo[rowCount - kaiRow].SetHasDifferentSection(flag: true);
 						}
 					}
 				}
 			}
 			if (Common.LayoutModeF)
 			{
-				for (int num34 = 0; num34 < num3; num34++)
+				for (int floorRow = 0; floorRow < rowCount; floorRow++)
 				{
-					text2 = _detailInfo[num2].Row[num34].Name1;
-					int num106 = num3 - num34;
-					SheetRowInfo[num106].SetFloorName1(text2);
+					kaiName1 = _detailInfo[sheetIndex].Row[floorRow].Name1;
+					int floorDrawRow = rowCount - floorRow;
+					SheetRowInfo[floorDrawRow].SetFloorName1(kaiName1);
 				}
 			}
 			else
 			{
-				for (int num35 = 0; num35 < num3; num35++)
+				for (int nameRow = 0; nameRow < rowCount; nameRow++)
 				{
-					for (int num36 = 0; num36 < num6; num36++)
+					for (int nameCol = 0; nameCol < colCount; nameCol++)
 					{
-						text2 = GetKai_FgoName(_detailInfo[num2].Row[num35].Name1, _layoutFloorNames);
-						text3 = GetKai_FgoName(_detailInfo[num2].Row[num35].Name2, _layoutFloorNames);
-						text = GetKai_FgoName(_detailInfo[num2].Column[num36].Name, _layoutFugouNames);
-						int num107 = num3 - num35;
-						int num37 = num36;
-						SheetRowInfo[num107].SetFloorName1(text2);
-						SheetRowInfo[num107].SetFloorName2(text3);
-						array[num37] = text;
+						kaiName1 = GetKai_FgoName(_detailInfo[sheetIndex].Row[nameRow].Name1, _layoutFloorNames);
+						kaiName2 = GetKai_FgoName(_detailInfo[sheetIndex].Row[nameRow].Name2, _layoutFloorNames);
+						fugoName = GetKai_FgoName(_detailInfo[sheetIndex].Column[nameCol].Name, _layoutFugouNames);
+						int nameDrawRow = rowCount - nameRow;
+						int nameDrawCol = nameCol;
+						SheetRowInfo[nameDrawRow].SetFloorName1(kaiName1);
+						SheetRowInfo[nameDrawRow].SetFloorName2(kaiName2);
+						fugoNames[nameDrawCol] = fugoName;
 					}
 				}
-				for (int num38 = 0; num38 < num6; num38++)
+				for (int fugoCol = 0; fugoCol < colCount; fugoCol++)
 				{
-					bool flag7 = false;
-					for (int num39 = 1; num39 <= num3; num39++)
+					bool fugoDrawn = false;
+					for (int fugoRow = 1; fugoRow <= rowCount; fugoRow++)
 					{
-						if (array4[num39, num38] != null && list2[array5[num39, num38]].Name == array[num38])
+						if (drawList[fugoRow, fugoCol] != null && layoutInfo[drawList_InfoInd[fugoRow, fugoCol]].Name == fugoNames[fugoCol])
 						{
-							flag7 = true;
+							fugoDrawn = true;
 							break;
 						}
 					}
-					if (!flag7)
+					if (!fugoDrawn)
 					{
-						array[num38] = "";
+						fugoNames[fugoCol] = "";
 					}
 				}
 			}
 			if (SCNPData.OptionFlag2 && category == Texts.Category_CCC)
 			{
-				Common.SetTwoSectionColumn(list2, ref SheetRowInfo, ref array4, ref array5);
-				num3 = SheetRowInfo.Count() - 1;
-				buff_SheetInfo.HstartIdx = num3;
+				Common.SetTwoSectionColumn(layoutInfo, ref SheetRowInfo, ref drawList, ref drawList_InfoInd);
+				rowCount = SheetRowInfo.Count() - 1;
+				buff_SheetInfo.HstartIdx = rowCount;
 			}
-			if (flag5 && !flag4)
+			if (hasSteel && !hasSRC)
 			{
 				Common.H_Item += Common.SHeight;
 			}
-			else if (flag4)
+			else if (hasSRC)
 			{
 				Common.H_Item += Common.SRCHeight;
 			}
-			if (((flag5 || flag4) && SCNPData.OptionFlag2 && (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_GGG || category == Texts.Category_BBB)) && set.HojoWaku)
+			if (((hasSteel || hasSRC) && SCNPData.OptionFlag2 && (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_GGG || category == Texts.Category_BBB)) && set.HojoWaku)
 			{
 				Common.H_Item += set.H_Rebar_Hojo;
 			}
 			if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC)
 			{
-				for (int num40 = 1; num40 < SheetRowInfo.Length; num40++)
+				for (int diffRow = 1; diffRow < SheetRowInfo.Length; diffRow++)
 				{
-					if (SheetRowInfo[num40].hasDifferentSection)
+					if (SheetRowInfo[diffRow].hasDifferentSection)
 					{
-						double num41 = 0.0;
+						double diffHeight = 0.0;
 						if (set.BxDWaku)
 						{
-							num41 += set.H_BxD;
+							diffHeight += set.H_BxD;
 						}
 						if (set.MainWaku)
 						{
-							num41 += set.H_Rebar_Main;
+							diffHeight += set.H_Rebar_Main;
 						}
 						if (set.Hoop_StpWaku)
 						{
-							num41 += set.H_Rebar_Hoop_STP;
+							diffHeight += set.H_Rebar_Hoop_STP;
 						}
 						if (set.DanmenWaku)
 						{
-							num41 += SheetRowInfo[num40].height;
+							diffHeight += SheetRowInfo[diffRow].height;
 						}
-						if ((SheetRowInfo[num40].containsS || SheetRowInfo[num40].containsSRC) && set.TekkotsuWaku)
+						if ((SheetRowInfo[diffRow].containsS || SheetRowInfo[diffRow].containsSRC) && set.TekkotsuWaku)
 						{
-							num41 += set.H_Tekkotsu * 2.0;
+							diffHeight += set.H_Tekkotsu * 2.0;
 						}
-						num4 -= num41;
+						areaHeight -= diffHeight;
 					}
-					num4 -= Common.H_Item;
+					areaHeight -= Common.H_Item;
 				}
 			}
-			if (_detailInfo[num2].SunpouTypeR == Common.SunpouType.mm)
+			if (_detailInfo[sheetIndex].SunpouTypeR == Common.SunpouType.mm)
 			{
 				if (Common.LayoutModeMoji4)
 				{
-					SheetRowInfo[0].SetHeight(_detailInfo[num2].Row[0].Sunpou);
+					SheetRowInfo[0].SetHeight(_detailInfo[sheetIndex].Row[0].Sunpou);
 				}
 				else
 				{
-					int num42 = _detailInfo[num2].Row.Count - 1;
-					for (int num43 = 1; num43 <= num3; num43++)
+					int sunpouRow = _detailInfo[sheetIndex].Row.Count - 1;
+					for (int mmRow = 1; mmRow <= rowCount; mmRow++)
 					{
 						if (category == Texts.Category_SGG)
 						{
 							if (SCNPData.OptionFlag4)
 							{
-								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou);
+								SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow - 1].Sunpou);
 							}
 							else if (SCNPData.OptionFlag3)
 							{
-								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou);
-								if (num43 == 1)
+								SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow - 1].Sunpou);
+								if (mmRow == 1)
 								{
-									SheetRowInfo[0].SetHeight(_detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou);
+									SheetRowInfo[0].SetHeight(_detailInfo[sheetIndex].Row[_detailInfo[sheetIndex].Row.Count - 1].Sunpou);
 								}
 							}
 							else
 							{
-								SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42 - 1].Sunpou - Common.H_Item);
+								SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow - 1].Sunpou - Common.H_Item);
 							}
 						}
 						else if (category == Texts.Category_SBB)
 						{
-							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou);
+							SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow].Sunpou);
 						}
 						else if (Common.LayoutModeS || Common.LayoutModeMoji1 || Common.LayoutModeMoji2 || Common.LayoutModeMoji3)
 						{
-							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou);
+							SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow].Sunpou);
 						}
 						else
 						{
-							SheetRowInfo[num43].SetHeight(_detailInfo[num2].Row[num42].Sunpou - Common.H_Item);
+							SheetRowInfo[mmRow].SetHeight(_detailInfo[sheetIndex].Row[sunpouRow].Sunpou - Common.H_Item);
 						}
-						if (SheetRowInfo[num43].floorMmode != Common.FLOORMODE.bottom)
+						if (SheetRowInfo[mmRow].floorMmode != Common.FLOORMODE.bottom)
 						{
-							num42--;
+							sunpouRow--;
 						}
 					}
 				}
 			}
 			else if (Common.LayoutModeMoji4)
 			{
-				SheetRowInfo[0].SetHeight(num4 * _detailInfo[num2].Row[0].Sunpou);
+				SheetRowInfo[0].SetHeight(areaHeight * _detailInfo[sheetIndex].Row[0].Sunpou);
 			}
 			else
 			{
-				double num44 = 0.0;
-				if (num4 <= 0.0)
+				double rowSunpouSum = 0.0;
+				if (areaHeight <= 0.0)
 				{
-					num4 = Common.DefaultWakuSizeH;
+					areaHeight = Common.DefaultWakuSizeH;
 				}
-				int num45;
+				int sumRowCount;
 				if (category == Texts.Category_SGG)
 				{
-					num45 = num3 + 1;
+					sumRowCount = rowCount + 1;
 				}
 				else
 				{
-					num45 = num3;
+					sumRowCount = rowCount;
 				}
-				int num46 = _detailInfo[num2].Row.Count - 1;
-				for (int num47 = 1; num47 <= num45; num47++)
+				int ratioSunpouRow = _detailInfo[sheetIndex].Row.Count - 1;
+				for (int sumRow = 1; sumRow <= sumRowCount; sumRow++)
 				{
-					num44 += _detailInfo[num2].Row[num46].Sunpou;
-					if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC && SheetRowInfo[num47].hasDifferentSection)
+					rowSunpouSum += _detailInfo[sheetIndex].Row[ratioSunpouRow].Sunpou;
+					if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC && SheetRowInfo[sumRow].hasDifferentSection)
 					{
-						num44 += _detailInfo[num2].Row[num46].Sunpou;
+						rowSunpouSum += _detailInfo[sheetIndex].Row[ratioSunpouRow].Sunpou;
 					}
-					if (SheetRowInfo[num47].floorMmode != Common.FLOORMODE.bottom)
+					if (SheetRowInfo[sumRow].floorMmode != Common.FLOORMODE.bottom)
 					{
-						num46--;
+						ratioSunpouRow--;
 					}
 				}
-				if (num44 == 0.0)
+				if (rowSunpouSum == 0.0)
 				{
-					num44 = 1.0;
+					rowSunpouSum = 1.0;
 				}
-				num46 = _detailInfo[num2].Row.Count - 1;
-				for (int num48 = 1; num48 <= num3; num48++)
+				ratioSunpouRow = _detailInfo[sheetIndex].Row.Count - 1;
+				for (int ratioRow = 1; ratioRow <= rowCount; ratioRow++)
 				{
 					if ((SCNPData.OptionFlag3 || SCNPData.OptionFlag4) && category == Texts.Category_CCC)
 					{
-						SheetRowInfo[num48].SetHeight(num4 * _detailInfo[num2].Row[num46].Sunpou / num44);
+						SheetRowInfo[ratioRow].SetHeight(areaHeight * _detailInfo[sheetIndex].Row[ratioSunpouRow].Sunpou / rowSunpouSum);
 					}
 					else
 					{
-						SheetRowInfo[num48].SetHeight(num4 * _detailInfo[num2].Row[num46].Sunpou / num44 - Common.H_Item);
+						SheetRowInfo[ratioRow].SetHeight(areaHeight * _detailInfo[sheetIndex].Row[ratioSunpouRow].Sunpou / rowSunpouSum - Common.H_Item);
 					}
-					if (SheetRowInfo[num48].floorMmode != Common.FLOORMODE.bottom)
+					if (SheetRowInfo[ratioRow].floorMmode != Common.FLOORMODE.bottom)
 					{
-						num46--;
+						ratioSunpouRow--;
 					}
 				}
 				if (category == Texts.Category_SGG)
 				{
-					set.H_Danmen = (int)(num4 * _detailInfo[num2].Row[_detailInfo[num2].Row.Count - 1].Sunpou / num44);
+					set.H_Danmen = (int)(areaHeight * _detailInfo[sheetIndex].Row[_detailInfo[sheetIndex].Row.Count - 1].Sunpou / rowSunpouSum);
 				}
 			}
-			if (_detailInfo[num2].SunpouTypeC == Common.SunpouType.mm)
+			if (_detailInfo[sheetIndex].SunpouTypeC == Common.SunpouType.mm)
 			{
 				if (category == Texts.Category_WWW)
 				{
 					if (Common.LayoutModeMoji4)
 					{
-						for (int num49 = 0; num49 < num6; num49++)
+						for (int wallCol = 0; wallCol < colCount; wallCol++)
 						{
-							array2[num49] = _detailInfo[num2].Column[num49].Sunpou;
+							widthList1[wallCol] = _detailInfo[sheetIndex].Column[wallCol].Sunpou;
 						}
 					}
 					else
 					{
-						array2[0] = _detailInfo[num2].Column[0].Sunpou / 2.0;
-						array3[0] = _detailInfo[num2].Column[1].Sunpou / 4.0;
+						widthList1[0] = _detailInfo[sheetIndex].Column[0].Sunpou / 2.0;
+						widthList2[0] = _detailInfo[sheetIndex].Column[1].Sunpou / 4.0;
 					}
 				}
 				else if (category == Texts.Category_BWW)
 				{
-					array2[0] = _detailInfo[num2].Column[0].Sunpou / 5.0;
+					widthList1[0] = _detailInfo[sheetIndex].Column[0].Sunpou / 5.0;
 				}
 				else if (category == Texts.Category_SLA)
 				{
-					array2[0] = _detailInfo[num2].Column[0].Sunpou / 6.0;
+					widthList1[0] = _detailInfo[sheetIndex].Column[0].Sunpou / 6.0;
 				}
 				else
 				{
-					for (int num50 = 0; num50 < num6; num50++)
+					for (int mmCol = 0; mmCol < colCount; mmCol++)
 					{
-						array2[num50] = _detailInfo[num2].Column[num50].Sunpou;
+						widthList1[mmCol] = _detailInfo[sheetIndex].Column[mmCol].Sunpou;
 					}
 				}
 			}
 			else
 			{
-				double num51 = 0.0;
-				if (num5 <= 0.0)
+				double colSunpouSum = 0.0;
+				if (areaWidth <= 0.0)
 				{
-					num5 = Common.DefaultWakuSizeW;
+					areaWidth = Common.DefaultWakuSizeW;
 				}
 				if (Common.LayoutModeF)
 				{
-					for (int num52 = 0; num52 < _detailInfo[num2].ColumnCount; num52++)
+					for (int sumColF = 0; sumColF < _detailInfo[sheetIndex].ColumnCount; sumColF++)
 					{
-						num51 += _detailInfo[num2].Column[num52].Sunpou;
+						colSunpouSum += _detailInfo[sheetIndex].Column[sumColF].Sunpou;
 					}
 				}
 				else
 				{
-					for (int num53 = 0; num53 < _detailInfo[num2].Column.Count; num53++)
+					for (int sumCol = 0; sumCol < _detailInfo[sheetIndex].Column.Count; sumCol++)
 					{
-						num51 += _detailInfo[num2].Column[num53].Sunpou;
+						colSunpouSum += _detailInfo[sheetIndex].Column[sumCol].Sunpou;
 					}
 				}
-				if (num51 == 0.0)
+				if (colSunpouSum == 0.0)
 				{
-					num51 = 1.0;
+					colSunpouSum = 1.0;
 				}
 				if (category == Texts.Category_WWW && !Common.LayoutModeMoji4)
 				{
-					if (_detailInfo[num2].Column.Count > 1)
+					if (_detailInfo[sheetIndex].Column.Count > 1)
 					{
-						array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 2.0;
-						array3[0] = num5 * _detailInfo[num2].Column[1].Sunpou / num51 / 4.0;
+						widthList1[0] = areaWidth * _detailInfo[sheetIndex].Column[0].Sunpou / colSunpouSum / 2.0;
+						widthList2[0] = areaWidth * _detailInfo[sheetIndex].Column[1].Sunpou / colSunpouSum / 4.0;
 					}
 				}
 				else if (category == Texts.Category_BWW)
 				{
-					if (_detailInfo[num2].Column.Count > 0)
+					if (_detailInfo[sheetIndex].Column.Count > 0)
 					{
-						array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 5.0;
+						widthList1[0] = areaWidth * _detailInfo[sheetIndex].Column[0].Sunpou / colSunpouSum / 5.0;
 					}
 				}
 				else if (category == Texts.Category_SLA)
 				{
-					if (_detailInfo[num2].Column.Count > 0)
+					if (_detailInfo[sheetIndex].Column.Count > 0)
 					{
 						if (SCNPData.OptionFlag3)
 						{
-							array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 4.0;
+							widthList1[0] = areaWidth * _detailInfo[sheetIndex].Column[0].Sunpou / colSunpouSum / 4.0;
 						}
 						else
 						{
-							array2[0] = num5 * _detailInfo[num2].Column[0].Sunpou / num51 / 6.0;
+							widthList1[0] = areaWidth * _detailInfo[sheetIndex].Column[0].Sunpou / colSunpouSum / 6.0;
 						}
 					}
 				}
 				else
 				{
-					for (int num54 = 0; num54 < num6; num54++)
+					for (int ratioCol = 0; ratioCol < colCount; ratioCol++)
 					{
-						array2[num54] = num5 * _detailInfo[num2].Column[num54].Sunpou / num51;
+						widthList1[ratioCol] = areaWidth * _detailInfo[sheetIndex].Column[ratioCol].Sunpou / colSunpouSum;
 					}
 				}
 			}
-			list3.Add(SheetList[num2]);
-			list.Add(buff_SheetInfo);
+			layoutSheetList.Add(SheetList[sheetIndex]);
+			layoutSheetInfo.Add(buff_SheetInfo);
 			if (category == Texts.Category_CCC)
 			{
-				Common.Fugo_CCC = array;
+				Common.Fugo_CCC = fugoNames;
 			}
 			else if (category == Texts.Category_GGG)
 			{
-				Common.Fugo_GGG = array;
+				Common.Fugo_GGG = fugoNames;
 			}
 			else if (category == Texts.Category_SGG)
 			{
-				Common.Fugo_SGG = array;
+				Common.Fugo_SGG = fugoNames;
 			}
 			else if (!(category == Texts.Category_FGG) && !(category == Texts.Category_FBB) && !(category == Texts.Category_BBB) && !(category == Texts.Category_SBB))
 			{
 				if (category == Texts.Category_SCC)
 				{
-					Common.Fugo_SCC = array;
+					Common.Fugo_SCC = fugoNames;
 				}
 				else if (category == Texts.Category_RCSS)
 				{
-					Common.Fugo_RCSS = array;
+					Common.Fugo_RCSS = fugoNames;
 				}
 				else if (category == Texts.Category_HECOS)
 				{
-					Common.Fugo_HECOS = array;
+					Common.Fugo_HECOS = fugoNames;
 				}
 			}
 			Autodesk.Revit.DB.Transaction transaction = null;
 			transaction = new Autodesk.Revit.DB.Transaction(doc);
 			transaction.Start("Create_ViewDrafting");
-			if (!SectionListCommand.CS.Sheet.Create_ViewDrafting(doc, list2, array4, SheetRowInfo, category, transaction, set, list))
+			if (!SectionListCommand.CS.Sheet.Create_ViewDrafting(doc, layoutInfo, drawList, SheetRowInfo, category, transaction, set, layoutSheetInfo))
 			{
 				Common.AddError(Texts.ErrorMessage_Error, category + Texts.ErrorMessage_ViewDelNG, Common.REXErrorLevel.Error);
 				if (transaction.GetStatus() == TransactionStatus.Started)
@@ -2208,33 +2208,33 @@ public class ProgressForm : System.Windows.Forms.Form
 					ElementId second_ElementID = null;
 					Common.Infostruct buff_Info_U = new Common.Infostruct();
 					Common.Infostruct buff_Info_D = new Common.Infostruct();
-					double[,] array6 = new double[array4.GetUpperBound(1) + 1, 3];
-					double[,] array7 = new double[array4.GetUpperBound(1) + 1, 3];
-					double[,] array8 = new double[array4.GetUpperBound(1) + 1, 3];
-					double[,] array9 = new double[array4.GetUpperBound(1) + 1, 3];
-					double[] array10 = new double[array4.GetUpperBound(0) + 1];
-					int[,] array11 = new int[array4.GetUpperBound(0) + 1, array4.GetUpperBound(1) + 1];
+					double[,] array6 = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] array7 = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] array8 = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] array9 = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[] array10 = new double[drawList.GetUpperBound(0) + 1];
+					int[,] array11 = new int[drawList.GetUpperBound(0) + 1, drawList.GetUpperBound(1) + 1];
 					Common.SheetRowInfo SheetRowInfo_FGG_FBB_BBB = default(Common.SheetRowInfo);
 					SheetRowInfo_FGG_FBB_BBB.Init();
 					if (category == Texts.Category_SGG)
 					{
-						Common.Sunpo_SGG_A = new string[array4.GetUpperBound(1) + 1, 3];
-						Common.Sunpo_SGG_B = new string[array4.GetUpperBound(1) + 1, 3];
-						Common.Same_LCR_SGG = new int[array4.GetUpperBound(1) + 1];
-						Common.ParamGir_SGG = new Common.FamilyParamerterStruct_Gir[array4.GetUpperBound(1) + 1];
-						Common.Type_SGG = new int[array4.GetUpperBound(1) + 1];
-						Common.SGG_A = new double[array4.GetUpperBound(1) + 1, 3];
-						Common.SGG_B = new double[array4.GetUpperBound(1) + 1, 3];
-						Common.SGG_t1 = new double[array4.GetUpperBound(1) + 1, 3];
-						Common.SGG_t2 = new double[array4.GetUpperBound(1) + 1, 3];
-						Common.PositionName1_SGG = new string[array4.GetUpperBound(1) + 1];
-						Common.PositionName2_SGG = new string[array4.GetUpperBound(1) + 1];
-						Common.PositionName3_SGG = new string[array4.GetUpperBound(1) + 1];
-						Common.HswList = new double[array4.GetUpperBound(1) + 1];
-						Common.Type_SGG_DanmenKai = new int[array4.GetUpperBound(1) + 1];
-						Common.SGG_HaveSidePL = new bool[array4.GetUpperBound(1) + 1];
+						Common.Sunpo_SGG_A = new string[drawList.GetUpperBound(1) + 1, 3];
+						Common.Sunpo_SGG_B = new string[drawList.GetUpperBound(1) + 1, 3];
+						Common.Same_LCR_SGG = new int[drawList.GetUpperBound(1) + 1];
+						Common.ParamGir_SGG = new Common.FamilyParamerterStruct_Gir[drawList.GetUpperBound(1) + 1];
+						Common.Type_SGG = new int[drawList.GetUpperBound(1) + 1];
+						Common.SGG_A = new double[drawList.GetUpperBound(1) + 1, 3];
+						Common.SGG_B = new double[drawList.GetUpperBound(1) + 1, 3];
+						Common.SGG_t1 = new double[drawList.GetUpperBound(1) + 1, 3];
+						Common.SGG_t2 = new double[drawList.GetUpperBound(1) + 1, 3];
+						Common.PositionName1_SGG = new string[drawList.GetUpperBound(1) + 1];
+						Common.PositionName2_SGG = new string[drawList.GetUpperBound(1) + 1];
+						Common.PositionName3_SGG = new string[drawList.GetUpperBound(1) + 1];
+						Common.HswList = new double[drawList.GetUpperBound(1) + 1];
+						Common.Type_SGG_DanmenKai = new int[drawList.GetUpperBound(1) + 1];
+						Common.SGG_HaveSidePL = new bool[drawList.GetUpperBound(1) + 1];
 					}
-					for (int num55 = 0; num55 <= array4.GetUpperBound(1); num55++)
+					for (int num55 = 0; num55 <= drawList.GetUpperBound(1); num55++)
 					{
 						for (int num56 = 0; num56 <= 2; num56++)
 						{
@@ -2244,46 +2244,46 @@ public class ProgressForm : System.Windows.Forms.Form
 							array9[num55, num56] = double.MaxValue;
 						}
 					}
-					for (int num57 = array4.GetUpperBound(0); num57 >= 0; num57--)
+					for (int num57 = drawList.GetUpperBound(0); num57 >= 0; num57--)
 					{
 						array10[num57] = 0.0;
-						for (int num58 = 0; num58 <= array4.GetUpperBound(1); num58++)
+						for (int num58 = 0; num58 <= drawList.GetUpperBound(1); num58++)
 						{
-							if (array4[num57, num58] == null)
+							if (drawList[num57, num58] == null)
 							{
 								continue;
 							}
-							for (int num59 = 0; num59 < list2.Count; num59++)
+							for (int num59 = 0; num59 < layoutInfo.Count; num59++)
 							{
-								if (!(list2[num59].eID != array4[num57, num58]) && list2[num59].RowInd == num57)
+								if (!(layoutInfo[num59].eID != drawList[num57, num58]) && layoutInfo[num59].RowInd == num57)
 								{
-									Common.SetPatamUD_Gir(num57, num58, category, array4, array5, list2, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+									Common.SetPatamUD_Gir(num57, num58, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
 									if (SCNPData.OptionFlag3)
 									{
 										if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
 										{
-											if (!SectionListCommand.CS.JudgeType.IsS_Girder(list2[num59].Type))
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[num59].Type))
 											{
-												SheetRowInfo[num57].PushFc(list2[num59].Fc);
+												SheetRowInfo[num57].PushFc(layoutInfo[num59].Fc);
 											}
-											SheetRowInfo[num57].PushRebarKind_Main(list2[num59].ParamGir.MainRebarKind);
-											SheetRowInfo[num57].PushRebarKind_HoopOrStirrup(list2[num59].ParamGir.STPRebarKind);
-											SheetRowInfo[num57].PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_S);
-											SheetRowInfo[num57].PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_E);
+											SheetRowInfo[num57].PushRebarKind_Main(layoutInfo[num59].ParamGir.MainRebarKind);
+											SheetRowInfo[num57].PushRebarKind_HoopOrStirrup(layoutInfo[num59].ParamGir.STPRebarKind);
+											SheetRowInfo[num57].PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_S);
+											SheetRowInfo[num57].PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_E);
 										}
 										else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
 										{
-											if (!SectionListCommand.CS.JudgeType.IsS_Girder(list2[num59].Type))
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[num59].Type))
 											{
-												SheetRowInfo_FGG_FBB_BBB.PushFc(list2[num59].Fc);
+												SheetRowInfo_FGG_FBB_BBB.PushFc(layoutInfo[num59].Fc);
 											}
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_Main(list2[num59].ParamGir.MainRebarKind);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_HoopOrStirrup(list2[num59].ParamGir.STPRebarKind);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_S);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(list2[num59].ParamGir.SHokyoKind_E);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_Main(layoutInfo[num59].ParamGir.MainRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_HoopOrStirrup(layoutInfo[num59].ParamGir.STPRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_S);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_E);
 										}
 									}
-									Common.Infostruct infostruct2 = list2[num59];
+									Common.Infostruct infostruct2 = layoutInfo[num59];
 									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LD, Math.Max(infostruct2.ParamGir.CD, infostruct2.ParamGir.RD)));
 									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LA, Math.Max(infostruct2.ParamGir.CA, infostruct2.ParamGir.RA)));
 								}
@@ -2294,7 +2294,7 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
 						{
-							for (int num60 = array4.GetUpperBound(0); num60 >= 0; num60--)
+							for (int num60 = drawList.GetUpperBound(0); num60 >= 0; num60--)
 							{
 								SheetRowInfo[num60].SelectFc();
 								SheetRowInfo[num60].SetStandardRebarKind_Main();
@@ -2304,7 +2304,7 @@ public class ProgressForm : System.Windows.Forms.Form
 						}
 						else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
 						{
-							for (int num61 = array4.GetUpperBound(0); num61 >= 0; num61--)
+							for (int num61 = drawList.GetUpperBound(0); num61 >= 0; num61--)
 							{
 								for (int num62 = 0; num62 < SheetRowInfo_FGG_FBB_BBB.FcList.Count; num62++)
 								{
@@ -2333,73 +2333,73 @@ public class ProgressForm : System.Windows.Forms.Form
 							}
 						}
 					}
-					for (int num67 = array4.GetUpperBound(0); num67 >= 0; num67--)
+					for (int num67 = drawList.GetUpperBound(0); num67 >= 0; num67--)
 					{
-						for (int num68 = 0; num68 <= array4.GetUpperBound(1); num68++)
+						for (int num68 = 0; num68 <= drawList.GetUpperBound(1); num68++)
 						{
-							if (array4[num67, num68] == null)
+							if (drawList[num67, num68] == null)
 							{
 								continue;
 							}
-							for (int num69 = 0; num69 < list2.Count; num69++)
+							for (int num69 = 0; num69 < layoutInfo.Count; num69++)
 							{
-								if (list2[num69].eID != array4[num67, num68])
+								if (layoutInfo[num69].eID != drawList[num67, num68])
 								{
 									continue;
 								}
-								if (list2[num69].RowInd != num67)
+								if (layoutInfo[num69].RowInd != num67)
 								{
 									continue;
 								}
 								buff_Info_U = new Common.Infostruct();
 								buff_Info_D = new Common.Infostruct();
-								Common.SetPatamUD_Gir(num67, num68, category, array4, array5, list2, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
-								Common.Infostruct infostruct2 = list2[num69];
+								Common.SetPatamUD_Gir(num67, num68, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+								Common.Infostruct infostruct2 = layoutInfo[num69];
 								infostruct2.Dmax = array10[num67];
-								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(list2[num69].eID, second_ElementID, list2[num69].ParamGir, ref rd, 0, doc, 0, 0, category);
-								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(list2[num69].eID, eID, list2[num69].ParamGir, ref ld, 0, doc, 0, 0, category);
-								list2[num69] = infostruct2;
-								array11[num67, num68] = list2[num69].Same_LCR;
+								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[num69].eID, second_ElementID, layoutInfo[num69].ParamGir, ref rd, 0, doc, 0, 0, category);
+								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[num69].eID, eID, layoutInfo[num69].ParamGir, ref ld, 0, doc, 0, 0, category);
+								layoutInfo[num69] = infostruct2;
+								array11[num67, num68] = layoutInfo[num69].Same_LCR;
 								if (category == Texts.Category_SGG)
 								{
-									Common.Type_SGG[num68] = list2[num69].Type;
+									Common.Type_SGG[num68] = layoutInfo[num69].Type;
 								}
 								if (SCNPData.OptionFlag3 && category == Texts.Category_SGG)
 								{
-									if (_detailInfo[num2].Column[num68].DanmenKaiNeme != Common.AutoSetKaiString && _detailInfo[num2].Column[num68].DanmenKaiNeme != list2[num69].Kai1 && _detailInfo[num2].Column[num68].DanmenKaiNeme != list2[num69].Kai2)
+									if (_detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != Common.AutoSetKaiString && _detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != layoutInfo[num69].Kai1 && _detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != layoutInfo[num69].Kai2)
 									{
 										continue;
 									}
-									Common.SGG_A[num68, 0] = list2[num69].ParamGir.LA;
-									Common.SGG_A[num68, 1] = list2[num69].ParamGir.CA;
-									Common.SGG_A[num68, 2] = list2[num69].ParamGir.RA;
-									Common.Type_SGG_DanmenKai[num68] = list2[num69].Type;
-									Common.SGG_HaveSidePL[num68] = list2[num69].HaveSidePL_S || list2[num69].HaveSidePL_E;
-									if (list2[num69].Type == 313)
+									Common.SGG_A[num68, 0] = layoutInfo[num69].ParamGir.LA;
+									Common.SGG_A[num68, 1] = layoutInfo[num69].ParamGir.CA;
+									Common.SGG_A[num68, 2] = layoutInfo[num69].ParamGir.RA;
+									Common.Type_SGG_DanmenKai[num68] = layoutInfo[num69].Type;
+									Common.SGG_HaveSidePL[num68] = layoutInfo[num69].HaveSidePL_S || layoutInfo[num69].HaveSidePL_E;
+									if (layoutInfo[num69].Type == 313)
 									{
-										Common.SGG_B[num68, 0] = list2[num69].ParamGir.LA;
-										Common.SGG_B[num68, 1] = list2[num69].ParamGir.CA;
-										Common.SGG_B[num68, 2] = list2[num69].ParamGir.RA;
+										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.LA;
+										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.CA;
+										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.RA;
 									}
-									else if (list2[num69].Type == 316)
+									else if (layoutInfo[num69].Type == 316)
 									{
-										Common.SGG_B[num68, 0] = list2[num69].ParamGir.Lt1;
-										Common.SGG_B[num68, 1] = list2[num69].ParamGir.Ct1;
-										Common.SGG_B[num68, 2] = list2[num69].ParamGir.Rt1;
+										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.Lt1;
+										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.Ct1;
+										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.Rt1;
 									}
 									else
 									{
-										Common.SGG_B[num68, 0] = list2[num69].ParamGir.LB;
-										Common.SGG_B[num68, 1] = list2[num69].ParamGir.CB;
-										Common.SGG_B[num68, 2] = list2[num69].ParamGir.RB;
+										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.LB;
+										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.CB;
+										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.RB;
 									}
-									Common.SGG_t1[num68, 0] = list2[num69].ParamGir.Lt1;
-									Common.SGG_t1[num68, 1] = list2[num69].ParamGir.Ct1;
-									Common.SGG_t1[num68, 2] = list2[num69].ParamGir.Rt1;
-									Common.SGG_t2[num68, 0] = list2[num69].ParamGir.Lt2;
-									Common.SGG_t2[num68, 1] = list2[num69].ParamGir.Ct2;
-									Common.SGG_t2[num68, 2] = list2[num69].ParamGir.Rt2;
-									if (Common.SimOP57 && _detailInfo[num2].Row[array4.GetUpperBound(0) - num67].HantenFlg[num68])
+									Common.SGG_t1[num68, 0] = layoutInfo[num69].ParamGir.Lt1;
+									Common.SGG_t1[num68, 1] = layoutInfo[num69].ParamGir.Ct1;
+									Common.SGG_t1[num68, 2] = layoutInfo[num69].ParamGir.Rt1;
+									Common.SGG_t2[num68, 0] = layoutInfo[num69].ParamGir.Lt2;
+									Common.SGG_t2[num68, 1] = layoutInfo[num69].ParamGir.Ct2;
+									Common.SGG_t2[num68, 2] = layoutInfo[num69].ParamGir.Rt2;
+									if (Common.SimOP57 && _detailInfo[sheetIndex].Row[drawList.GetUpperBound(0) - num67].HantenFlg[num68])
 									{
 										double num70 = Common.SGG_A[num68, 0];
 										double num71 = Common.SGG_B[num68, 0];
@@ -2415,57 +2415,57 @@ public class ProgressForm : System.Windows.Forms.Form
 										Common.SGG_t2[num68, 2] = num73;
 									}
 								}
-								if (list2[num69].Type == 313)
+								if (layoutInfo[num69].Type == 313)
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.LA);
-									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.CA);
-									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.RA);
-									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.LA);
-									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.CA);
-									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.RA);
+									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.RA);
 								}
-								else if (list2[num69].Type == 316)
+								else if (layoutInfo[num69].Type == 316)
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.Lt1);
-									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.Ct1);
-									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.Rt1);
-									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.Lt1);
-									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.Ct1);
-									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.Rt1);
+									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.Lt1);
+									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.Ct1);
+									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.Rt1);
+									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.Lt1);
+									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.Ct1);
+									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.Rt1);
 								}
 								else
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], list2[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], list2[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], list2[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], list2[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], list2[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], list2[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], list2[num69].ParamGir.LB);
-									array8[num68, 1] = Math.Max(array8[num68, 1], list2[num69].ParamGir.CB);
-									array8[num68, 2] = Math.Max(array8[num68, 2], list2[num69].ParamGir.RB);
-									array9[num68, 0] = Math.Min(array9[num68, 0], list2[num69].ParamGir.LB);
-									array9[num68, 1] = Math.Min(array9[num68, 1], list2[num69].ParamGir.CB);
-									array9[num68, 2] = Math.Min(array9[num68, 2], list2[num69].ParamGir.RB);
+									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
+									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
+									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
+									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.LB);
+									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.CB);
+									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.RB);
+									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.LB);
+									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.CB);
+									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.RB);
 								}
 							}
 						}
 					}
 					if (category == Texts.Category_SGG || category == Texts.Category_SBB)
 					{
-						for (int num74 = 0; num74 <= array4.GetUpperBound(1); num74++)
+						for (int num74 = 0; num74 <= drawList.GetUpperBound(1); num74++)
 						{
 							for (int num75 = 0; num75 <= 2; num75++)
 							{
@@ -2494,7 +2494,7 @@ public class ProgressForm : System.Windows.Forms.Form
 								}
 							}
 						}
-						for (int num76 = 0; num76 <= array4.GetUpperBound(1); num76++)
+						for (int num76 = 0; num76 <= drawList.GetUpperBound(1); num76++)
 						{
 							Common.FamilyParamerterStruct_Gir patamGir = null;
 							if (!(category == Texts.Category_SBB))
@@ -2504,7 +2504,7 @@ public class ProgressForm : System.Windows.Forms.Form
 								bool sameLCR31 = false;
 								bool sameLCR32 = false;
 								bool sameLCR4 = false;
-								for (int num77 = array4.GetUpperBound(0); num77 >= 0; num77--)
+								for (int num77 = drawList.GetUpperBound(0); num77 >= 0; num77--)
 								{
 									if (array11[num77, num76] == 2)
 									{
@@ -2527,19 +2527,19 @@ public class ProgressForm : System.Windows.Forms.Form
 										sameLCR4 = true;
 									}
 								}
-								for (int num78 = array4.GetUpperBound(0); num78 >= 0; num78--)
+								for (int num78 = drawList.GetUpperBound(0); num78 >= 0; num78--)
 								{
-									if (array4[num78, num76] == null)
+									if (drawList[num78, num76] == null)
 									{
 										continue;
 									}
-									for (int num79 = 0; num79 < list2.Count; num79++)
+									for (int num79 = 0; num79 < layoutInfo.Count; num79++)
 									{
-										if (list2[num79].eID == array4[num78, num76] && list2[num79].RowInd == num78)
+										if (layoutInfo[num79].eID == drawList[num78, num76] && layoutInfo[num79].RowInd == num78)
 										{
 											if (patamGir == null)
 											{
-												patamGir = list2[num79].ParamGir;
+												patamGir = layoutInfo[num79].ParamGir;
 											}
 											if (SCNPData.OptionFlag4)
 											{
@@ -2549,39 +2549,39 @@ public class ProgressForm : System.Windows.Forms.Form
 											{
 												if (sameLCR4 || (sameLCR2 && (sameLCR31 || sameLCR32)) || (sameLCR31 && sameLCR32))
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 4;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 												else if (sameLCR21)
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 21;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 												else if (sameLCR2)
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 2;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 												else if (sameLCR31)
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 31;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 												else if (sameLCR32)
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 32;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 												else
 												{
-													Common.Infostruct infostruct2 = list2[num79];
+													Common.Infostruct infostruct2 = layoutInfo[num79];
 													infostruct2.Same_LCR = 1;
-													list2[num79] = infostruct2;
+													layoutInfo[num79] = infostruct2;
 												}
 											}
 										}
@@ -2610,7 +2610,7 @@ public class ProgressForm : System.Windows.Forms.Form
 								}
 							}
 						}
-						for (int num80 = 0; num80 <= array4.GetUpperBound(1); num80++)
+						for (int num80 = 0; num80 <= drawList.GetUpperBound(1); num80++)
 						{
 							if (set.SameFL != 2)
 							{
@@ -2618,56 +2618,56 @@ public class ProgressForm : System.Windows.Forms.Form
 							}
 							bool flag8 = false;
 							bool flag9 = true;
-							for (int num81 = array4.GetUpperBound(0); num81 >= 0; num81--)
+							for (int num81 = drawList.GetUpperBound(0); num81 >= 0; num81--)
 							{
-								if (array4[num81, num80] == null)
+								if (drawList[num81, num80] == null)
 								{
 									continue;
 								}
-								for (int num82 = 0; num82 < list2.Count; num82++)
+								for (int num82 = 0; num82 < layoutInfo.Count; num82++)
 								{
-									if (list2[num82].eID == array4[num81, num80] && list2[num82].RowInd == num81)
+									if (layoutInfo[num82].eID == drawList[num81, num80] && layoutInfo[num82].RowInd == num81)
 									{
-										if (!list2[num82].Same_U && list2[num82].Same_D)
+										if (!layoutInfo[num82].Same_U && layoutInfo[num82].Same_D)
 										{
 											flag8 = true;
 										}
-										if (flag8 && list2[num82].Same_U && list2[num82].Same_D)
+										if (flag8 && layoutInfo[num82].Same_U && layoutInfo[num82].Same_D)
 										{
-											Common.Infostruct infostruct2 = list2[num82];
+											Common.Infostruct infostruct2 = layoutInfo[num82];
 											infostruct2.Same_Top = true;
-											list2[num82] = infostruct2;
+											layoutInfo[num82] = infostruct2;
 											flag8 = false;
 										}
-										if (list2[num82].Same_U && !list2[num82].Same_D)
+										if (layoutInfo[num82].Same_U && !layoutInfo[num82].Same_D)
 										{
 											flag8 = false;
 										}
 									}
 								}
 							}
-							for (int num83 = 0; num83 <= array4.GetUpperBound(0); num83++)
+							for (int num83 = 0; num83 <= drawList.GetUpperBound(0); num83++)
 							{
-								if (array4[num83, num80] == null)
+								if (drawList[num83, num80] == null)
 								{
 									continue;
 								}
-								for (int num84 = 0; num84 < list2.Count; num84++)
+								for (int num84 = 0; num84 < layoutInfo.Count; num84++)
 								{
-									if (list2[num84].eID == array4[num83, num80] && list2[num84].RowInd == num83)
+									if (layoutInfo[num84].eID == drawList[num83, num80] && layoutInfo[num84].RowInd == num83)
 									{
-										if (list2[num84].Same_U && !list2[num84].Same_D)
+										if (layoutInfo[num84].Same_U && !layoutInfo[num84].Same_D)
 										{
 											flag9 = true;
 										}
-										if (flag9 && list2[num84].Same_U && list2[num84].Same_D)
+										if (flag9 && layoutInfo[num84].Same_U && layoutInfo[num84].Same_D)
 										{
-											Common.Infostruct infostruct2 = list2[num84];
+											Common.Infostruct infostruct2 = layoutInfo[num84];
 											infostruct2.Same_Bottom = true;
-											list2[num84] = infostruct2;
+											layoutInfo[num84] = infostruct2;
 											flag9 = false;
 										}
-										if (!list2[num84].Same_U && list2[num84].Same_D)
+										if (!layoutInfo[num84].Same_U && layoutInfo[num84].Same_D)
 										{
 											flag9 = false;
 										}
@@ -2679,23 +2679,23 @@ public class ProgressForm : System.Windows.Forms.Form
 					set.H_Bikou = Math.Max(1, set.H_Bikou);
 					if (SCNPData.OptionFlag3)
 					{
-						SetPositionInfo(list2, _detailInfo[num2]);
+						SetPositionInfo(layoutInfo, _detailInfo[sheetIndex]);
 						if (category == Texts.Category_FGG)
 						{
-							SetFloorName(list2, _detailInfo[num2]);
+							SetFloorName(layoutInfo, _detailInfo[sheetIndex]);
 						}
 					}
 					if (category == Texts.Category_FF1 || category == Texts.Category_FF2)
 					{
-						SectionListCommand.CS.Sheet.ViewLayout_Kiso(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+						SectionListCommand.CS.Sheet.ViewLayout_Kiso(category, layoutSheetList, layoutSheetInfo, widthList1, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList);
 					}
 					else if (category == Texts.Category_SBB && SCNPData.OptionFlag3)
 					{
-						SectionListCommand.CS.Sheet.ViewLayout_SBB(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+						SectionListCommand.CS.Sheet.ViewLayout_SBB(category, layoutSheetList, layoutSheetInfo, widthList1, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList);
 					}
 					else
 					{
-						SectionListCommand.CS.Sheet.ViewLayout_Gir(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+						SectionListCommand.CS.Sheet.ViewLayout_Gir(category, layoutSheetList, layoutSheetInfo, widthList1, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList);
 					}
 				}
 				else if (category == Texts.Category_CCC || category == Texts.Category_SCC || category == Texts.Category_RCSS)
@@ -2706,27 +2706,27 @@ public class ProgressForm : System.Windows.Forms.Form
 					ElementId second_ElementID2 = null;
 					Common.Infostruct buff_Info_U2 = new Common.Infostruct();
 					Common.Infostruct buff_Info_D2 = new Common.Infostruct();
-					double[] array12 = new double[array4.GetUpperBound(1) + 1];
-					double[] array13 = new double[array4.GetUpperBound(1) + 1];
-					double[] array14 = new double[array4.GetUpperBound(1) + 1];
-					double[] array15 = new double[array4.GetUpperBound(1) + 1];
-					double[] array16 = new double[array4.GetUpperBound(1) + 1];
-					double[] array17 = new double[array4.GetUpperBound(1) + 1];
-					double[] array18 = new double[array4.GetUpperBound(1) + 1];
-					double[] array19 = new double[array4.GetUpperBound(1) + 1];
+					double[] array12 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array13 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array14 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array15 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array16 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array17 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array18 = new double[drawList.GetUpperBound(1) + 1];
+					double[] array19 = new double[drawList.GetUpperBound(1) + 1];
 					if (category == Texts.Category_SCC)
 					{
-						Common.Sunpo_SCC_A = new string[array4.GetUpperBound(1) + 1];
-						Common.Sunpo_SCC_B = new string[array4.GetUpperBound(1) + 1];
-						Common.Sunpo_SCC = new Common.SteelDimension[array4.GetUpperBound(1) + 1];
-						Common.Type_SCC = new int[array4.GetUpperBound(1) + 1];
+						Common.Sunpo_SCC_A = new string[drawList.GetUpperBound(1) + 1];
+						Common.Sunpo_SCC_B = new string[drawList.GetUpperBound(1) + 1];
+						Common.Sunpo_SCC = new Common.SteelDimension[drawList.GetUpperBound(1) + 1];
+						Common.Type_SCC = new int[drawList.GetUpperBound(1) + 1];
 					}
-					bool[] array20 = new bool[array4.GetUpperBound(1) + 1];
+					bool[] array20 = new bool[drawList.GetUpperBound(1) + 1];
 					Common.Level_Names = new string[SheetRowInfo.Length + 1];
 					double num85 = 0.0;
 					double num86 = 1000.0;
 					double num87 = 1000.0;
-					for (int num88 = 0; num88 <= array4.GetUpperBound(1); num88++)
+					for (int num88 = 0; num88 <= drawList.GetUpperBound(1); num88++)
 					{
 						array12[num88] = double.MinValue;
 						array13[num88] = double.MaxValue;
@@ -2734,25 +2734,25 @@ public class ProgressForm : System.Windows.Forms.Form
 						array15[num88] = double.MaxValue;
 						array20[num88] = false;
 					}
-					for (int num89 = array4.GetUpperBound(0); num89 >= 0; num89--)
+					for (int num89 = drawList.GetUpperBound(0); num89 >= 0; num89--)
 					{
 						SheetRowInfo[num89].BottomLevel = double.MaxValue;
 						SheetRowInfo[num89].TopLevel = double.MinValue;
 						SheetRowInfo[num89].Disp_Joint = false;
 					}
-					for (int num90 = array4.GetUpperBound(0); num90 >= 0; num90--)
+					for (int num90 = drawList.GetUpperBound(0); num90 >= 0; num90--)
 					{
-						for (int num91 = 0; num91 <= array4.GetUpperBound(1); num91++)
+						for (int num91 = 0; num91 <= drawList.GetUpperBound(1); num91++)
 						{
-							if (array4[num90, num91] == null)
+							if (drawList[num90, num91] == null)
 							{
 								continue;
 							}
-							int num92 = array5[num90, num91];
+							int num92 = drawList_InfoInd[num90, num91];
 							buff_Info_U2 = new Common.Infostruct();
-							Common.SetPatamUD_Col(num90, num91, category, array4, array5, list2, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
-							Common.Infostruct infostruct2 = list2[num92];
-							ElementId elementId = list2[num92].eID;
+							Common.SetPatamUD_Col(num90, num91, category, drawList, drawList_InfoInd, layoutInfo, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
+							Common.Infostruct infostruct2 = layoutInfo[num92];
+							ElementId elementId = layoutInfo[num92].eID;
 							if (SCNPData.OptionFlag2)
 							{
 								elementId = null;
@@ -2762,70 +2762,70 @@ public class ProgressForm : System.Windows.Forms.Form
 							{
 								flag8 = true;
 							}
-							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
-							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
-							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, list2[num92].ParamCol, pS_Main_D, 0, doc, category, 0, 0, flag8, false);
-							list2[num92] = infostruct2;
+							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
+							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
+							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, layoutInfo[num92].ParamCol, pS_Main_D, 0, doc, category, 0, 0, flag8, false);
+							layoutInfo[num92] = infostruct2;
 							if (SCNPData.OptionFlag3)
 							{
-								if (!SectionListCommand.CS.JudgeType.IsS_Column(list2[num92].Type))
+								if (!SectionListCommand.CS.JudgeType.IsS_Column(layoutInfo[num92].Type))
 								{
-									SheetRowInfo[num90].PushFc(list2[num92].Fc);
+									SheetRowInfo[num90].PushFc(layoutInfo[num92].Fc);
 								}
 								else
 								{
-									foreach (double current in list2[num92].ParamCol.JointLevelList)
+									foreach (double current in layoutInfo[num92].ParamCol.JointLevelList)
 									{
 										SheetRowInfo[num90].PushJointLevel(current);
 									}
 								}
-								SheetRowInfo[num90].PushRebarKind_Main(list2[num92].ParamCol.MainRebarKind);
-								SheetRowInfo[num90].PushRebarKind_HoopOrStirrup(list2[num92].ParamCol.HoopRebarKind);
-								SheetRowInfo[num90].JudghHasPanel(list2[num92].ParamCol);
+								SheetRowInfo[num90].PushRebarKind_Main(layoutInfo[num92].ParamCol.MainRebarKind);
+								SheetRowInfo[num90].PushRebarKind_HoopOrStirrup(layoutInfo[num92].ParamCol.HoopRebarKind);
+								SheetRowInfo[num90].JudghHasPanel(layoutInfo[num92].ParamCol);
 								if (category == Texts.Category_CCC || category == Texts.Category_RCSS)
 								{
-									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, list2[num92].ParamCol, pS_Main_U);
+									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U);
 								}
 								else
 								{
 									infostruct2.IsMoreRebarThanUpperFloor = false;
 								}
-								if (list2[num92].Disp_Joint)
+								if (layoutInfo[num92].Disp_Joint)
 								{
 									SheetRowInfo[num90].Disp_Joint = true;
 								}
-								SheetRowInfo[num90].BottomLevel = Math.Min(SheetRowInfo[num90].BottomLevel, list2[num92].BottomLevel);
-								SheetRowInfo[num90].TopLevel = Math.Max(SheetRowInfo[num90].TopLevel, list2[num92].TopLevel);
+								SheetRowInfo[num90].BottomLevel = Math.Min(SheetRowInfo[num90].BottomLevel, layoutInfo[num92].BottomLevel);
+								SheetRowInfo[num90].TopLevel = Math.Max(SheetRowInfo[num90].TopLevel, layoutInfo[num92].TopLevel);
 							}
 							if (category == Texts.Category_SCC)
 							{
-								Common.Type_SCC[num91] = list2[num92].Type;
+								Common.Type_SCC[num91] = layoutInfo[num92].Type;
 							}
-							if (list2[num92].ParamCol.ConcKindCFT != "")
+							if (layoutInfo[num92].ParamCol.ConcKindCFT != "")
 							{
 								array20[num91] = true;
 							}
-							if (!SCNPData.OptionFlag3 || _detailInfo[num2].Column[num91].DanmenKaiNeme == Common.AutoSetKaiString || !(_detailInfo[num2].Column[num91].DanmenKaiNeme != infostruct2.Kai1) || !(_detailInfo[num2].Column[num91].DanmenKaiNeme != infostruct2.Kai2))
+							if (!SCNPData.OptionFlag3 || _detailInfo[sheetIndex].Column[num91].DanmenKaiNeme == Common.AutoSetKaiString || !(_detailInfo[sheetIndex].Column[num91].DanmenKaiNeme != infostruct2.Kai1) || !(_detailInfo[sheetIndex].Column[num91].DanmenKaiNeme != infostruct2.Kai2))
 							{
-								switch (list2[num92].Type)
+								switch (layoutInfo[num92].Type)
 								{
 								case 4:
-									array16[num91] = list2[num92].ParamCol.BZA;
-									array17[num91] = list2[num92].ParamCol.BZB;
-									array18[num91] = list2[num92].ParamCol.BZt1;
-									array19[num91] = list2[num92].ParamCol.BZt2;
+									array16[num91] = layoutInfo[num92].ParamCol.BZA;
+									array17[num91] = layoutInfo[num92].ParamCol.BZB;
+									array18[num91] = layoutInfo[num92].ParamCol.BZt1;
+									array19[num91] = layoutInfo[num92].ParamCol.BZt2;
 									break;
 								case 6:
-									array16[num91] = list2[num92].ParamCol.BYA;
-									array17[num91] = list2[num92].ParamCol.BYA;
-									array18[num91] = list2[num92].ParamCol.BYt1;
-									array19[num91] = list2[num92].ParamCol.BYt1;
+									array16[num91] = layoutInfo[num92].ParamCol.BYA;
+									array17[num91] = layoutInfo[num92].ParamCol.BYA;
+									array18[num91] = layoutInfo[num92].ParamCol.BYt1;
+									array19[num91] = layoutInfo[num92].ParamCol.BYt1;
 									break;
 								default:
-									array16[num91] = list2[num92].ParamCol.BYA;
-									array17[num91] = list2[num92].ParamCol.BYB;
-									array18[num91] = list2[num92].ParamCol.BYt1;
-									array19[num91] = list2[num92].ParamCol.BYt2;
+									array16[num91] = layoutInfo[num92].ParamCol.BYA;
+									array17[num91] = layoutInfo[num92].ParamCol.BYB;
+									array18[num91] = layoutInfo[num92].ParamCol.BYt1;
+									array19[num91] = layoutInfo[num92].ParamCol.BYt2;
 									break;
 								}
 							}
@@ -2886,7 +2886,7 @@ public class ProgressForm : System.Windows.Forms.Form
 								}
 							}
 						}
-						for (int j = 0; j <= array4.GetUpperBound(1); j++)
+						for (int j = 0; j <= drawList.GetUpperBound(1); j++)
 						{
 							string text7;
 							if (array12[j] == array13[j])
@@ -2915,9 +2915,9 @@ public class ProgressForm : System.Windows.Forms.Form
 							steelDimension.t2 = array19[j];
 							Common.Sunpo_SCC[j] = steelDimension;
 						}
-						if (num4 < 0.0)
+						if (areaHeight < 0.0)
 						{
-							num4 = Common.DefaultWakuSizeH;
+							areaHeight = Common.DefaultWakuSizeH;
 						}
 						for (int k = 1; k < SheetRowInfo.Length; k++)
 						{
@@ -2926,42 +2926,42 @@ public class ProgressForm : System.Windows.Forms.Form
 						Common.CFT_Exist_SCC = array20;
 						if (SCNPData.OptionFlag3)
 						{
-							for (int l = 0; l < num6; l++)
+							for (int l = 0; l < colCount; l++)
 							{
 								bool flag9 = false;
-								if (!(_detailInfo[num2].Column[l].Name == ""))
+								if (!(_detailInfo[sheetIndex].Column[l].Name == ""))
 								{
-									for (int m = 0; m < list2.Count; m++)
+									for (int m = 0; m < layoutInfo.Count; m++)
 									{
-										if (list2[m].Name == _detailInfo[num2].Column[l].Name && list2[m].StructKind == "RCST")
+										if (layoutInfo[m].Name == _detailInfo[sheetIndex].Column[l].Name && layoutInfo[m].StructKind == "RCST")
 										{
 											flag9 = true;
 											break;
 										}
 									}
-									for (int n = 0; n < list2.Count; n++)
+									for (int n = 0; n < layoutInfo.Count; n++)
 									{
-										if (list2[n].Name == _detailInfo[num2].Column[l].Name)
+										if (layoutInfo[n].Name == _detailInfo[sheetIndex].Column[l].Name)
 										{
-											list2[n].ExistRCST = flag9;
+											layoutInfo[n].ExistRCST = flag9;
 										}
 									}
 								}
 							}
-							Common.LastInfoIndex_RCST = new int[array4.GetUpperBound(1) + 1];
-							for (int num96 = array4.GetUpperBound(0); num96 >= 0; num96--)
+							Common.LastInfoIndex_RCST = new int[drawList.GetUpperBound(1) + 1];
+							for (int num96 = drawList.GetUpperBound(0); num96 >= 0; num96--)
 							{
-								for (int num97 = 0; num97 <= array4.GetUpperBound(1); num97++)
+								for (int num97 = 0; num97 <= drawList.GetUpperBound(1); num97++)
 								{
-									if (array4[num96, num97] == null)
+									if (drawList[num96, num97] == null)
 									{
 										continue;
 									}
-									for (int num98 = 0; num98 < list2.Count; num98++)
+									for (int num98 = 0; num98 < layoutInfo.Count; num98++)
 									{
-										if (!(list2[num98].eID != array4[num96, num97]) && list2[num98].RowInd == num96)
+										if (!(layoutInfo[num98].eID != drawList[num96, num97]) && layoutInfo[num98].RowInd == num96)
 										{
-											if (list2[num98].ParamCol.StructKind == "RCST")
+											if (layoutInfo[num98].ParamCol.StructKind == "RCST")
 											{
 												Common.LastInfoIndex_RCST[num97] = num98;
 											}
@@ -2977,38 +2977,38 @@ public class ProgressForm : System.Windows.Forms.Form
 					}
 					else if (SCNPData.OptionFlag3 && SheetRowInfo.Count() > 1 && SheetRowInfo[1].hasPanelBottom)
 					{
-						for (int num99 = array4.GetUpperBound(0); num99 > 0; num99--)
+						for (int num99 = drawList.GetUpperBound(0); num99 > 0; num99--)
 						{
 							SheetRowInfo[num99].SetHeight(SheetRowInfo[num99].height - (double)set.H_Panel / (double)(SheetRowInfo.Count() - 1));
 						}
 					}
-					set.SunpoWaku = _detailInfo[num2].SugataSCC;
-					set.Bottom = _detailInfo[num2].BottomSCC;
-					set.BPL_T = _detailInfo[num2].BPLTopSCC;
-					set.BPL_B = _detailInfo[num2].BPLBottomSCC;
-					set.H_Bottom = _detailInfo[num2].H_Bottom;
-					set.H_BPL_T = _detailInfo[num2].H_BPL_T;
-					set.H_BPL_B = _detailInfo[num2].H_BPL_B;
-					SectionListCommand.CS.Sheet.ViewLayout_Col(category, list3, list, array2, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList);
+					set.SunpoWaku = _detailInfo[sheetIndex].SugataSCC;
+					set.Bottom = _detailInfo[sheetIndex].BottomSCC;
+					set.BPL_T = _detailInfo[sheetIndex].BPLTopSCC;
+					set.BPL_B = _detailInfo[sheetIndex].BPLBottomSCC;
+					set.H_Bottom = _detailInfo[sheetIndex].H_Bottom;
+					set.H_BPL_T = _detailInfo[sheetIndex].H_BPL_T;
+					set.H_BPL_B = _detailInfo[sheetIndex].H_BPL_B;
+					SectionListCommand.CS.Sheet.ViewLayout_Col(category, layoutSheetList, layoutSheetInfo, widthList1, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList);
 				}
 				else if (SCNPData.OptionFlag3 && category == Texts.Category_WWW)
 				{
 					int num100 = 0;
-					for (int num101 = 0; num101 < list2.Count; num101++)
+					for (int num101 = 0; num101 < layoutInfo.Count; num101++)
 					{
-						if (list2[num101].Name.StartsWith("EW"))
+						if (layoutInfo[num101].Name.StartsWith("EW"))
 						{
 							num100++;
 						}
 					}
-					array3 = new double[2];
-					array3[0] = num100;
-					array3[1] = list2.Count - num100;
-					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+					widthList2 = new double[2];
+					widthList2[0] = num100;
+					widthList2[1] = layoutInfo.Count - num100;
+					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, layoutSheetList, layoutSheetInfo, widthList1, widthList2, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[sheetIndex].Option1 == 0, _detailInfo[sheetIndex].Option2 == 0);
 				}
 				else
 				{
-					SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, list3, list, array2, array3, SheetRowInfo, array4, array5, list2, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[num2].Option1 == 0, _detailInfo[num2].Option2 == 0);
+					SectionListCommand.CS.Sheet.ViewLayout_Wall_Slab(category, layoutSheetList, layoutSheetInfo, widthList1, widthList2, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[sheetIndex].Option1 == 0, _detailInfo[sheetIndex].Option2 == 0);
 				}
 			}
 		}
