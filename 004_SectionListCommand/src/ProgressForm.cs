@@ -2208,12 +2208,12 @@ public class ProgressForm : System.Windows.Forms.Form
 					ElementId second_ElementID = null;
 					Common.Infostruct buff_Info_U = new Common.Infostruct();
 					Common.Infostruct buff_Info_D = new Common.Infostruct();
-					double[,] array6 = new double[drawList.GetUpperBound(1) + 1, 3];
-					double[,] array7 = new double[drawList.GetUpperBound(1) + 1, 3];
-					double[,] array8 = new double[drawList.GetUpperBound(1) + 1, 3];
-					double[,] array9 = new double[drawList.GetUpperBound(1) + 1, 3];
-					double[] array10 = new double[drawList.GetUpperBound(0) + 1];
-					int[,] array11 = new int[drawList.GetUpperBound(0) + 1, drawList.GetUpperBound(1) + 1];
+					double[,] maxA = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] minA = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] maxB = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[,] minB = new double[drawList.GetUpperBound(1) + 1, 3];
+					double[] rowDmax = new double[drawList.GetUpperBound(0) + 1];
+					int[,] cellSameLCR = new int[drawList.GetUpperBound(0) + 1, drawList.GetUpperBound(1) + 1];
 					Common.SheetRowInfo SheetRowInfo_FGG_FBB_BBB = default(Common.SheetRowInfo);
 					SheetRowInfo_FGG_FBB_BBB.Init();
 					if (category == Texts.Category_SGG)
@@ -2234,58 +2234,58 @@ public class ProgressForm : System.Windows.Forms.Form
 						Common.Type_SGG_DanmenKai = new int[drawList.GetUpperBound(1) + 1];
 						Common.SGG_HaveSidePL = new bool[drawList.GetUpperBound(1) + 1];
 					}
-					for (int num55 = 0; num55 <= drawList.GetUpperBound(1); num55++)
+					for (int initCol = 0; initCol <= drawList.GetUpperBound(1); initCol++)
 					{
-						for (int num56 = 0; num56 <= 2; num56++)
+						for (int initPos = 0; initPos <= 2; initPos++)
 						{
-							array6[num55, num56] = double.MinValue;
-							array7[num55, num56] = double.MaxValue;
-							array8[num55, num56] = double.MinValue;
-							array9[num55, num56] = double.MaxValue;
+							maxA[initCol, initPos] = double.MinValue;
+							minA[initCol, initPos] = double.MaxValue;
+							maxB[initCol, initPos] = double.MinValue;
+							minB[initCol, initPos] = double.MaxValue;
 						}
 					}
-					for (int num57 = drawList.GetUpperBound(0); num57 >= 0; num57--)
+					for (int dmaxRow = drawList.GetUpperBound(0); dmaxRow >= 0; dmaxRow--)
 					{
-						array10[num57] = 0.0;
-						for (int num58 = 0; num58 <= drawList.GetUpperBound(1); num58++)
+						rowDmax[dmaxRow] = 0.0;
+						for (int dmaxCol = 0; dmaxCol <= drawList.GetUpperBound(1); dmaxCol++)
 						{
-							if (drawList[num57, num58] == null)
+							if (drawList[dmaxRow, dmaxCol] == null)
 							{
 								continue;
 							}
-							for (int num59 = 0; num59 < layoutInfo.Count; num59++)
+							for (int dmaxInfo = 0; dmaxInfo < layoutInfo.Count; dmaxInfo++)
 							{
-								if (!(layoutInfo[num59].eID != drawList[num57, num58]) && layoutInfo[num59].RowInd == num57)
+								if (!(layoutInfo[dmaxInfo].eID != drawList[dmaxRow, dmaxCol]) && layoutInfo[dmaxInfo].RowInd == dmaxRow)
 								{
-									Common.SetPatamUD_Gir(num57, num58, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+									Common.SetPatamUD_Gir(dmaxRow, dmaxCol, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
 									if (SCNPData.OptionFlag3)
 									{
 										if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
 										{
-											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[num59].Type))
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[dmaxInfo].Type))
 											{
-												SheetRowInfo[num57].PushFc(layoutInfo[num59].Fc);
+												SheetRowInfo[dmaxRow].PushFc(layoutInfo[dmaxInfo].Fc);
 											}
-											SheetRowInfo[num57].PushRebarKind_Main(layoutInfo[num59].ParamGir.MainRebarKind);
-											SheetRowInfo[num57].PushRebarKind_HoopOrStirrup(layoutInfo[num59].ParamGir.STPRebarKind);
-											SheetRowInfo[num57].PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_S);
-											SheetRowInfo[num57].PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_E);
+											SheetRowInfo[dmaxRow].PushRebarKind_Main(layoutInfo[dmaxInfo].ParamGir.MainRebarKind);
+											SheetRowInfo[dmaxRow].PushRebarKind_HoopOrStirrup(layoutInfo[dmaxInfo].ParamGir.STPRebarKind);
+											SheetRowInfo[dmaxRow].PushRebarKind_SHokyo(layoutInfo[dmaxInfo].ParamGir.SHokyoKind_S);
+											SheetRowInfo[dmaxRow].PushRebarKind_SHokyo(layoutInfo[dmaxInfo].ParamGir.SHokyoKind_E);
 										}
 										else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
 										{
-											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[num59].Type))
+											if (!SectionListCommand.CS.JudgeType.IsS_Girder(layoutInfo[dmaxInfo].Type))
 											{
-												SheetRowInfo_FGG_FBB_BBB.PushFc(layoutInfo[num59].Fc);
+												SheetRowInfo_FGG_FBB_BBB.PushFc(layoutInfo[dmaxInfo].Fc);
 											}
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_Main(layoutInfo[num59].ParamGir.MainRebarKind);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_HoopOrStirrup(layoutInfo[num59].ParamGir.STPRebarKind);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_S);
-											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[num59].ParamGir.SHokyoKind_E);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_Main(layoutInfo[dmaxInfo].ParamGir.MainRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_HoopOrStirrup(layoutInfo[dmaxInfo].ParamGir.STPRebarKind);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[dmaxInfo].ParamGir.SHokyoKind_S);
+											SheetRowInfo_FGG_FBB_BBB.PushRebarKind_SHokyo(layoutInfo[dmaxInfo].ParamGir.SHokyoKind_E);
 										}
 									}
-									Common.Infostruct infostruct2 = layoutInfo[num59];
-									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LD, Math.Max(infostruct2.ParamGir.CD, infostruct2.ParamGir.RD)));
-									array10[num57] = Math.Max(array10[num57], Math.Max(infostruct2.ParamGir.LA, Math.Max(infostruct2.ParamGir.CA, infostruct2.ParamGir.RA)));
+									Common.Infostruct infostruct2 = layoutInfo[dmaxInfo];
+									rowDmax[dmaxRow] = Math.Max(rowDmax[dmaxRow], Math.Max(infostruct2.ParamGir.LD, Math.Max(infostruct2.ParamGir.CD, infostruct2.ParamGir.RD)));
+									rowDmax[dmaxRow] = Math.Max(rowDmax[dmaxRow], Math.Max(infostruct2.ParamGir.LA, Math.Max(infostruct2.ParamGir.CA, infostruct2.ParamGir.RA)));
 								}
 							}
 						}
@@ -2294,207 +2294,207 @@ public class ProgressForm : System.Windows.Forms.Form
 					{
 						if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
 						{
-							for (int num60 = drawList.GetUpperBound(0); num60 >= 0; num60--)
+							for (int fcRow = drawList.GetUpperBound(0); fcRow >= 0; fcRow--)
 							{
-								SheetRowInfo[num60].SelectFc();
-								SheetRowInfo[num60].SetStandardRebarKind_Main();
-								SheetRowInfo[num60].SetStandardRebarKind_HoopOrStirrup();
-								SheetRowInfo[num60].SetStandardRebarKind_SHokyo();
+								SheetRowInfo[fcRow].SelectFc();
+								SheetRowInfo[fcRow].SetStandardRebarKind_Main();
+								SheetRowInfo[fcRow].SetStandardRebarKind_HoopOrStirrup();
+								SheetRowInfo[fcRow].SetStandardRebarKind_SHokyo();
 							}
 						}
 						else if (category == Texts.Category_BBB || category == Texts.Category_FGG || category == Texts.Category_FBB)
 						{
-							for (int num61 = drawList.GetUpperBound(0); num61 >= 0; num61--)
+							for (int pushRow = drawList.GetUpperBound(0); pushRow >= 0; pushRow--)
 							{
-								for (int num62 = 0; num62 < SheetRowInfo_FGG_FBB_BBB.FcList.Count; num62++)
+								for (int fcNo = 0; fcNo < SheetRowInfo_FGG_FBB_BBB.FcList.Count; fcNo++)
 								{
-									SheetRowInfo[num61].PushFc(SheetRowInfo_FGG_FBB_BBB.FcList[num62]);
+									SheetRowInfo[pushRow].PushFc(SheetRowInfo_FGG_FBB_BBB.FcList[fcNo]);
 								}
-								for (int num63 = 0; num63 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main.Count; num63++)
+								for (int mainKindNo = 0; mainKindNo < SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main.Count; mainKindNo++)
 								{
-									SheetRowInfo[num61].PushRebarKind_Main(SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main[num63]);
+									SheetRowInfo[pushRow].PushRebarKind_Main(SheetRowInfo_FGG_FBB_BBB.RebarKindList_Main[mainKindNo]);
 								}
-								for (int num64 = 0; num64 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup.Count; num64++)
+								for (int hoopKindNo = 0; hoopKindNo < SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup.Count; hoopKindNo++)
 								{
-									SheetRowInfo[num61].PushRebarKind_HoopOrStirrup(SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup[num64]);
+									SheetRowInfo[pushRow].PushRebarKind_HoopOrStirrup(SheetRowInfo_FGG_FBB_BBB.RebarKindList_HoopOrStirrup[hoopKindNo]);
 								}
-								for (int num65 = 0; num65 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; num65++)
+								for (int sHokyoKindNo = 0; sHokyoKindNo < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; sHokyoKindNo++)
 								{
-									SheetRowInfo[num61].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[num65]);
+									SheetRowInfo[pushRow].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[sHokyoKindNo]);
 								}
-								for (int num66 = 0; num66 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; num66++)
+								for (int sHokyoKindNo2 = 0; sHokyoKindNo2 < SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo.Count; sHokyoKindNo2++)
 								{
-									SheetRowInfo[num61].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[num66]);
+									SheetRowInfo[pushRow].PushRebarKind_SHokyo(SheetRowInfo_FGG_FBB_BBB.RebarKindList_SHokyo[sHokyoKindNo2]);
 								}
-								SheetRowInfo[num61].SelectFc();
-								SheetRowInfo[num61].SetStandardRebarKind_Main();
-								SheetRowInfo[num61].SetStandardRebarKind_HoopOrStirrup();
-								SheetRowInfo[num61].SetStandardRebarKind_SHokyo();
+								SheetRowInfo[pushRow].SelectFc();
+								SheetRowInfo[pushRow].SetStandardRebarKind_Main();
+								SheetRowInfo[pushRow].SetStandardRebarKind_HoopOrStirrup();
+								SheetRowInfo[pushRow].SetStandardRebarKind_SHokyo();
 							}
 						}
 					}
-					for (int num67 = drawList.GetUpperBound(0); num67 >= 0; num67--)
+					for (int sameRow = drawList.GetUpperBound(0); sameRow >= 0; sameRow--)
 					{
-						for (int num68 = 0; num68 <= drawList.GetUpperBound(1); num68++)
+						for (int sameCol = 0; sameCol <= drawList.GetUpperBound(1); sameCol++)
 						{
-							if (drawList[num67, num68] == null)
+							if (drawList[sameRow, sameCol] == null)
 							{
 								continue;
 							}
-							for (int num69 = 0; num69 < layoutInfo.Count; num69++)
+							for (int sameInfo = 0; sameInfo < layoutInfo.Count; sameInfo++)
 							{
-								if (layoutInfo[num69].eID != drawList[num67, num68])
+								if (layoutInfo[sameInfo].eID != drawList[sameRow, sameCol])
 								{
 									continue;
 								}
-								if (layoutInfo[num69].RowInd != num67)
+								if (layoutInfo[sameInfo].RowInd != sameRow)
 								{
 									continue;
 								}
 								buff_Info_U = new Common.Infostruct();
 								buff_Info_D = new Common.Infostruct();
-								Common.SetPatamUD_Gir(num67, num68, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
-								Common.Infostruct infostruct2 = layoutInfo[num69];
-								infostruct2.Dmax = array10[num67];
-								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[num69].eID, second_ElementID, layoutInfo[num69].ParamGir, ref rd, 0, doc, 0, 0, category);
-								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[num69].eID, eID, layoutInfo[num69].ParamGir, ref ld, 0, doc, 0, 0, category);
-								layoutInfo[num69] = infostruct2;
-								array11[num67, num68] = layoutInfo[num69].Same_LCR;
+								Common.SetPatamUD_Gir(sameRow, sameCol, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+								Common.Infostruct infostruct2 = layoutInfo[sameInfo];
+								infostruct2.Dmax = rowDmax[sameRow];
+								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, second_ElementID, layoutInfo[sameInfo].ParamGir, ref rd, 0, doc, 0, 0, category);
+								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, eID, layoutInfo[sameInfo].ParamGir, ref ld, 0, doc, 0, 0, category);
+								layoutInfo[sameInfo] = infostruct2;
+								cellSameLCR[sameRow, sameCol] = layoutInfo[sameInfo].Same_LCR;
 								if (category == Texts.Category_SGG)
 								{
-									Common.Type_SGG[num68] = layoutInfo[num69].Type;
+									Common.Type_SGG[sameCol] = layoutInfo[sameInfo].Type;
 								}
 								if (SCNPData.OptionFlag3 && category == Texts.Category_SGG)
 								{
-									if (_detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != Common.AutoSetKaiString && _detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != layoutInfo[num69].Kai1 && _detailInfo[sheetIndex].Column[num68].DanmenKaiNeme != layoutInfo[num69].Kai2)
+									if (_detailInfo[sheetIndex].Column[sameCol].DanmenKaiNeme != Common.AutoSetKaiString && _detailInfo[sheetIndex].Column[sameCol].DanmenKaiNeme != layoutInfo[sameInfo].Kai1 && _detailInfo[sheetIndex].Column[sameCol].DanmenKaiNeme != layoutInfo[sameInfo].Kai2)
 									{
 										continue;
 									}
-									Common.SGG_A[num68, 0] = layoutInfo[num69].ParamGir.LA;
-									Common.SGG_A[num68, 1] = layoutInfo[num69].ParamGir.CA;
-									Common.SGG_A[num68, 2] = layoutInfo[num69].ParamGir.RA;
-									Common.Type_SGG_DanmenKai[num68] = layoutInfo[num69].Type;
-									Common.SGG_HaveSidePL[num68] = layoutInfo[num69].HaveSidePL_S || layoutInfo[num69].HaveSidePL_E;
-									if (layoutInfo[num69].Type == 313)
+									Common.SGG_A[sameCol, 0] = layoutInfo[sameInfo].ParamGir.LA;
+									Common.SGG_A[sameCol, 1] = layoutInfo[sameInfo].ParamGir.CA;
+									Common.SGG_A[sameCol, 2] = layoutInfo[sameInfo].ParamGir.RA;
+									Common.Type_SGG_DanmenKai[sameCol] = layoutInfo[sameInfo].Type;
+									Common.SGG_HaveSidePL[sameCol] = layoutInfo[sameInfo].HaveSidePL_S || layoutInfo[sameInfo].HaveSidePL_E;
+									if (layoutInfo[sameInfo].Type == 313)
 									{
-										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.LA;
-										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.CA;
-										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.RA;
+										Common.SGG_B[sameCol, 0] = layoutInfo[sameInfo].ParamGir.LA;
+										Common.SGG_B[sameCol, 1] = layoutInfo[sameInfo].ParamGir.CA;
+										Common.SGG_B[sameCol, 2] = layoutInfo[sameInfo].ParamGir.RA;
 									}
-									else if (layoutInfo[num69].Type == 316)
+									else if (layoutInfo[sameInfo].Type == 316)
 									{
-										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.Lt1;
-										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.Ct1;
-										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.Rt1;
+										Common.SGG_B[sameCol, 0] = layoutInfo[sameInfo].ParamGir.Lt1;
+										Common.SGG_B[sameCol, 1] = layoutInfo[sameInfo].ParamGir.Ct1;
+										Common.SGG_B[sameCol, 2] = layoutInfo[sameInfo].ParamGir.Rt1;
 									}
 									else
 									{
-										Common.SGG_B[num68, 0] = layoutInfo[num69].ParamGir.LB;
-										Common.SGG_B[num68, 1] = layoutInfo[num69].ParamGir.CB;
-										Common.SGG_B[num68, 2] = layoutInfo[num69].ParamGir.RB;
+										Common.SGG_B[sameCol, 0] = layoutInfo[sameInfo].ParamGir.LB;
+										Common.SGG_B[sameCol, 1] = layoutInfo[sameInfo].ParamGir.CB;
+										Common.SGG_B[sameCol, 2] = layoutInfo[sameInfo].ParamGir.RB;
 									}
-									Common.SGG_t1[num68, 0] = layoutInfo[num69].ParamGir.Lt1;
-									Common.SGG_t1[num68, 1] = layoutInfo[num69].ParamGir.Ct1;
-									Common.SGG_t1[num68, 2] = layoutInfo[num69].ParamGir.Rt1;
-									Common.SGG_t2[num68, 0] = layoutInfo[num69].ParamGir.Lt2;
-									Common.SGG_t2[num68, 1] = layoutInfo[num69].ParamGir.Ct2;
-									Common.SGG_t2[num68, 2] = layoutInfo[num69].ParamGir.Rt2;
-									if (Common.SimOP57 && _detailInfo[sheetIndex].Row[drawList.GetUpperBound(0) - num67].HantenFlg[num68])
+									Common.SGG_t1[sameCol, 0] = layoutInfo[sameInfo].ParamGir.Lt1;
+									Common.SGG_t1[sameCol, 1] = layoutInfo[sameInfo].ParamGir.Ct1;
+									Common.SGG_t1[sameCol, 2] = layoutInfo[sameInfo].ParamGir.Rt1;
+									Common.SGG_t2[sameCol, 0] = layoutInfo[sameInfo].ParamGir.Lt2;
+									Common.SGG_t2[sameCol, 1] = layoutInfo[sameInfo].ParamGir.Ct2;
+									Common.SGG_t2[sameCol, 2] = layoutInfo[sameInfo].ParamGir.Rt2;
+									if (Common.SimOP57 && _detailInfo[sheetIndex].Row[drawList.GetUpperBound(0) - sameRow].HantenFlg[sameCol])
 									{
-										double num70 = Common.SGG_A[num68, 0];
-										double num71 = Common.SGG_B[num68, 0];
-										double num72 = Common.SGG_t1[num68, 0];
-										double num73 = Common.SGG_t2[num68, 0];
-										Common.SGG_A[num68, 0] = Common.SGG_A[num68, 2];
-										Common.SGG_B[num68, 0] = Common.SGG_B[num68, 2];
-										Common.SGG_t1[num68, 0] = Common.SGG_t1[num68, 2];
-										Common.SGG_t2[num68, 0] = Common.SGG_t2[num68, 2];
-										Common.SGG_A[num68, 2] = num70;
-										Common.SGG_B[num68, 2] = num71;
-										Common.SGG_t1[num68, 2] = num72;
-										Common.SGG_t2[num68, 2] = num73;
+										double leftA = Common.SGG_A[sameCol, 0];
+										double leftB = Common.SGG_B[sameCol, 0];
+										double leftT1 = Common.SGG_t1[sameCol, 0];
+										double leftT2 = Common.SGG_t2[sameCol, 0];
+										Common.SGG_A[sameCol, 0] = Common.SGG_A[sameCol, 2];
+										Common.SGG_B[sameCol, 0] = Common.SGG_B[sameCol, 2];
+										Common.SGG_t1[sameCol, 0] = Common.SGG_t1[sameCol, 2];
+										Common.SGG_t2[sameCol, 0] = Common.SGG_t2[sameCol, 2];
+										Common.SGG_A[sameCol, 2] = leftA;
+										Common.SGG_B[sameCol, 2] = leftB;
+										Common.SGG_t1[sameCol, 2] = leftT1;
+										Common.SGG_t2[sameCol, 2] = leftT2;
 									}
 								}
-								if (layoutInfo[num69].Type == 313)
+								if (layoutInfo[sameInfo].Type == 313)
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.RA);
+									maxA[sameCol, 0] = Math.Max(maxA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									maxA[sameCol, 1] = Math.Max(maxA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									maxA[sameCol, 2] = Math.Max(maxA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									minA[sameCol, 0] = Math.Min(minA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									minA[sameCol, 1] = Math.Min(minA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									minA[sameCol, 2] = Math.Min(minA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									maxB[sameCol, 0] = Math.Max(maxB[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									maxB[sameCol, 1] = Math.Max(maxB[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									maxB[sameCol, 2] = Math.Max(maxB[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									minB[sameCol, 0] = Math.Min(minB[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									minB[sameCol, 1] = Math.Min(minB[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									minB[sameCol, 2] = Math.Min(minB[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
 								}
-								else if (layoutInfo[num69].Type == 316)
+								else if (layoutInfo[sameInfo].Type == 316)
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.Lt1);
-									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.Ct1);
-									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.Rt1);
-									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.Lt1);
-									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.Ct1);
-									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.Rt1);
+									maxA[sameCol, 0] = Math.Max(maxA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									maxA[sameCol, 1] = Math.Max(maxA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									maxA[sameCol, 2] = Math.Max(maxA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									minA[sameCol, 0] = Math.Min(minA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									minA[sameCol, 1] = Math.Min(minA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									minA[sameCol, 2] = Math.Min(minA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									maxB[sameCol, 0] = Math.Max(maxB[sameCol, 0], layoutInfo[sameInfo].ParamGir.Lt1);
+									maxB[sameCol, 1] = Math.Max(maxB[sameCol, 1], layoutInfo[sameInfo].ParamGir.Ct1);
+									maxB[sameCol, 2] = Math.Max(maxB[sameCol, 2], layoutInfo[sameInfo].ParamGir.Rt1);
+									minB[sameCol, 0] = Math.Min(minB[sameCol, 0], layoutInfo[sameInfo].ParamGir.Lt1);
+									minB[sameCol, 1] = Math.Min(minB[sameCol, 1], layoutInfo[sameInfo].ParamGir.Ct1);
+									minB[sameCol, 2] = Math.Min(minB[sameCol, 2], layoutInfo[sameInfo].ParamGir.Rt1);
 								}
 								else
 								{
-									array6[num68, 0] = Math.Max(array6[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array6[num68, 1] = Math.Max(array6[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array6[num68, 2] = Math.Max(array6[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array7[num68, 0] = Math.Min(array7[num68, 0], layoutInfo[num69].ParamGir.LA);
-									array7[num68, 1] = Math.Min(array7[num68, 1], layoutInfo[num69].ParamGir.CA);
-									array7[num68, 2] = Math.Min(array7[num68, 2], layoutInfo[num69].ParamGir.RA);
-									array8[num68, 0] = Math.Max(array8[num68, 0], layoutInfo[num69].ParamGir.LB);
-									array8[num68, 1] = Math.Max(array8[num68, 1], layoutInfo[num69].ParamGir.CB);
-									array8[num68, 2] = Math.Max(array8[num68, 2], layoutInfo[num69].ParamGir.RB);
-									array9[num68, 0] = Math.Min(array9[num68, 0], layoutInfo[num69].ParamGir.LB);
-									array9[num68, 1] = Math.Min(array9[num68, 1], layoutInfo[num69].ParamGir.CB);
-									array9[num68, 2] = Math.Min(array9[num68, 2], layoutInfo[num69].ParamGir.RB);
+									maxA[sameCol, 0] = Math.Max(maxA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									maxA[sameCol, 1] = Math.Max(maxA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									maxA[sameCol, 2] = Math.Max(maxA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									minA[sameCol, 0] = Math.Min(minA[sameCol, 0], layoutInfo[sameInfo].ParamGir.LA);
+									minA[sameCol, 1] = Math.Min(minA[sameCol, 1], layoutInfo[sameInfo].ParamGir.CA);
+									minA[sameCol, 2] = Math.Min(minA[sameCol, 2], layoutInfo[sameInfo].ParamGir.RA);
+									maxB[sameCol, 0] = Math.Max(maxB[sameCol, 0], layoutInfo[sameInfo].ParamGir.LB);
+									maxB[sameCol, 1] = Math.Max(maxB[sameCol, 1], layoutInfo[sameInfo].ParamGir.CB);
+									maxB[sameCol, 2] = Math.Max(maxB[sameCol, 2], layoutInfo[sameInfo].ParamGir.RB);
+									minB[sameCol, 0] = Math.Min(minB[sameCol, 0], layoutInfo[sameInfo].ParamGir.LB);
+									minB[sameCol, 1] = Math.Min(minB[sameCol, 1], layoutInfo[sameInfo].ParamGir.CB);
+									minB[sameCol, 2] = Math.Min(minB[sameCol, 2], layoutInfo[sameInfo].ParamGir.RB);
 								}
 							}
 						}
 					}
 					if (category == Texts.Category_SGG || category == Texts.Category_SBB)
 					{
-						for (int num74 = 0; num74 <= drawList.GetUpperBound(1); num74++)
+						for (int sunpoCol = 0; sunpoCol <= drawList.GetUpperBound(1); sunpoCol++)
 						{
-							for (int num75 = 0; num75 <= 2; num75++)
+							for (int sunpoPos = 0; sunpoPos <= 2; sunpoPos++)
 							{
-								string text5;
-								if (array6[num74, num75] == array7[num74, num75])
+								string sunpoA;
+								if (maxA[sunpoCol, sunpoPos] == minA[sunpoCol, sunpoPos])
 								{
-									text5 = array6[num74, num75].ToString();
+									sunpoA = maxA[sunpoCol, sunpoPos].ToString();
 								}
 								else
 								{
-									text5 = array7[num74, num75] + "～" + array6[num74, num75];
+									sunpoA = minA[sunpoCol, sunpoPos] + "～" + maxA[sunpoCol, sunpoPos];
 								}
-								string text6;
-								if (array8[num74, num75] == array9[num74, num75])
+								string sunpoB;
+								if (maxB[sunpoCol, sunpoPos] == minB[sunpoCol, sunpoPos])
 								{
-									text6 = array8[num74, num75].ToString();
+									sunpoB = maxB[sunpoCol, sunpoPos].ToString();
 								}
 								else
 								{
-									text6 = array9[num74, num75] + "～" + array8[num74, num75];
+									sunpoB = minB[sunpoCol, sunpoPos] + "～" + maxB[sunpoCol, sunpoPos];
 								}
 								if (category == Texts.Category_SGG)
 								{
-									Common.Sunpo_SGG_A[num74, num75] = text5;
-									Common.Sunpo_SGG_B[num74, num75] = text6;
+									Common.Sunpo_SGG_A[sunpoCol, sunpoPos] = sunpoA;
+									Common.Sunpo_SGG_B[sunpoCol, sunpoPos] = sunpoB;
 								}
 							}
 						}
-						for (int num76 = 0; num76 <= drawList.GetUpperBound(1); num76++)
+						for (int lcrCol = 0; lcrCol <= drawList.GetUpperBound(1); lcrCol++)
 						{
 							Common.FamilyParamerterStruct_Gir patamGir = null;
 							if (!(category == Texts.Category_SBB))
@@ -2504,42 +2504,42 @@ public class ProgressForm : System.Windows.Forms.Form
 								bool sameLCR31 = false;
 								bool sameLCR32 = false;
 								bool sameLCR4 = false;
-								for (int num77 = drawList.GetUpperBound(0); num77 >= 0; num77--)
+								for (int lcrScanRow = drawList.GetUpperBound(0); lcrScanRow >= 0; lcrScanRow--)
 								{
-									if (array11[num77, num76] == 2)
+									if (cellSameLCR[lcrScanRow, lcrCol] == 2)
 									{
 										sameLCR2 = true;
 									}
-									else if (array11[num77, num76] == 21)
+									else if (cellSameLCR[lcrScanRow, lcrCol] == 21)
 									{
 										sameLCR21 = true;
 									}
-									else if (array11[num77, num76] == 31)
+									else if (cellSameLCR[lcrScanRow, lcrCol] == 31)
 									{
 										sameLCR31 = true;
 									}
-									else if (array11[num77, num76] == 32)
+									else if (cellSameLCR[lcrScanRow, lcrCol] == 32)
 									{
 										sameLCR32 = true;
 									}
-									else if (array11[num77, num76] == 4)
+									else if (cellSameLCR[lcrScanRow, lcrCol] == 4)
 									{
 										sameLCR4 = true;
 									}
 								}
-								for (int num78 = drawList.GetUpperBound(0); num78 >= 0; num78--)
+								for (int lcrRow = drawList.GetUpperBound(0); lcrRow >= 0; lcrRow--)
 								{
-									if (drawList[num78, num76] == null)
+									if (drawList[lcrRow, lcrCol] == null)
 									{
 										continue;
 									}
-									for (int num79 = 0; num79 < layoutInfo.Count; num79++)
+									for (int lcrInfo = 0; lcrInfo < layoutInfo.Count; lcrInfo++)
 									{
-										if (layoutInfo[num79].eID == drawList[num78, num76] && layoutInfo[num79].RowInd == num78)
+										if (layoutInfo[lcrInfo].eID == drawList[lcrRow, lcrCol] && layoutInfo[lcrInfo].RowInd == lcrRow)
 										{
 											if (patamGir == null)
 											{
-												patamGir = layoutInfo[num79].ParamGir;
+												patamGir = layoutInfo[lcrInfo].ParamGir;
 											}
 											if (SCNPData.OptionFlag4)
 											{
@@ -2549,127 +2549,127 @@ public class ProgressForm : System.Windows.Forms.Form
 											{
 												if (sameLCR4 || (sameLCR2 && (sameLCR31 || sameLCR32)) || (sameLCR31 && sameLCR32))
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 4;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 												else if (sameLCR21)
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 21;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 												else if (sameLCR2)
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 2;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 												else if (sameLCR31)
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 31;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 												else if (sameLCR32)
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 32;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 												else
 												{
-													Common.Infostruct infostruct2 = layoutInfo[num79];
+													Common.Infostruct infostruct2 = layoutInfo[lcrInfo];
 													infostruct2.Same_LCR = 1;
-													layoutInfo[num79] = infostruct2;
+													layoutInfo[lcrInfo] = infostruct2;
 												}
 											}
 										}
 									}
 								}
-								Common.ParamGir_SGG[num76] = patamGir;
+								Common.ParamGir_SGG[lcrCol] = patamGir;
 								if (sameLCR4 || (sameLCR2 && (sameLCR31 || sameLCR32)) || (sameLCR31 && sameLCR32))
 								{
-									Common.Same_LCR_SGG[num76] = 4;
+									Common.Same_LCR_SGG[lcrCol] = 4;
 								}
 								else if (sameLCR2 || sameLCR21)
 								{
-									Common.Same_LCR_SGG[num76] = 2;
+									Common.Same_LCR_SGG[lcrCol] = 2;
 								}
 								else if (sameLCR31)
 								{
-									Common.Same_LCR_SGG[num76] = 31;
+									Common.Same_LCR_SGG[lcrCol] = 31;
 								}
 								else if (sameLCR32)
 								{
-									Common.Same_LCR_SGG[num76] = 32;
+									Common.Same_LCR_SGG[lcrCol] = 32;
 								}
 								else
 								{
-									Common.Same_LCR_SGG[num76] = 1;
+									Common.Same_LCR_SGG[lcrCol] = 1;
 								}
 							}
 						}
-						for (int num80 = 0; num80 <= drawList.GetUpperBound(1); num80++)
+						for (int flCol = 0; flCol <= drawList.GetUpperBound(1); flCol++)
 						{
 							if (set.SameFL != 2)
 							{
 								continue;
 							}
-							bool flag8 = false;
-							bool flag9 = true;
-							for (int num81 = drawList.GetUpperBound(0); num81 >= 0; num81--)
+							bool topPending = false;
+							bool bottomPending = true;
+							for (int topDownRow = drawList.GetUpperBound(0); topDownRow >= 0; topDownRow--)
 							{
-								if (drawList[num81, num80] == null)
+								if (drawList[topDownRow, flCol] == null)
 								{
 									continue;
 								}
-								for (int num82 = 0; num82 < layoutInfo.Count; num82++)
+								for (int topDownInfo = 0; topDownInfo < layoutInfo.Count; topDownInfo++)
 								{
-									if (layoutInfo[num82].eID == drawList[num81, num80] && layoutInfo[num82].RowInd == num81)
+									if (layoutInfo[topDownInfo].eID == drawList[topDownRow, flCol] && layoutInfo[topDownInfo].RowInd == topDownRow)
 									{
-										if (!layoutInfo[num82].Same_U && layoutInfo[num82].Same_D)
+										if (!layoutInfo[topDownInfo].Same_U && layoutInfo[topDownInfo].Same_D)
 										{
-											flag8 = true;
+											topPending = true;
 										}
-										if (flag8 && layoutInfo[num82].Same_U && layoutInfo[num82].Same_D)
+										if (topPending && layoutInfo[topDownInfo].Same_U && layoutInfo[topDownInfo].Same_D)
 										{
-											Common.Infostruct infostruct2 = layoutInfo[num82];
+											Common.Infostruct infostruct2 = layoutInfo[topDownInfo];
 											infostruct2.Same_Top = true;
-											layoutInfo[num82] = infostruct2;
-											flag8 = false;
+											layoutInfo[topDownInfo] = infostruct2;
+											topPending = false;
 										}
-										if (layoutInfo[num82].Same_U && !layoutInfo[num82].Same_D)
+										if (layoutInfo[topDownInfo].Same_U && !layoutInfo[topDownInfo].Same_D)
 										{
-											flag8 = false;
+											topPending = false;
 										}
 									}
 								}
 							}
-							for (int num83 = 0; num83 <= drawList.GetUpperBound(0); num83++)
+							for (int bottomUpRow = 0; bottomUpRow <= drawList.GetUpperBound(0); bottomUpRow++)
 							{
-								if (drawList[num83, num80] == null)
+								if (drawList[bottomUpRow, flCol] == null)
 								{
 									continue;
 								}
-								for (int num84 = 0; num84 < layoutInfo.Count; num84++)
+								for (int bottomUpInfo = 0; bottomUpInfo < layoutInfo.Count; bottomUpInfo++)
 								{
-									if (layoutInfo[num84].eID == drawList[num83, num80] && layoutInfo[num84].RowInd == num83)
+									if (layoutInfo[bottomUpInfo].eID == drawList[bottomUpRow, flCol] && layoutInfo[bottomUpInfo].RowInd == bottomUpRow)
 									{
-										if (layoutInfo[num84].Same_U && !layoutInfo[num84].Same_D)
+										if (layoutInfo[bottomUpInfo].Same_U && !layoutInfo[bottomUpInfo].Same_D)
 										{
-											flag9 = true;
+											bottomPending = true;
 										}
-										if (flag9 && layoutInfo[num84].Same_U && layoutInfo[num84].Same_D)
+										if (bottomPending && layoutInfo[bottomUpInfo].Same_U && layoutInfo[bottomUpInfo].Same_D)
 										{
-											Common.Infostruct infostruct2 = layoutInfo[num84];
+											Common.Infostruct infostruct2 = layoutInfo[bottomUpInfo];
 											infostruct2.Same_Bottom = true;
-											layoutInfo[num84] = infostruct2;
-											flag9 = false;
+											layoutInfo[bottomUpInfo] = infostruct2;
+											bottomPending = false;
 										}
-										if (!layoutInfo[num84].Same_U && layoutInfo[num84].Same_D)
+										if (!layoutInfo[bottomUpInfo].Same_U && layoutInfo[bottomUpInfo].Same_D)
 										{
-											flag9 = false;
+											bottomPending = false;
 										}
 									}
 								}
@@ -2706,14 +2706,14 @@ public class ProgressForm : System.Windows.Forms.Form
 					ElementId second_ElementID2 = null;
 					Common.Infostruct buff_Info_U2 = new Common.Infostruct();
 					Common.Infostruct buff_Info_D2 = new Common.Infostruct();
-					double[] array12 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array13 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array14 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array15 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array16 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array17 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array18 = new double[drawList.GetUpperBound(1) + 1];
-					double[] array19 = new double[drawList.GetUpperBound(1) + 1];
+					double[] colMaxA = new double[drawList.GetUpperBound(1) + 1];
+					double[] colMinA = new double[drawList.GetUpperBound(1) + 1];
+					double[] colMaxB = new double[drawList.GetUpperBound(1) + 1];
+					double[] colMinB = new double[drawList.GetUpperBound(1) + 1];
+					double[] steelA = new double[drawList.GetUpperBound(1) + 1];
+					double[] steelB = new double[drawList.GetUpperBound(1) + 1];
+					double[] steelT1 = new double[drawList.GetUpperBound(1) + 1];
+					double[] steelT2 = new double[drawList.GetUpperBound(1) + 1];
 					if (category == Texts.Category_SCC)
 					{
 						Common.Sunpo_SCC_A = new string[drawList.GetUpperBound(1) + 1];
@@ -2721,121 +2721,121 @@ public class ProgressForm : System.Windows.Forms.Form
 						Common.Sunpo_SCC = new Common.SteelDimension[drawList.GetUpperBound(1) + 1];
 						Common.Type_SCC = new int[drawList.GetUpperBound(1) + 1];
 					}
-					bool[] array20 = new bool[drawList.GetUpperBound(1) + 1];
+					bool[] cftExists = new bool[drawList.GetUpperBound(1) + 1];
 					Common.Level_Names = new string[SheetRowInfo.Length + 1];
-					double num85 = 0.0;
-					double num86 = 1000.0;
-					double num87 = 1000.0;
-					for (int num88 = 0; num88 <= drawList.GetUpperBound(1); num88++)
+					double floorElevation = 0.0;
+					double upperElevation = 1000.0;
+					double storyHeight = 1000.0;
+					for (int initColNo = 0; initColNo <= drawList.GetUpperBound(1); initColNo++)
 					{
-						array12[num88] = double.MinValue;
-						array13[num88] = double.MaxValue;
-						array14[num88] = double.MinValue;
-						array15[num88] = double.MaxValue;
-						array20[num88] = false;
+						colMaxA[initColNo] = double.MinValue;
+						colMinA[initColNo] = double.MaxValue;
+						colMaxB[initColNo] = double.MinValue;
+						colMinB[initColNo] = double.MaxValue;
+						cftExists[initColNo] = false;
 					}
-					for (int num89 = drawList.GetUpperBound(0); num89 >= 0; num89--)
+					for (int initRowNo = drawList.GetUpperBound(0); initRowNo >= 0; initRowNo--)
 					{
-						SheetRowInfo[num89].BottomLevel = double.MaxValue;
-						SheetRowInfo[num89].TopLevel = double.MinValue;
-						SheetRowInfo[num89].Disp_Joint = false;
+						SheetRowInfo[initRowNo].BottomLevel = double.MaxValue;
+						SheetRowInfo[initRowNo].TopLevel = double.MinValue;
+						SheetRowInfo[initRowNo].Disp_Joint = false;
 					}
-					for (int num90 = drawList.GetUpperBound(0); num90 >= 0; num90--)
+					for (int udRow = drawList.GetUpperBound(0); udRow >= 0; udRow--)
 					{
-						for (int num91 = 0; num91 <= drawList.GetUpperBound(1); num91++)
+						for (int udCol = 0; udCol <= drawList.GetUpperBound(1); udCol++)
 						{
-							if (drawList[num90, num91] == null)
+							if (drawList[udRow, udCol] == null)
 							{
 								continue;
 							}
-							int num92 = drawList_InfoInd[num90, num91];
+							int infoInd = drawList_InfoInd[udRow, udCol];
 							buff_Info_U2 = new Common.Infostruct();
-							Common.SetPatamUD_Col(num90, num91, category, drawList, drawList_InfoInd, layoutInfo, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
-							Common.Infostruct infostruct2 = layoutInfo[num92];
-							ElementId elementId = layoutInfo[num92].eID;
+							Common.SetPatamUD_Col(udRow, udCol, category, drawList, drawList_InfoInd, layoutInfo, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
+							Common.Infostruct infostruct2 = layoutInfo[infoInd];
+							ElementId elementId = layoutInfo[infoInd].eID;
 							if (SCNPData.OptionFlag2)
 							{
 								elementId = null;
 							}
-							bool flag8 = false;
+							bool isRCSS = false;
 							if (category == Texts.Category_RCSS)
 							{
-								flag8 = true;
+								isRCSS = true;
 							}
-							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
-							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U, 0, doc, category, 0, 0, flag8, false);
-							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, layoutInfo[num92].ParamCol, pS_Main_D, 0, doc, category, 0, 0, flag8, false);
-							layoutInfo[num92] = infostruct2;
+							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
+							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
+							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, layoutInfo[infoInd].ParamCol, pS_Main_D, 0, doc, category, 0, 0, isRCSS, false);
+							layoutInfo[infoInd] = infostruct2;
 							if (SCNPData.OptionFlag3)
 							{
-								if (!SectionListCommand.CS.JudgeType.IsS_Column(layoutInfo[num92].Type))
+								if (!SectionListCommand.CS.JudgeType.IsS_Column(layoutInfo[infoInd].Type))
 								{
-									SheetRowInfo[num90].PushFc(layoutInfo[num92].Fc);
+									SheetRowInfo[udRow].PushFc(layoutInfo[infoInd].Fc);
 								}
 								else
 								{
-									foreach (double current in layoutInfo[num92].ParamCol.JointLevelList)
+									foreach (double jointLevel in layoutInfo[infoInd].ParamCol.JointLevelList)
 									{
-										SheetRowInfo[num90].PushJointLevel(current);
+										SheetRowInfo[udRow].PushJointLevel(jointLevel);
 									}
 								}
-								SheetRowInfo[num90].PushRebarKind_Main(layoutInfo[num92].ParamCol.MainRebarKind);
-								SheetRowInfo[num90].PushRebarKind_HoopOrStirrup(layoutInfo[num92].ParamCol.HoopRebarKind);
-								SheetRowInfo[num90].JudghHasPanel(layoutInfo[num92].ParamCol);
+								SheetRowInfo[udRow].PushRebarKind_Main(layoutInfo[infoInd].ParamCol.MainRebarKind);
+								SheetRowInfo[udRow].PushRebarKind_HoopOrStirrup(layoutInfo[infoInd].ParamCol.HoopRebarKind);
+								SheetRowInfo[udRow].JudghHasPanel(layoutInfo[infoInd].ParamCol);
 								if (category == Texts.Category_CCC || category == Texts.Category_RCSS)
 								{
-									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, layoutInfo[num92].ParamCol, pS_Main_U);
+									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U);
 								}
 								else
 								{
 									infostruct2.IsMoreRebarThanUpperFloor = false;
 								}
-								if (layoutInfo[num92].Disp_Joint)
+								if (layoutInfo[infoInd].Disp_Joint)
 								{
-									SheetRowInfo[num90].Disp_Joint = true;
+									SheetRowInfo[udRow].Disp_Joint = true;
 								}
-								SheetRowInfo[num90].BottomLevel = Math.Min(SheetRowInfo[num90].BottomLevel, layoutInfo[num92].BottomLevel);
-								SheetRowInfo[num90].TopLevel = Math.Max(SheetRowInfo[num90].TopLevel, layoutInfo[num92].TopLevel);
+								SheetRowInfo[udRow].BottomLevel = Math.Min(SheetRowInfo[udRow].BottomLevel, layoutInfo[infoInd].BottomLevel);
+								SheetRowInfo[udRow].TopLevel = Math.Max(SheetRowInfo[udRow].TopLevel, layoutInfo[infoInd].TopLevel);
 							}
 							if (category == Texts.Category_SCC)
 							{
-								Common.Type_SCC[num91] = layoutInfo[num92].Type;
+								Common.Type_SCC[udCol] = layoutInfo[infoInd].Type;
 							}
-							if (layoutInfo[num92].ParamCol.ConcKindCFT != "")
+							if (layoutInfo[infoInd].ParamCol.ConcKindCFT != "")
 							{
-								array20[num91] = true;
+								cftExists[udCol] = true;
 							}
-							if (!SCNPData.OptionFlag3 || _detailInfo[sheetIndex].Column[num91].DanmenKaiNeme == Common.AutoSetKaiString || !(_detailInfo[sheetIndex].Column[num91].DanmenKaiNeme != infostruct2.Kai1) || !(_detailInfo[sheetIndex].Column[num91].DanmenKaiNeme != infostruct2.Kai2))
+							if (!SCNPData.OptionFlag3 || _detailInfo[sheetIndex].Column[udCol].DanmenKaiNeme == Common.AutoSetKaiString || !(_detailInfo[sheetIndex].Column[udCol].DanmenKaiNeme != infostruct2.Kai1) || !(_detailInfo[sheetIndex].Column[udCol].DanmenKaiNeme != infostruct2.Kai2))
 							{
-								switch (layoutInfo[num92].Type)
+								switch (layoutInfo[infoInd].Type)
 								{
 								case 4:
-									array16[num91] = layoutInfo[num92].ParamCol.BZA;
-									array17[num91] = layoutInfo[num92].ParamCol.BZB;
-									array18[num91] = layoutInfo[num92].ParamCol.BZt1;
-									array19[num91] = layoutInfo[num92].ParamCol.BZt2;
+									steelA[udCol] = layoutInfo[infoInd].ParamCol.BZA;
+									steelB[udCol] = layoutInfo[infoInd].ParamCol.BZB;
+									steelT1[udCol] = layoutInfo[infoInd].ParamCol.BZt1;
+									steelT2[udCol] = layoutInfo[infoInd].ParamCol.BZt2;
 									break;
 								case 6:
-									array16[num91] = layoutInfo[num92].ParamCol.BYA;
-									array17[num91] = layoutInfo[num92].ParamCol.BYA;
-									array18[num91] = layoutInfo[num92].ParamCol.BYt1;
-									array19[num91] = layoutInfo[num92].ParamCol.BYt1;
+									steelA[udCol] = layoutInfo[infoInd].ParamCol.BYA;
+									steelB[udCol] = layoutInfo[infoInd].ParamCol.BYA;
+									steelT1[udCol] = layoutInfo[infoInd].ParamCol.BYt1;
+									steelT2[udCol] = layoutInfo[infoInd].ParamCol.BYt1;
 									break;
 								default:
-									array16[num91] = layoutInfo[num92].ParamCol.BYA;
-									array17[num91] = layoutInfo[num92].ParamCol.BYB;
-									array18[num91] = layoutInfo[num92].ParamCol.BYt1;
-									array19[num91] = layoutInfo[num92].ParamCol.BYt2;
+									steelA[udCol] = layoutInfo[infoInd].ParamCol.BYA;
+									steelB[udCol] = layoutInfo[infoInd].ParamCol.BYB;
+									steelT1[udCol] = layoutInfo[infoInd].ParamCol.BYt1;
+									steelT2[udCol] = layoutInfo[infoInd].ParamCol.BYt2;
 									break;
 								}
 							}
 						}
 						if (SCNPData.OptionFlag3)
 						{
-							SheetRowInfo[num90].SelectFc();
-							SheetRowInfo[num90].SetStandardRebarKind_Main();
-							SheetRowInfo[num90].SetStandardRebarKind_HoopOrStirrup();
-							SheetRowInfo[num90].SelectJointLevel();
+							SheetRowInfo[udRow].SelectFc();
+							SheetRowInfo[udRow].SetStandardRebarKind_Main();
+							SheetRowInfo[udRow].SetStandardRebarKind_HoopOrStirrup();
+							SheetRowInfo[udRow].SelectJointLevel();
 						}
 					}
 					if (category == Texts.Category_SCC)
@@ -2845,74 +2845,74 @@ public class ProgressForm : System.Windows.Forms.Form
 						{
 							Common.Height_Level[i] = 1000.0;
 						}
-						for (int num93 = 1; num93 < SheetRowInfo.Length; num93++)
+						for (int heightRow = 1; heightRow < SheetRowInfo.Length; heightRow++)
 						{
-							for (int num94 = 0; num94 < Common.LV_Origin.Count; num94++)
+							for (int levelNo = 0; levelNo < Common.LV_Origin.Count; levelNo++)
 							{
-								string name = Common.LV_Origin[num94].Name;
-								if (SheetRowInfo[num93].floorName1 == name)
+								string name = Common.LV_Origin[levelNo].Name;
+								if (SheetRowInfo[heightRow].floorName1 == name)
 								{
-									Common.Level_Names[num93] = Common.LV_Origin[num94].Name;
-									num85 = Common.LV_Origin[num94].Elevation * 1000.0;
-									if (num93 == SheetRowInfo.Length - 1)
+									Common.Level_Names[heightRow] = Common.LV_Origin[levelNo].Name;
+									floorElevation = Common.LV_Origin[levelNo].Elevation * 1000.0;
+									if (heightRow == SheetRowInfo.Length - 1)
 									{
-										if (num94 < Common.LV_Origin.Count - 1)
+										if (levelNo < Common.LV_Origin.Count - 1)
 										{
-											num86 = Common.LV_Origin[num94 + 1].Elevation * 1000.0;
-											Common.Level_Names[num93 + 1] = Common.LV_Origin[num94 + 1].Name;
+											upperElevation = Common.LV_Origin[levelNo + 1].Elevation * 1000.0;
+											Common.Level_Names[heightRow + 1] = Common.LV_Origin[levelNo + 1].Name;
 										}
 										else
 										{
-											num86 = num85 + num87;
-											Common.Level_Names[num93 + 1] = "";
+											upperElevation = floorElevation + storyHeight;
+											Common.Level_Names[heightRow + 1] = "";
 										}
 									}
 								}
-								if (num93 < SheetRowInfo.Length - 1 && SheetRowInfo[num93 + 1].floorName1 == name)
+								if (heightRow < SheetRowInfo.Length - 1 && SheetRowInfo[heightRow + 1].floorName1 == name)
 								{
-									num86 = Common.LV_Origin[num94].Elevation * 1000.0;
+									upperElevation = Common.LV_Origin[levelNo].Elevation * 1000.0;
 								}
 							}
-							if (num93 < SheetRowInfo.Length)
+							if (heightRow < SheetRowInfo.Length)
 							{
-								num87 = Common.ToHalfAdjust(num86 - num85, 3);
-								if (num87 > 0.0)
+								storyHeight = Common.ToHalfAdjust(upperElevation - floorElevation, 3);
+								if (storyHeight > 0.0)
 								{
-									Common.Height_Level[num93] = num87;
+									Common.Height_Level[heightRow] = storyHeight;
 								}
 								else
 								{
-									Common.Height_Level[num93] = 1000.0;
+									Common.Height_Level[heightRow] = 1000.0;
 								}
 							}
 						}
 						for (int j = 0; j <= drawList.GetUpperBound(1); j++)
 						{
-							string text7;
-							if (array12[j] == array13[j])
+							string sunpoA_SCC;
+							if (colMaxA[j] == colMinA[j])
 							{
-								text7 = array12[j].ToString();
+								sunpoA_SCC = colMaxA[j].ToString();
 							}
 							else
 							{
-								text7 = array13[j] + "～" + array12[j];
+								sunpoA_SCC = colMinA[j] + "～" + colMaxA[j];
 							}
-							string text8;
-							if (array14[j] == array15[j])
+							string sunpoB_SCC;
+							if (colMaxB[j] == colMinB[j])
 							{
-								text8 = array14[j].ToString();
+								sunpoB_SCC = colMaxB[j].ToString();
 							}
 							else
 							{
-								text8 = array15[j] + "～" + array14[j];
+								sunpoB_SCC = colMinB[j] + "～" + colMaxB[j];
 							}
-							Common.Sunpo_SCC_A[j] = text7;
-							Common.Sunpo_SCC_B[j] = text8;
+							Common.Sunpo_SCC_A[j] = sunpoA_SCC;
+							Common.Sunpo_SCC_B[j] = sunpoB_SCC;
 							Common.SteelDimension steelDimension = default(Common.SteelDimension);
-							steelDimension.A = array16[j];
-							steelDimension.B = array17[j];
-							steelDimension.t1 = array18[j];
-							steelDimension.t2 = array19[j];
+							steelDimension.A = steelA[j];
+							steelDimension.B = steelB[j];
+							steelDimension.t1 = steelT1[j];
+							steelDimension.t2 = steelT2[j];
 							Common.Sunpo_SCC[j] = steelDimension;
 						}
 						if (areaHeight < 0.0)
@@ -2923,19 +2923,19 @@ public class ProgressForm : System.Windows.Forms.Form
 						{
 							SheetRowInfo[k].SetHeight(Common.Height_Level[k] / set.Scale_Kai);
 						}
-						Common.CFT_Exist_SCC = array20;
+						Common.CFT_Exist_SCC = cftExists;
 						if (SCNPData.OptionFlag3)
 						{
 							for (int l = 0; l < colCount; l++)
 							{
-								bool flag9 = false;
+								bool existRCST = false;
 								if (!(_detailInfo[sheetIndex].Column[l].Name == ""))
 								{
 									for (int m = 0; m < layoutInfo.Count; m++)
 									{
 										if (layoutInfo[m].Name == _detailInfo[sheetIndex].Column[l].Name && layoutInfo[m].StructKind == "RCST")
 										{
-											flag9 = true;
+											existRCST = true;
 											break;
 										}
 									}
@@ -2943,31 +2943,31 @@ public class ProgressForm : System.Windows.Forms.Form
 									{
 										if (layoutInfo[n].Name == _detailInfo[sheetIndex].Column[l].Name)
 										{
-											layoutInfo[n].ExistRCST = flag9;
+											layoutInfo[n].ExistRCST = existRCST;
 										}
 									}
 								}
 							}
 							Common.LastInfoIndex_RCST = new int[drawList.GetUpperBound(1) + 1];
-							for (int num96 = drawList.GetUpperBound(0); num96 >= 0; num96--)
+							for (int rcstRow = drawList.GetUpperBound(0); rcstRow >= 0; rcstRow--)
 							{
-								for (int num97 = 0; num97 <= drawList.GetUpperBound(1); num97++)
+								for (int rcstCol = 0; rcstCol <= drawList.GetUpperBound(1); rcstCol++)
 								{
-									if (drawList[num96, num97] == null)
+									if (drawList[rcstRow, rcstCol] == null)
 									{
 										continue;
 									}
-									for (int num98 = 0; num98 < layoutInfo.Count; num98++)
+									for (int rcstInfo = 0; rcstInfo < layoutInfo.Count; rcstInfo++)
 									{
-										if (!(layoutInfo[num98].eID != drawList[num96, num97]) && layoutInfo[num98].RowInd == num96)
+										if (!(layoutInfo[rcstInfo].eID != drawList[rcstRow, rcstCol]) && layoutInfo[rcstInfo].RowInd == rcstRow)
 										{
-											if (layoutInfo[num98].ParamCol.StructKind == "RCST")
+											if (layoutInfo[rcstInfo].ParamCol.StructKind == "RCST")
 											{
-												Common.LastInfoIndex_RCST[num97] = num98;
+												Common.LastInfoIndex_RCST[rcstCol] = rcstInfo;
 											}
 											else
 											{
-												Common.LastInfoIndex_RCST[num97] = 0;
+												Common.LastInfoIndex_RCST[rcstCol] = 0;
 											}
 										}
 									}
@@ -2977,9 +2977,9 @@ public class ProgressForm : System.Windows.Forms.Form
 					}
 					else if (SCNPData.OptionFlag3 && SheetRowInfo.Count() > 1 && SheetRowInfo[1].hasPanelBottom)
 					{
-						for (int num99 = drawList.GetUpperBound(0); num99 > 0; num99--)
+						for (int panelRow = drawList.GetUpperBound(0); panelRow > 0; panelRow--)
 						{
-							SheetRowInfo[num99].SetHeight(SheetRowInfo[num99].height - (double)set.H_Panel / (double)(SheetRowInfo.Count() - 1));
+							SheetRowInfo[panelRow].SetHeight(SheetRowInfo[panelRow].height - (double)set.H_Panel / (double)(SheetRowInfo.Count() - 1));
 						}
 					}
 					set.SunpoWaku = _detailInfo[sheetIndex].SugataSCC;
@@ -2993,17 +2993,17 @@ public class ProgressForm : System.Windows.Forms.Form
 				}
 				else if (SCNPData.OptionFlag3 && category == Texts.Category_WWW)
 				{
-					int num100 = 0;
-					for (int num101 = 0; num101 < layoutInfo.Count; num101++)
+					int ewCount = 0;
+					for (int ewInfo = 0; ewInfo < layoutInfo.Count; ewInfo++)
 					{
-						if (layoutInfo[num101].Name.StartsWith("EW"))
+						if (layoutInfo[ewInfo].Name.StartsWith("EW"))
 						{
-							num100++;
+							ewCount++;
 						}
 					}
 					widthList2 = new double[2];
-					widthList2[0] = num100;
-					widthList2[1] = layoutInfo.Count - num100;
+					widthList2[0] = ewCount;
+					widthList2[1] = layoutInfo.Count - ewCount;
 					SectionListCommand.CS.Sheet.ViewLayout_Wall(category, layoutSheetList, layoutSheetInfo, widthList1, widthList2, SheetRowInfo, drawList, drawList_InfoInd, layoutInfo, set, doc, ViewDraftingList, IsLayout: true, _detailInfo[sheetIndex].Option1 == 0, _detailInfo[sheetIndex].Option2 == 0);
 				}
 				else
