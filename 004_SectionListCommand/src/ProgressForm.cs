@@ -2202,10 +2202,10 @@ public class ProgressForm : System.Windows.Forms.Form
 				transaction.Commit();
 				if (category == Texts.Category_FGG || category == Texts.Category_FBB || category == Texts.Category_GGG || category == Texts.Category_HECOS || category == Texts.Category_BBB || category == Texts.Category_SGG || category == Texts.Category_SBB || category == Texts.Category_FF1 || category == Texts.Category_FF2)
 				{
-					Common.FamilyParamerterStruct_Gir rd = new Common.FamilyParamerterStruct_Gir();
-					Common.FamilyParamerterStruct_Gir ld = new Common.FamilyParamerterStruct_Gir();
-					ElementId eID = null;
-					ElementId second_ElementID = null;
+					Common.FamilyParamerterStruct_Gir upperParam = new Common.FamilyParamerterStruct_Gir();
+					Common.FamilyParamerterStruct_Gir lowerParam = new Common.FamilyParamerterStruct_Gir();
+					ElementId lowerId = null;
+					ElementId upperId = null;
 					Common.Infostruct buff_Info_U = new Common.Infostruct();
 					Common.Infostruct buff_Info_D = new Common.Infostruct();
 					double[,] maxA = new double[drawList.GetUpperBound(1) + 1, 3];
@@ -2257,7 +2257,7 @@ public class ProgressForm : System.Windows.Forms.Form
 							{
 								if (!(layoutInfo[dmaxInfo].eID != drawList[dmaxRow, dmaxCol]) && layoutInfo[dmaxInfo].RowInd == dmaxRow)
 								{
-									Common.SetPatamUD_Gir(dmaxRow, dmaxCol, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+									Common.SetPatamUD_Gir(dmaxRow, dmaxCol, category, drawList, drawList_InfoInd, layoutInfo, ref upperParam, ref lowerParam, ref upperId, ref lowerId, ref buff_Info_U, ref buff_Info_D);
 									if (SCNPData.OptionFlag3)
 									{
 										if (category == Texts.Category_GGG || category == Texts.Category_HECOS)
@@ -2353,11 +2353,11 @@ public class ProgressForm : System.Windows.Forms.Form
 								}
 								buff_Info_U = new Common.Infostruct();
 								buff_Info_D = new Common.Infostruct();
-								Common.SetPatamUD_Gir(sameRow, sameCol, category, drawList, drawList_InfoInd, layoutInfo, ref rd, ref ld, ref second_ElementID, ref eID, ref buff_Info_U, ref buff_Info_D);
+								Common.SetPatamUD_Gir(sameRow, sameCol, category, drawList, drawList_InfoInd, layoutInfo, ref upperParam, ref lowerParam, ref upperId, ref lowerId, ref buff_Info_U, ref buff_Info_D);
 								Common.Infostruct infostruct2 = layoutInfo[sameInfo];
 								infostruct2.Dmax = rowDmax[sameRow];
-								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, second_ElementID, layoutInfo[sameInfo].ParamGir, ref rd, 0, doc, 0, 0, category);
-								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, eID, layoutInfo[sameInfo].ParamGir, ref ld, 0, doc, 0, 0, category);
+								infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, upperId, layoutInfo[sameInfo].ParamGir, ref upperParam, 0, doc, 0, 0, category);
+								infostruct2.Same_D = SectionListCommand.CS.Sheet.Check_Param_GirUD(layoutInfo[sameInfo].eID, lowerId, layoutInfo[sameInfo].ParamGir, ref lowerParam, 0, doc, 0, 0, category);
 								layoutInfo[sameInfo] = infostruct2;
 								cellSameLCR[sameRow, sameCol] = layoutInfo[sameInfo].Same_LCR;
 								if (category == Texts.Category_SGG)
@@ -2702,10 +2702,10 @@ public class ProgressForm : System.Windows.Forms.Form
 				{
 					Common.FamilyParamerterStruct_Col pS_Main_U = new Common.FamilyParamerterStruct_Col();
 					Common.FamilyParamerterStruct_Col pS_Main_D = new Common.FamilyParamerterStruct_Col();
-					ElementId first_ElementID3 = null;
-					ElementId second_ElementID2 = null;
-					Common.Infostruct buff_Info_U2 = new Common.Infostruct();
-					Common.Infostruct buff_Info_D2 = new Common.Infostruct();
+					ElementId lowerColId = null;
+					ElementId upperColId = null;
+					Common.Infostruct upperColInfo = new Common.Infostruct();
+					Common.Infostruct lowerColInfo = new Common.Infostruct();
 					double[] colMaxA = new double[drawList.GetUpperBound(1) + 1];
 					double[] colMinA = new double[drawList.GetUpperBound(1) + 1];
 					double[] colMaxB = new double[drawList.GetUpperBound(1) + 1];
@@ -2749,8 +2749,8 @@ public class ProgressForm : System.Windows.Forms.Form
 								continue;
 							}
 							int infoInd = drawList_InfoInd[udRow, udCol];
-							buff_Info_U2 = new Common.Infostruct();
-							Common.SetPatamUD_Col(udRow, udCol, category, drawList, drawList_InfoInd, layoutInfo, ref pS_Main_U, ref pS_Main_D, ref second_ElementID2, ref first_ElementID3, ref buff_Info_U2, ref buff_Info_D2);
+							upperColInfo = new Common.Infostruct();
+							Common.SetPatamUD_Col(udRow, udCol, category, drawList, drawList_InfoInd, layoutInfo, ref pS_Main_U, ref pS_Main_D, ref upperColId, ref lowerColId, ref upperColInfo, ref lowerColInfo);
 							Common.Infostruct infostruct2 = layoutInfo[infoInd];
 							ElementId elementId = layoutInfo[infoInd].eID;
 							if (SCNPData.OptionFlag2)
@@ -2762,9 +2762,9 @@ public class ProgressForm : System.Windows.Forms.Form
 							{
 								isRCSS = true;
 							}
-							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
-							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
-							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, first_ElementID3, layoutInfo[infoInd].ParamCol, pS_Main_D, 0, doc, category, 0, 0, isRCSS, false);
+							infostruct2.Same_U = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, upperColId, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
+							infostruct2.Same_Top = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, upperColId, layoutInfo[infoInd].ParamCol, pS_Main_U, 0, doc, category, 0, 0, isRCSS, false);
+							infostruct2.Same_Bottom = SectionListCommand.CS.Sheet.Check_Param_ColUD(elementId, lowerColId, layoutInfo[infoInd].ParamCol, pS_Main_D, 0, doc, category, 0, 0, isRCSS, false);
 							layoutInfo[infoInd] = infostruct2;
 							if (SCNPData.OptionFlag3)
 							{
@@ -2784,7 +2784,7 @@ public class ProgressForm : System.Windows.Forms.Form
 								SheetRowInfo[udRow].JudghHasPanel(layoutInfo[infoInd].ParamCol);
 								if (category == Texts.Category_CCC || category == Texts.Category_RCSS)
 								{
-									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, second_ElementID2, layoutInfo[infoInd].ParamCol, pS_Main_U);
+									infostruct2.IsMoreRebarThanUpperFloor = SectionListCommand.CS.Sheet.IsMoreRebarThanUpperFloor(elementId, upperColId, layoutInfo[infoInd].ParamCol, pS_Main_U);
 								}
 								else
 								{
