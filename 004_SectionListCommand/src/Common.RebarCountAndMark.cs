@@ -10,20 +10,20 @@ public partial class Common
 {
     private static void DrawRebarCountGirder(View view, Document doc, TextNoteType TNT, RebarCountPosition rebarCountPosition, GirConcstruct girConc, double XPosLeft, double XPosRight, double YPosTop, double YPosBottom, int count, int step, int Scale, bool isTop)
     {
-        XYZ xYZ = new XYZ();
+        XYZ textOrigin = new XYZ();
         XYZ bVecX = new XYZ(1.0, 0.0, 0.0);
-        XYZ xYZ2 = new XYZ(0.0, 0.0, 0.0);
+        XYZ uVec = new XYZ(0.0, 0.0, 0.0);
         TextAlign hozAlign = TextAlign.center;
         Parameter parameter = ((Element)TNT).get_Parameter(BuiltInParameter.TEXT_SIZE);
-        double num = mm2ft(3.0, 0) * (double)Scale;
-        double num2 = num;
-        double num3 = mm2ft(1.5, 0) * (double)Scale;
-        double num4 = 0.0;
-        double num5 = mm2ft(10.0, 0);
-        double num6 = mm2ft(0.0, 0);
+        double charWidth = mm2ft(3.0, 0) * Scale;
+        double textWidth = charWidth;
+        double textHeight = mm2ft(1.5, 0) * Scale;
+        double textY = 0.0;
+        double rowGap = mm2ft(10.0, 0);
+        double sideOffset = mm2ft(0.0, 0);
         if (SCNPData.OptionFlag2)
         {
-            num5 = mm2ft(70.0, 0);
+            rowGap = mm2ft(70.0, 0);
         }
         else if (SCNPData.OptionFlag3)
         {
@@ -33,28 +33,28 @@ public partial class Common
                 // of these depths is present.
                 if (girConc.SlabDepth_TOP > 0 || girConc.SlabDepth_BTM > 0 || girConc.WariishiDepth > 0 || girConc.SuteConDepth > 0)
                 {
-                    num6 = mm2ft(60.0, 0);
+                    sideOffset = mm2ft(60.0, 0);
                 }
             }
-            num5 = mm2ft(50.0, 0);
+            rowGap = mm2ft(50.0, 0);
         }
         string s = "";
         if ((object)parameter != null)
         {
             // The text type's own size, scaled, replaces the 1.5 mm default height.
-            num3 = parameter.AsDouble() * (double)Scale;
+            textHeight = parameter.AsDouble() * Scale;
         }
         if (isTop)
         {
             // Each further row (step) moves away from the face by RY80 plus the option gap; step 1
             // sits at RK70 from the face.
-            num4 = YPosTop - RK70 - (RY80 + num5) * (double)(step - 1);
+            textY = YPosTop - RK70 - (RY80 + rowGap) * (step - 1);
         }
         else
         {
-            // The bottom label is raised by one text height (num3) as well, so the text sits
+            // The bottom label is raised by one text height (textHeight) as well, so the text sits
             // inside the RK70 margin rather than hanging below it.
-            num4 = YPosBottom + RK70 + num3 + (RY80 + num5) * (double)(step - 1);
+            textY = YPosBottom + RK70 + textHeight + (RY80 + rowGap) * (step - 1);
         }
         // A zero or negative count places no label.
         if (count > 0)
@@ -65,22 +65,22 @@ public partial class Common
         {
             return;
         }
-        // Passed as the text height to CreateText; the scale multiplied into num cancels here, so
+        // Passed as the text width to CreateText; the scale multiplied into charWidth cancels here, so
         // a count of 12 gives 2 × 3 mm = 6 mm.
-        num2 = (double)s.Length * num / (double)Scale;
+        textWidth = s.Length * charWidth / Scale;
         if (rebarCountPosition == RebarCountPosition.Right)
         {
             // Left alignment on the right side and right alignment on the left side make the
             // number grow away from the section.
             hozAlign = TextAlign.left;
-            xYZ = new XYZ(XPosRight + (GirConcWidth + num6), num4, 0.0);
+            textOrigin = new XYZ(XPosRight + (GirConcWidth + sideOffset), textY, 0.0);
         }
         else if (rebarCountPosition == RebarCountPosition.Left)
         {
             hozAlign = TextAlign.right;
-            xYZ = new XYZ(XPosLeft - (GirConcWidth + num6), num4, 0.0);
+            textOrigin = new XYZ(XPosLeft - (GirConcWidth + sideOffset), textY, 0.0);
         }
-        CreateText(doc, view, xYZ, bVecX, xYZ2, num2, s, hozAlign, TNT);
+        CreateText(doc, view, textOrigin, bVecX, uVec, textWidth, s, hozAlign, TNT);
     }
 
     internal static FamilyInstance GenerateRebarMark(Document doc, XYZ pt, FamilySymbol symbol, View section, double scale)
@@ -103,38 +103,38 @@ public partial class Common
         if (SCNPData.OptionFlag3 && RebarNumMainZ_F1 + RebarNumMainZ_H1 >= 2 && RebarNumMainY_F1 + RebarNumMainY_H1 >= 2 && (RebarNumMainZ_F1 + RebarNumMainZ_H1 < RebarNumHoopY || RebarNumMainY_F1 + RebarNumMainY_H1 < RebarNumHoopZ))
         {
             XYZ bVecX = new XYZ(1.0, 0.0, 0.0);
-            XYZ xYZ = new XYZ(0.0, 0.0, 0.0);
-            XYZ xYZ2 = new XYZ((XPosLeft + XPosRight) / 2.0, (YPosTop + YPosBottom) / 2.0 + TNT_EHeight2 * 1.5, 0.0);
+            XYZ uVec = new XYZ(0.0, 0.0, 0.0);
+            XYZ textOrigin = new XYZ((XPosLeft + XPosRight) / 2.0, (YPosTop + YPosBottom) / 2.0 + TNT_EHeight2 * 1.5, 0.0);
             string s = "主筋本数に対して\nせん断補強筋が多いため\n作図不可";
             // For example, a height of 1 at Scale 50 gives 1 × 12 × 1.4 / 50 = 0.336.
-            double tNT_EHeight = TNT_EHeight2 * 12.0 * 1.4 / (double)Scale;
-            CreateText(doc, view, xYZ2, bVecX, xYZ, tNT_EHeight, s, TextAlign.center, TNT_E);
+            double textWidth = TNT_EHeight2 * 12.0 * 1.4 / Scale;
+            CreateText(doc, view, textOrigin, bVecX, uVec, textWidth, s, TextAlign.center, TNT_E);
             CurveArray curveArray = new CurveArray();
             Curve curve;
-            double num = 1.0;
-            double num2 = 6.0;
+            double frameAbove = 1.0;
+            double frameBelow = 6.0;
             // The frame runs from one text height above the anchor to six below, with a half-width
             // of 8.4 text heights.
-            XYZ p = new XYZ(xYZ2.X - TNT_EHeight2 * (num2 + 2.4), xYZ2.Y + TNT_EHeight2 * num, 0.0);
-            XYZ pt = new XYZ(xYZ2.X + TNT_EHeight2 * (num2 + 2.4), xYZ2.Y + TNT_EHeight2 * num, 0.0);
+            XYZ p = new XYZ(textOrigin.X - TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y + TNT_EHeight2 * frameAbove, 0.0);
+            XYZ pt = new XYZ(textOrigin.X + TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y + TNT_EHeight2 * frameAbove, 0.0);
             curve = CreateCurve(p, pt, doc);
             curveArray.Append(curve);
-            XYZ p2 = new XYZ(xYZ2.X - TNT_EHeight2 * (num2 + 2.4), xYZ2.Y - TNT_EHeight2 * num2, 0.0);
-            pt = new XYZ(xYZ2.X + TNT_EHeight2 * (num2 + 2.4), xYZ2.Y - TNT_EHeight2 * num2, 0.0);
+            XYZ p2 = new XYZ(textOrigin.X - TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y - TNT_EHeight2 * frameBelow, 0.0);
+            pt = new XYZ(textOrigin.X + TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y - TNT_EHeight2 * frameBelow, 0.0);
             curve = CreateCurve(p2, pt, doc);
             curveArray.Append(curve);
-            XYZ p3 = new XYZ(xYZ2.X - TNT_EHeight2 * (num2 + 2.4), xYZ2.Y + TNT_EHeight2 * num, 0.0);
-            pt = new XYZ(xYZ2.X - TNT_EHeight2 * (num2 + 2.4), xYZ2.Y - TNT_EHeight2 * num2, 0.0);
+            XYZ p3 = new XYZ(textOrigin.X - TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y + TNT_EHeight2 * frameAbove, 0.0);
+            pt = new XYZ(textOrigin.X - TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y - TNT_EHeight2 * frameBelow, 0.0);
             curve = CreateCurve(p3, pt, doc);
             curveArray.Append(curve);
-            XYZ p4 = new XYZ(xYZ2.X + TNT_EHeight2 * (num2 + 2.4), xYZ2.Y + TNT_EHeight2 * num, 0.0);
-            pt = new XYZ(xYZ2.X + TNT_EHeight2 * (num2 + 2.4), xYZ2.Y - TNT_EHeight2 * num2, 0.0);
+            XYZ p4 = new XYZ(textOrigin.X + TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y + TNT_EHeight2 * frameAbove, 0.0);
+            pt = new XYZ(textOrigin.X + TNT_EHeight2 * (frameBelow + 2.4), textOrigin.Y - TNT_EHeight2 * frameBelow, 0.0);
             curve = CreateCurve(p4, pt, doc);
             curveArray.Append(curve);
             if ((object)curveArray != null && curveArray.Size > 0)
             {
-                DetailCurveArray list = doc.Create.NewDetailCurveArray(view, curveArray);
-                foreach (DetailCurve item in list)
+                DetailCurveArray detailCurves = doc.Create.NewDetailCurveArray(view, curveArray);
+                foreach (DetailCurve item in detailCurves)
                 {
                     Parameter parameter = ((Element)item).get_Parameter(BuiltInParameter.BUILDING_CURVE_GSTYLE);
                     // The line style is applied only when both the parameter and the configured
