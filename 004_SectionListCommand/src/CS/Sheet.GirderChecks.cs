@@ -520,23 +520,23 @@ namespace SectionListCommand.CS
 		/// </summary>
 		internal static int Check_Param_GirLCR(Common.FamilyParamerterStruct_Gir param, int type, string category)
 		{
-			// flag is true when right equals left. flag2 is true when centre equals left. flag3 is
-			// true when centre equals right. Rounded equality is transitive, so flag2 and flag3
-			// together imply flag.
-			bool flag = false;
-			bool flag2 = false;
-			bool flag3 = false;
+			// sameLR is true when right equals left. sameCL is true when centre equals left. sameCR is
+			// true when centre equals right. Rounded equality is transitive, so sameCL and sameCR
+			// together imply sameLR.
+			bool sameLR = false;
+			bool sameCL = false;
+			bool sameCR = false;
 			if (Math.Round(param.RD, 5) == Math.Round(param.LD, 5) && Math.Round(param.Rb, 5) == Math.Round(param.Lb, 5) && Math.Round(param.RA, 5) == Math.Round(param.LA, 5) && Math.Round(param.RB, 5) == Math.Round(param.LB, 5) && Math.Round(param.Rt1, 5) == Math.Round(param.Lt1, 5) && Math.Round(param.Rt2, 5) == Math.Round(param.Lt2, 5) && param.RTMainKei_F == param.LTMainKei_F && param.RTMain1Num_F == param.LTMain1Num_F && param.RTMain2Num_F == param.LTMain2Num_F && param.RTMain3Num_F == param.LTMain3Num_F && param.RBMainKei_F == param.LBMainKei_F && param.RBMain1Num_F == param.LBMain1Num_F && param.RBMain2Num_F == param.LBMain2Num_F && param.RBMain3Num_F == param.LBMain3Num_F && param.RTMainKei_H == param.LTMainKei_H && param.RTMain1Num_H == param.LTMain1Num_H && param.RTMain2Num_H == param.LTMain2Num_H && param.RTMain3Num_H == param.LTMain3Num_H && param.RBMainKei_H == param.LBMainKei_H && param.RBMain1Num_H == param.LBMain1Num_H && param.RBMain2Num_H == param.LBMain2Num_H && param.RBMain3Num_H == param.LBMain3Num_H && param.RSTPKIGO == param.LSTPKIGO && param.RSTPKei == param.LSTPKei && param.RSTPNum == param.LSTPNum && param.RSTPPich == param.LSTPPich && param.RSKind == param.LSKind)
 			{
-				flag = true;
+				sameLR = true;
 			}
 			if (Math.Round(param.CD, 5) == Math.Round(param.LD, 5) && Math.Round(param.Cb, 5) == Math.Round(param.Lb, 5) && Math.Round(param.CA, 5) == Math.Round(param.LA, 5) && Math.Round(param.CB, 5) == Math.Round(param.LB, 5) && Math.Round(param.Ct1, 5) == Math.Round(param.Lt1, 5) && Math.Round(param.Ct2, 5) == Math.Round(param.Lt2, 5) && param.CTMainKei_F == param.LTMainKei_F && param.CTMain1Num_F == param.LTMain1Num_F && param.CTMain2Num_F == param.LTMain2Num_F && param.CTMain3Num_F == param.LTMain3Num_F && param.CBMainKei_F == param.LBMainKei_F && param.CBMain1Num_F == param.LBMain1Num_F && param.CBMain2Num_F == param.LBMain2Num_F && param.CBMain3Num_F == param.LBMain3Num_F && param.CTMainKei_H == param.LTMainKei_H && param.CTMain1Num_H == param.LTMain1Num_H && param.CTMain2Num_H == param.LTMain2Num_H && param.CTMain3Num_H == param.LTMain3Num_H && param.CBMainKei_H == param.LBMainKei_H && param.CBMain1Num_H == param.LBMain1Num_H && param.CBMain2Num_H == param.LBMain2Num_H && param.CBMain3Num_H == param.LBMain3Num_H && param.CSTPKIGO == param.LSTPKIGO && param.CSTPKei == param.LSTPKei && param.CSTPNum == param.LSTPNum && param.CSTPPich == param.LSTPPich && param.CSKind == param.LSKind)
 			{
-				flag2 = true;
+				sameCL = true;
 			}
 			if (Math.Round(param.CD, 5) == Math.Round(param.RD, 5) && Math.Round(param.Cb, 5) == Math.Round(param.Rb, 5) && Math.Round(param.CA, 5) == Math.Round(param.RA, 5) && Math.Round(param.CB, 5) == Math.Round(param.RB, 5) && Math.Round(param.Ct1, 5) == Math.Round(param.Rt1, 5) && Math.Round(param.Ct2, 5) == Math.Round(param.Rt2, 5) && param.CTMainKei_F == param.RTMainKei_F && param.CTMain1Num_F == param.RTMain1Num_F && param.CTMain2Num_F == param.RTMain2Num_F && param.CTMain3Num_F == param.RTMain3Num_F && param.CBMainKei_F == param.RBMainKei_F && param.CBMain1Num_F == param.RBMain1Num_F && param.CBMain2Num_F == param.RBMain2Num_F && param.CBMain3Num_F == param.RBMain3Num_F && param.CTMainKei_H == param.RTMainKei_H && param.CTMain1Num_H == param.RTMain1Num_H && param.CTMain2Num_H == param.RTMain2Num_H && param.CTMain3Num_H == param.RTMain3Num_H && param.CBMainKei_H == param.RBMainKei_H && param.CBMain1Num_H == param.RBMain1Num_H && param.CBMain2Num_H == param.RBMain2Num_H && param.CBMain3Num_H == param.RBMain3Num_H && param.CSTPKIGO == param.RSTPKIGO && param.CSTPKei == param.RSTPKei && param.CSTPNum == param.RSTPNum && param.CSTPPich == param.RSTPPich && param.CSKind == param.RSKind)
 			{
-				flag3 = true;
+				sameCR = true;
 			}
 			// In the HECOS category the code depends on the member kinds at the start and end.
 			// Only all-RC beams look at whether left equals right. Any other kind pair falls
@@ -545,7 +545,7 @@ namespace SectionListCommand.CS
 			{
 				if (param.BuzaiKind_S == "RC" && param.BuzaiKind_E == "RC")
 				{
-					return flag ? 4020 : 4121;
+					return sameLR ? 4020 : 4121;
 				}
 				if (param.BuzaiKind_S == "RC" && param.BuzaiKind_E == "S")
 				{
@@ -560,20 +560,20 @@ namespace SectionListCommand.CS
 			// the result: 1 when they are equal, 2 otherwise.
 			if (JudgeType.IsRC_Girder_Canti(type) || JudgeType.IsS_Girder_Canti(type) || JudgeType.IsSRC_Girder_Canti(type))
 			{
-				if (flag)
+				if (sameLR)
 				{
 					return 1;
 				}
 				return 2;
 			}
 			// All three sections are equal, so one section is enough.
-			if (flag2 && flag3)
+			if (sameCL && sameCR)
 			{
 				return 1;
 			}
 			// The ends match but the centre differs. In the SimOpB layout, an SGG beam with Hssw
 			// greater than 0 is drawn as three sections.
-			if (flag)
+			if (sameLR)
 			{
 				if (category == Texts.Category_SGG && Common.DrawSetting_SGG.DrawLayoutMode == Common.DrawLayoutMode.SimOpB_SGG && param.Hssw > 0.0)
 				{
@@ -584,17 +584,17 @@ namespace SectionListCommand.CS
 			// The centre matches exactly one end. When grid names are used for FGG or GGG, all
 			// three sections are drawn. Otherwise 31 means the centre equals the left and 32 means
 			// the centre equals the right.
-			if (flag2 && !flag3 || !flag2 && flag3)
+			if (sameCL && !sameCR || !sameCL && sameCR)
 			{
 				if (Common.GridNameSetting.GridNameSettingType == PositionFrameSetting.PositionFrameSettingType.UseGridName && (category == Texts.Category_FGG || category == Texts.Category_GGG))
 				{
 					return 4;
 				}
-				if (flag2 && !flag3)
+				if (sameCL && !sameCR)
 				{
 					return 31;
 				}
-				if (!flag2 && flag3)
+				if (!sameCL && sameCR)
 				{
 					return 32;
 				}
@@ -762,13 +762,13 @@ namespace SectionListCommand.CS
 		}
 
 		/// <summary>
-		/// Decides whether the extra reinforcement frame should be drawn. flag 1 selects the Hokyo1
-		/// set and flag 2 selects the Hokyo2 set. Any other flag value returns false.
+		/// Decides whether the extra reinforcement frame should be drawn. hokyoNo 1 selects the Hokyo1
+		/// set and hokyoNo 2 selects the Hokyo2 set. Any other hokyoNo value returns false.
 		/// </summary>
-		private static bool Check_Param_Hokyokin(int flag, Common.DrawSettingStruct set, Common.FamilyParamerterStruct_Kiso paramKiso)
+		private static bool Check_Param_Hokyokin(int hokyoNo, Common.DrawSettingStruct set, Common.FamilyParamerterStruct_Kiso paramKiso)
 		{
 			bool result = false;
-			if (flag == 1 && set.Hokyo1Waku)
+			if (hokyoNo == 1 && set.Hokyo1Waku)
 			{
 				// Only the listed pile types can get the frame, and the matching setting must be
 				// on. Other pile types return false.
@@ -793,20 +793,20 @@ namespace SectionListCommand.CS
 					// number greater than 0.
 					if (paramKiso.H1_flag)
 					{
-						bool flag2 = false;
+						bool hasRebar = false;
 						if (paramKiso.H1_X_KEI != "" && paramKiso.H1_X_NUM > 0)
 						{
-							flag2 = true;
+							hasRebar = true;
 						}
 						if (paramKiso.H1_Y_KEI != "" && paramKiso.H1_Y_NUM > 0)
 						{
-							flag2 = true;
+							hasRebar = true;
 						}
 						if (paramKiso.H1_HOOP_KEI != "" && paramKiso.H1_HOOP_DAN > 0)
 						{
-							flag2 = true;
+							hasRebar = true;
 						}
-						if (flag2)
+						if (hasRebar)
 						{
 							result = true;
 						}
@@ -814,7 +814,7 @@ namespace SectionListCommand.CS
 					break;
 				}
 			}
-			if (flag == 2 && set.Hokyo2Waku)
+			if (hokyoNo == 2 && set.Hokyo2Waku)
 			{
 				switch (paramKiso.KuiType)
 				{
@@ -834,20 +834,20 @@ namespace SectionListCommand.CS
 				case 60:
 					if (paramKiso.H2_flag)
 					{
-						bool flag3 = false;
+						bool hasRebar = false;
 						if (paramKiso.H2_X_KEI != "" && paramKiso.H2_X_NUM > 0)
 						{
-							flag3 = true;
+							hasRebar = true;
 						}
 						if (paramKiso.H2_Y_KEI != "" && paramKiso.H2_Y_NUM > 0)
 						{
-							flag3 = true;
+							hasRebar = true;
 						}
 						if (paramKiso.H2_HOOP_KEI != "" && paramKiso.H2_HOOP_DAN > 0)
 						{
-							flag3 = true;
+							hasRebar = true;
 						}
-						if (flag3)
+						if (hasRebar)
 						{
 							result = true;
 						}
