@@ -149,20 +149,20 @@ namespace SectionListCommand.CS
                         paramWal.RebarStr3 = " " + ((int)paramWal.HokyoA_TateNum).ToString() + " ";
                     }
                     paramWal.RebarStr3 += "-D" + ((int)paramWal.HokyoA_TateD) + " ";
-                    string str1 = "";
-                    // If YokoNum is 0 or negative, str1 gets no count and the half reduces to
+                    string yokoStr = "";
+                    // If YokoNum is 0 or negative, yokoStr gets no count and the half reduces to
                     // "-D<size> ".
                     if (paramWal.HokyoA_YokoNum >= 10)
                     {
-                        str1 = ((int)paramWal.HokyoA_YokoNum).ToString() + " ";
+                        yokoStr = ((int)paramWal.HokyoA_YokoNum).ToString() + " ";
                     }
                     else if (paramWal.HokyoA_YokoNum > 0)
                     {
-                        str1 = " " + ((int)paramWal.HokyoA_YokoNum).ToString() + " ";
+                        yokoStr = " " + ((int)paramWal.HokyoA_YokoNum).ToString() + " ";
                     }
-                    str1 += "-D" + ((int)paramWal.HokyoA_YokoD) + " ";
+                    yokoStr += "-D" + ((int)paramWal.HokyoA_YokoD) + " ";
                     // Example: vertical 4-D13 with horizontal 2-D10 gives " 4 -D13  /  2 -D10 ".
-                    paramWal.RebarStr3 += " / " + str1;
+                    paramWal.RebarStr3 += " / " + yokoStr;
 
                 }
             }
@@ -213,17 +213,17 @@ namespace SectionListCommand.CS
                         paramWal.RebarStr5 = " " + ((int)paramWal.HokyoB_TateNum).ToString() + " ";
                     }
                     paramWal.RebarStr5 += "-D" + ((int)paramWal.HokyoB_TateD) + " ";
-                    string str1 = "";
+                    string yokoStr = "";
                     if (paramWal.HokyoB_YokoNum >= 10)
                     {
-                        str1 = ((int)paramWal.HokyoB_YokoNum).ToString() + " ";
+                        yokoStr = ((int)paramWal.HokyoB_YokoNum).ToString() + " ";
                     }
                     else if (paramWal.HokyoB_YokoNum > 0)
                     {
-                        str1 = " " + ((int)paramWal.HokyoB_YokoNum).ToString() + " ";
+                        yokoStr = " " + ((int)paramWal.HokyoB_YokoNum).ToString() + " ";
                     }
-                    str1 += "-D" + ((int)paramWal.HokyoB_YokoD) + " ";
-                    paramWal.RebarStr5 += " / " + str1;
+                    yokoStr += "-D" + ((int)paramWal.HokyoB_YokoD) + " ";
+                    paramWal.RebarStr5 += " / " + yokoStr;
 
                 }
             }
@@ -381,32 +381,32 @@ namespace SectionListCommand.CS
                             paramWal.RebarStr4 += "    ";
                         }
 
-                        string str1 = "";
+                        string yoko2Str = "";
                         if (paramWal.O_Yoko_O_D2_2 > 0)
                         {
-                            str1 = "D" + ((int)paramWal.O_Yoko_O_D1_2).ToString() + " D" + ((int)paramWal.O_Yoko_O_D2_2).ToString() + " ";
+                            yoko2Str = "D" + ((int)paramWal.O_Yoko_O_D1_2).ToString() + " D" + ((int)paramWal.O_Yoko_O_D2_2).ToString() + " ";
                         }
                         else
                         {
                             // If only D2_2 is set, D1_2 is still printed. A zero size then appears
                             // as "    D0 ".
-                            str1 = "    D" + ((int)paramWal.O_Yoko_O_D1_2).ToString() + " ";
+                            yoko2Str = "    D" + ((int)paramWal.O_Yoko_O_D1_2).ToString() + " ";
                         }
 
                         // This condition is always true here, because a second pitch of zero or
                         // less takes the single-entry branch above.
                         if (paramWal.O_Yoko_O_Pitch_2 > 0)
                         {
-                            str1 += "@" + ((int)paramWal.O_Yoko_O_Pitch_2).ToString();
+                            yoko2Str += "@" + ((int)paramWal.O_Yoko_O_Pitch_2).ToString();
                         }
                         else
                         {
-                            str1 += "    ";
+                            yoko2Str += "    ";
                         }
 
                         // Example: D13 at 200 followed by D10 at 150 gives "    D13 @200 /     D10
                         // @150".
-                        paramWal.RebarStr4 += " / " + str1;
+                        paramWal.RebarStr4 += " / " + yoko2Str;
                     }
                 }
             }
@@ -556,26 +556,26 @@ namespace SectionListCommand.CS
                             paramWal.RebarStr9 += "    ";
                         }
 
-                        string str1 = "";
+                        string yoko2Str = "";
                         if (paramWal.I_Yoko_O_D2_2 > 0)
                         {
-                            str1 = "D" + ((int)paramWal.I_Yoko_O_D1_2).ToString() + " D" + ((int)paramWal.I_Yoko_O_D2_2).ToString() + " ";
+                            yoko2Str = "D" + ((int)paramWal.I_Yoko_O_D1_2).ToString() + " D" + ((int)paramWal.I_Yoko_O_D2_2).ToString() + " ";
                         }
                         else
                         {
-                            str1 = "    D" + ((int)paramWal.I_Yoko_O_D1_2).ToString() + " ";
+                            yoko2Str = "    D" + ((int)paramWal.I_Yoko_O_D1_2).ToString() + " ";
                         }
 
                         if (paramWal.I_Yoko_O_Pitch_2 > 0)
                         {
-                            str1 += "@" + ((int)paramWal.I_Yoko_O_Pitch_2).ToString();
+                            yoko2Str += "@" + ((int)paramWal.I_Yoko_O_Pitch_2).ToString();
                         }
                         else
                         {
-                            str1 += "    ";
+                            yoko2Str += "    ";
                         }
 
-                        paramWal.RebarStr9 += " / " + str1;
+                        paramWal.RebarStr9 += " / " + yoko2Str;
                     }
                 }
             }
