@@ -19,18 +19,18 @@ namespace SectionListCommand
             int MatKind_Web, int MatKind_Flange, int Scale, string strShape, string SKind, bool IsSCCSumpo)
         {
             XYZ insertPoint1, yAxis, zAxis;
-            string str1 = "";
+            string hswStr = "";
             double width1, hosei1, hosei2, draWStrWidth;
             int codeLength;
             int drawMode;
-            string str11;
+            string drawStr;
 
             // The "～Hsw×" part is added only when Hsw is positive, the layout is SimOpA_OBMEREL
             // and Hsw differs from A. For example, A=600 and Hsw=800 give "～800×".
             if (Hsw > 0 && set.DrawLayoutMode == DrawLayoutMode.SimOpA_OBMEREL
                 && Hsw != A)    //Hsw将来的に他の様式も可能->固定のフォーマット	
             {
-                str1 = "～" + Hsw.ToString() + "×";
+                hswStr = "～" + Hsw.ToString() + "×";
             }
 
             insertPoint1 = new XYZ(sx - strWidth / 2 + SKindWidth, sy + TNT3Height2 / 2, 0);
@@ -43,10 +43,10 @@ namespace SectionListCommand
             }
             CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * 4, strShape, TextAlign.right, TNT3);
 
-            if (str1 == "")
+            if (hswStr == "")
             {
-                str11 = " - " + GetString2(A, 4, "") + "×" + GetString2(B, 4, "") + "×";
-                width1 = str11.Length * TNT3Height2 * 0.6;
+                drawStr = " - " + GetString2(A, 4, "") + "×" + GetString2(B, 4, "") + "×";
+                width1 = drawStr.Length * TNT3Height2 * 0.6;
                 hosei1 = 0;
                 codeLength = 10;    //文字の長さに応じて補正
             }
@@ -55,8 +55,8 @@ namespace SectionListCommand
                 // The longer text with the Hsw part uses a wider per-character factor (0.68
                 // instead of 0.6), a quarter-height lift and a longer text box, so the following
                 // thickness text is not overlapped.
-                str11 = " - " + GetString2(A, 4, "") + "×" + str1 + GetString2(B, 4, "") + "×";
-                width1 = str11.Length * TNT3Height2 * 0.68;
+                drawStr = " - " + GetString2(A, 4, "") + "×" + hswStr + GetString2(B, 4, "") + "×";
+                width1 = drawStr.Length * TNT3Height2 * 0.68;
                 hosei1 = TNT3Height2 * 0.25;
                 codeLength = 15;    //文字の長さに応じて補正
             }
@@ -66,22 +66,22 @@ namespace SectionListCommand
             {
                 // For SCC, the material kind goes on a second line under the size. Otherwise it is
                 // appended after the flange thickness further down, so it is written only once.
-                str11 = str11 + string.Format("\r\n       ({0})", SKind);
+                drawStr = drawStr + string.Format("\r\n       ({0})", SKind);
             }
 
             insertPoint1 = new XYZ(sx + SKindWidth + TNT3Height2 * 0.5 - strWidth / 2, sy + TNT3Height2 / 2 + hosei1, 0);
             yAxis = new XYZ(1, 0, 0);
             zAxis = new XYZ(0, 0, 0);
-            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * codeLength, str11, TextAlign.left, TNT3);
+            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * codeLength, drawStr, TextAlign.left, TNT3);
 
             draWStrWidth = insertPoint1.X + TNT3Height2 * 0.2;
-            str11 = GetString2(t1, 3, "") + "×";
+            drawStr = GetString2(t1, 3, "") + "×";
             // The web thickness text is placed after the estimated width of the size text, which
             // is its character count × 0.6 or 0.68 × TNT3Height2.
             insertPoint1 = new XYZ(draWStrWidth + width1, sy + TNT3Height2 / 2, 0);
             yAxis = new XYZ(1, 0, 0);
             zAxis = new XYZ(0, 0, 0);
-            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * 4, str11, TextAlign.left, TNT3);
+            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * 4, drawStr, TextAlign.left, TNT3);
 
             // A one-digit thickness such as 9 gets draw mode 3, and two or more digits such as 12
             // get mode 2. Material kinds 4, 5, 6 and 8 get a wider offset than the other kinds, so
@@ -120,19 +120,19 @@ namespace SectionListCommand
 
             draWStrWidth = insertPoint1.X + TNT3Height2 * 0.3;
 
-            // This must run before str11 is overwritten, because the flange text is placed after
+            // This must run before drawStr is overwritten, because the flange text is placed after
             // the width of the web text "t1×" (4 characters for 12 → 4 × 0.6 × TNT3Height2).
-            width1 = str11.Length * TNT3Height2 * 0.6;
-            str11 = GetString2(t2, 3, "");
+            width1 = drawStr.Length * TNT3Height2 * 0.6;
+            drawStr = GetString2(t2, 3, "");
             ///2017/03/06　配筋表にも鉄骨材種記入		Sccならスキップ（下ですでに引き出し線で表示）
             if (DrawSteelMaterial && DrawSetting_Common.DispSteelKind && !IsSCCSumpo && SKind != "")
             {
-                str11 = str11 + string.Format(" ({0})", SKind);
+                drawStr = drawStr + string.Format(" ({0})", SKind);
             }
             insertPoint1 = new XYZ(draWStrWidth + width1, sy + TNT3Height2 / 2, 0);
             yAxis = new XYZ(1, 0, 0);
             zAxis = new XYZ(0, 0, 0);
-            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * 10, str11, TextAlign.left, TNT3);
+            CreateText(doc, view, insertPoint1, yAxis, zAxis, TNT3Height * 10, drawStr, TextAlign.left, TNT3);
 
             hosei2 = TNT3Height2 * 0.5;		//10mm
             if (MatKind_Flange == 4 || MatKind_Flange == 5 || MatKind_Flange == 6 || MatKind_Flange == 8)
