@@ -987,17 +987,17 @@ namespace SectionListCommand.CS
                                                         prm_wal.RebarStr3 = " " + ((int)prm_wal.HokyoA_TateNum).ToString() + " ";
                                                     }
                                                     prm_wal.RebarStr3 += "-D" + ((int)prm_wal.HokyoA_TateD).ToString() + " ";
-                                                    string str = "";
+                                                    string yokoStr = "";
                                                     if (prm_wal.HokyoA_YokoNum >= 10)
                                                     {
-                                                        str = ((int)prm_wal.HokyoA_YokoNum).ToString() + " ";
+                                                        yokoStr = ((int)prm_wal.HokyoA_YokoNum).ToString() + " ";
                                                     }
                                                     else if (prm_wal.HokyoA_YokoNum > 0)
                                                     {
-                                                        str = " " + ((int)prm_wal.HokyoA_YokoNum).ToString() + " ";
+                                                        yokoStr = " " + ((int)prm_wal.HokyoA_YokoNum).ToString() + " ";
                                                     }
-                                                    str += "-D" + ((int)prm_wal.HokyoA_YokoD).ToString() + " ";
-                                                    prm_wal.RebarStr3 = prm_wal.RebarStr3 + " / " + str;
+                                                    yokoStr += "-D" + ((int)prm_wal.HokyoA_YokoD).ToString() + " ";
+                                                    prm_wal.RebarStr3 = prm_wal.RebarStr3 + " / " + yokoStr;
                                                 }
                                             }
                                             if (prm_wal.HokyoA_NanameNum > 0 && prm_wal.HokyoA_NanameD > 0)
@@ -1034,17 +1034,17 @@ namespace SectionListCommand.CS
                                                         prm_wal.RebarStr5 = " " + ((int)prm_wal.HokyoB_TateNum).ToString() + " ";
                                                     }
                                                     prm_wal.RebarStr5 += "-D" + ((int)prm_wal.HokyoB_TateD).ToString() + " ";
-                                                    string str = "";
+                                                    string yokoStr = "";
                                                     if (prm_wal.HokyoB_YokoNum >= 10)
                                                     {
-                                                        str = ((int)prm_wal.HokyoB_YokoNum).ToString() + " ";
+                                                        yokoStr = ((int)prm_wal.HokyoB_YokoNum).ToString() + " ";
                                                     }
                                                     else if (prm_wal.HokyoB_YokoNum > 0)
                                                     {
-                                                        str = " " + ((int)prm_wal.HokyoB_YokoNum).ToString() + " ";
+                                                        yokoStr = " " + ((int)prm_wal.HokyoB_YokoNum).ToString() + " ";
                                                     }
-                                                    str += "-D" + ((int)prm_wal.HokyoB_YokoD).ToString() + " ";
-                                                    prm_wal.RebarStr5 = prm_wal.RebarStr5 + " / " + str;
+                                                    yokoStr += "-D" + ((int)prm_wal.HokyoB_YokoD).ToString() + " ";
+                                                    prm_wal.RebarStr5 = prm_wal.RebarStr5 + " / " + yokoStr;
                                                 }
                                             }
                                             if (prm_wal.HokyoB_NanameNum > 0 && prm_wal.HokyoB_NanameD > 0)
@@ -1157,21 +1157,21 @@ namespace SectionListCommand.CS
                                                             prm_wal.RebarStr4 += "@" + ((int)prm_wal.O_Yoko_O_Pitch).ToString();
                                                         }
                                                         else { prm_wal.RebarStr4 += "    "; }
-                                                        string str2 = "";
+                                                        string yoko2Str = "";
                                                         if (prm_wal.O_Yoko_O_D2_2 > 0)
                                                         {
-                                                            str2 = "D" + ((int)prm_wal.O_Yoko_O_D1_2).ToString() + " " + "D" + ((int)prm_wal.O_Yoko_O_D2_2).ToString() + " ";
+                                                            yoko2Str = "D" + ((int)prm_wal.O_Yoko_O_D1_2).ToString() + " " + "D" + ((int)prm_wal.O_Yoko_O_D2_2).ToString() + " ";
                                                         }
                                                         else
                                                         {
-                                                            str2 += "    D" + ((int)prm_wal.O_Yoko_O_D1_2).ToString() + " ";
+                                                            yoko2Str += "    D" + ((int)prm_wal.O_Yoko_O_D1_2).ToString() + " ";
                                                         }
                                                         if (prm_wal.O_Yoko_O_Pitch_2 > 0)
                                                         {
-                                                            str2 += "@" + ((int)prm_wal.O_Yoko_O_Pitch_2).ToString();
+                                                            yoko2Str += "@" + ((int)prm_wal.O_Yoko_O_Pitch_2).ToString();
                                                         }
-                                                        else { str2 += "    "; }
-                                                        prm_wal.RebarStr4 = prm_wal.RebarStr4 + " / " + str2;
+                                                        else { yoko2Str += "    "; }
+                                                        prm_wal.RebarStr4 = prm_wal.RebarStr4 + " / " + yoko2Str;
                                                     }
                                                 }
                                             }
@@ -1293,21 +1293,21 @@ namespace SectionListCommand.CS
                                                             prm_wal.RebarStr9 += "@" + ((int)prm_wal.I_Yoko_O_Pitch).ToString();
                                                         }
                                                         else { prm_wal.RebarStr9 += "    "; }
-                                                        string str2 = "";
+                                                        string yoko2Str = "";
                                                         if (prm_wal.I_Yoko_O_D2_2 > 0)
                                                         {
-                                                            str2 = "D" + ((int)prm_wal.I_Yoko_O_D1_2).ToString() + " " + "D" + ((int)prm_wal.I_Yoko_O_D2_2).ToString() + " ";
+                                                            yoko2Str = "D" + ((int)prm_wal.I_Yoko_O_D1_2).ToString() + " " + "D" + ((int)prm_wal.I_Yoko_O_D2_2).ToString() + " ";
                                                         }
                                                         else
                                                         {
-                                                            str2 += "    D" + ((int)prm_wal.I_Yoko_O_D1_2).ToString() + " ";
+                                                            yoko2Str += "    D" + ((int)prm_wal.I_Yoko_O_D1_2).ToString() + " ";
                                                         }
                                                         if (prm_wal.I_Yoko_O_Pitch_2 > 0)
                                                         {
-                                                            str2 += "@" + ((int)prm_wal.I_Yoko_O_Pitch_2).ToString();
+                                                            yoko2Str += "@" + ((int)prm_wal.I_Yoko_O_Pitch_2).ToString();
                                                         }
-                                                        else { str2 += "    "; }
-                                                        prm_wal.RebarStr9 = prm_wal.RebarStr9 + " / " + str2;
+                                                        else { yoko2Str += "    "; }
+                                                        prm_wal.RebarStr9 = prm_wal.RebarStr9 + " / " + yoko2Str;
                                                     }
                                                 }
                                             }
