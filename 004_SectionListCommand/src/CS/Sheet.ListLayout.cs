@@ -351,17 +351,17 @@ namespace SectionListCommand.CS
                 OneSheetInfo.HendIdx = 1;
 
 
-                int Flag2 = 1;
-                bool flag3 = true;
+                int startRow = 1;
+                bool firstOverflow = true;
                 // Row 0 is only laid out when it has a height; otherwise rows start at index 1.
                 if (SheetRowInfo[0].height != 0)
                 {
 
-                    Flag2 = 0;
+                    startRow = 0;
                     OneSheetInfo.HendIdx = 0;
                 }
 
-                for (int i = Flag2; i <= SheetRowInfo.GetUpperBound(0); i++)
+                for (int i = startRow; i <= SheetRowInfo.GetUpperBound(0); i++)
                 {
                     Common.DecGuage(category + "枠数計算中 ");
                     sizeH_Sum_old = 0;
@@ -541,10 +541,10 @@ namespace SectionListCommand.CS
                         // Under OptionFlag3 the frame-band height is added to the drawing height
                         // only once, at the first row overflow, so sheets after the first get the
                         // extra space.
-                        if ((SCNPData.OptionFlag3) && flag3 == true)
+                        if ((SCNPData.OptionFlag3) && firstOverflow == true)
                         {
                             drawAreaH = drawAreaH + tekkotsuWakuH;
-                            flag3 = false;
+                            firstOverflow = false;
                         }
                         // The overflowing row's height is taken out of the running SSS dimension
                         // total, because that row moves to the next sheet.
@@ -687,9 +687,9 @@ namespace SectionListCommand.CS
                 bool[] is_Fsrc = new bool[999];
                 bool[] is_S = new bool[999];
 
-                List<string> list1 = new List<string>();
-                List<string> list2 = new List<string>();
-                List<string> list3 = new List<string>();
+                List<string> fcList = new List<string>();
+                List<string> mainKindList = new List<string>();
+                List<string> hoopKindList = new List<string>();
 
                 Common.SetGuage(category + "枠数計算中", WidthList.GetUpperBound(0) + SheetRowInfo.GetUpperBound(0));
                 //初めの１品目は必ず配置
@@ -892,9 +892,9 @@ namespace SectionListCommand.CS
                 {
                     if(SheetRowInfo.Count() > 1)
                     {
-                        list1.AddRange(SheetRowInfo[1].FcList);
-                        list2.AddRange(SheetRowInfo[1].RebarKindList_Main);
-                        list3.AddRange(SheetRowInfo[1].RebarKindList_HoopOrStirrup);
+                        fcList.AddRange(SheetRowInfo[1].FcList);
+                        mainKindList.AddRange(SheetRowInfo[1].RebarKindList_Main);
+                        hoopKindList.AddRange(SheetRowInfo[1].RebarKindList_HoopOrStirrup);
                     }
                 }
                 // SheetRowInfo is replaced with one entry per wrapped row; index 0 stays default.
@@ -920,9 +920,9 @@ namespace SectionListCommand.CS
                         SheetRowInfo[i].FcList = new List<string>();
                         SheetRowInfo[i].RebarKindList_Main = new List<string>();
                         SheetRowInfo[i].RebarKindList_HoopOrStirrup = new List<string>();
-                        SheetRowInfo[i].FcList.AddRange(list1);
-                        SheetRowInfo[i].RebarKindList_Main.AddRange(list2);
-                        SheetRowInfo[i].RebarKindList_HoopOrStirrup.AddRange(list3);
+                        SheetRowInfo[i].FcList.AddRange(fcList);
+                        SheetRowInfo[i].RebarKindList_Main.AddRange(mainKindList);
+                        SheetRowInfo[i].RebarKindList_HoopOrStirrup.AddRange(hoopKindList);
                         SheetRowInfo[i].SelectFc();
                         SheetRowInfo[i].SetStandardRebarKind_Main();
                         SheetRowInfo[i].SetStandardRebarKind_HoopOrStirrup();
