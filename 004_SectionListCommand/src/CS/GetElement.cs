@@ -22,14 +22,14 @@ namespace SectionListCommand.CS
         private static void CheckLevel(ref List<Common.LVstruct> buffLV, List<Common.LVstruct> LV, List<Common.Infostruct> buffInfo)
         {
             Common.LVstruct buffLV2 = new Common.LVstruct();
-            bool flag1 = false;
+            bool inserted = false;
             for (int i = 0; i < buffInfo.Count; i++)
             {
                 for (int j = 0; j < LV.Count; j++)
                 {
                     // Reset for each level so that an earlier insert does not stop this level from
                     // being appended.
-                    flag1 = false;
+                    inserted = false;
                     if ((buffInfo[i].Level1 <= j + 1 && j + 1 <= buffInfo[i].Level2))
                     {
                         buffLV2.eID = LV[j].eID;
@@ -45,11 +45,11 @@ namespace SectionListCommand.CS
                                 if (buffLV[k].Elevation > buffLV2.Elevation)
                                 {
                                     buffLV.Insert(k, buffLV2);
-                                    flag1 = true;
+                                    inserted = true;
                                     break;
                                 }
                             }
-                            if (!flag1)
+                            if (!inserted)
                             {
                                 buffLV.Add(buffLV2);
                             }

@@ -680,32 +680,32 @@ namespace SectionListCommand.CS
                 {
                     for (int k = 0; k <= 2; k++)
                     {
-                        string str1 = "";
-                        string str2 = "";
+                        string h1Str = "";
+                        string h2Str = "";
 
                         //左右位置での梁せいを取得
                         if (H1_min_H_Gir[j, k] == H1_max_H_Gir[j, k])
                         {
-                            str1 = H1_max_H_Gir[j, k].ToString();
+                            h1Str = H1_max_H_Gir[j, k].ToString();
                         }
                         else
                         {
-                            str1 = H1_min_H_Gir[j, k].ToString() + "～" + H1_max_H_Gir[j, k].ToString();
+                            h1Str = H1_min_H_Gir[j, k].ToString() + "～" + H1_max_H_Gir[j, k].ToString();
                         }
                         if (H2_min_H_Gir[j, k] == H2_max_H_Gir[j, k])
                         {
-                            str2 = H2_max_H_Gir[j, k].ToString();
+                            h2Str = H2_max_H_Gir[j, k].ToString();
                         }
                         else
                         {
-                            str2 = H2_min_H_Gir[j, k].ToString() + "～" + H2_max_H_Gir[j, k].ToString();
+                            h2Str = H2_min_H_Gir[j, k].ToString() + "～" + H2_max_H_Gir[j, k].ToString();
                         }
 
 
                         if (category == Texts.Category_SGG)
                         {
-                            Sunpo_SGG_A[j, k] = str1;
-                            Sunpo_SGG_B[j, k] = str2;
+                            Sunpo_SGG_A[j, k] = h1Str;
+                            Sunpo_SGG_B[j, k] = h2Str;
                         }
                     }
                 }

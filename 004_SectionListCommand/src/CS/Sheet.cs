@@ -677,19 +677,19 @@ namespace SectionListCommand.CS
                 foreach (string str in strs)
                 {
                     Parameter param;
-                    string str2 = str;
-                    if (str2 == "杭基礎タイプ")
+                    string paramName = str;
+                    if (paramName == "杭基礎タイプ")
                     {
-                        param = symbol.LookupParameter(str2);
+                        param = symbol.LookupParameter(paramName);
                         if (param == null) 
                         {
-                            str2 = "基礎タイプ";
-                            param = symbol.LookupParameter(str2);
+                            paramName = "基礎タイプ";
+                            param = symbol.LookupParameter(paramName);
                         }
                     }
                     else
                     {
-                        param = symbol.LookupParameter(str2);
+                        param = symbol.LookupParameter(paramName);
                     }
 
                     if (param != null)
