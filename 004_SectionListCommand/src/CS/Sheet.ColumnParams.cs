@@ -19,25 +19,24 @@ namespace SectionListCommand.CS
         /// </summary>
         internal static void Get_Params_Col(Document doc, ref Common.FamilyParamerterStruct_Col parameters, Common.FamilySettingStruct_Common_Col set, FamilySymbol symbol, int type, int mode, bool b_gn = false)
         {
-            FamilySymbol symbol2 = symbol;
             bool paramExist = false;
-            parameters.Fugo = Get_Param_String_Symbol(Common.FamilySetting_Common.Fugo, symbol2, ref paramExist);
+            parameters.Fugo = Get_Param_String_Symbol(Common.FamilySetting_Common.Fugo, symbol, ref paramExist);
             if (mode == 1 || mode == 3)
             {
-                parameters.HaikinTypey = Get_Param_String_Symbol(set.HaikinTypey, symbol2, ref paramExist);
-                parameters.HaikinTypez = Get_Param_String_Symbol(set.HaikinTypez, symbol2, ref paramExist);
-                parameters.SubNumny = Get_Param_Integer_Symbol(set.SubNumny, symbol2);
-                parameters.SubNumnz = Get_Param_Integer_Symbol(set.SubNumnz, symbol2);
-                parameters.SubKeiny = Get_Param_Double_Symbol(set.SubKeiny, symbol2, false);
-                parameters.SubKeinz = Get_Param_Double_Symbol(set.SubKeinz, symbol2, false);
+                parameters.HaikinTypey = Get_Param_String_Symbol(set.HaikinTypey, symbol, ref paramExist);
+                parameters.HaikinTypez = Get_Param_String_Symbol(set.HaikinTypez, symbol, ref paramExist);
+                parameters.SubNumny = Get_Param_Integer_Symbol(set.SubNumny, symbol);
+                parameters.SubNumnz = Get_Param_Integer_Symbol(set.SubNumnz, symbol);
+                parameters.SubKeiny = Get_Param_Double_Symbol(set.SubKeiny, symbol, false);
+                parameters.SubKeinz = Get_Param_Double_Symbol(set.SubKeinz, symbol, false);
             }
             if (mode == 2 || mode == 3)
             {
-                parameters.Ky = Get_Param_Double_Symbol(set.Ky, symbol2, false);
-                parameters.Ry = Get_Param_Double_Symbol(set.Ry, symbol2, false);
-                parameters.Kz = Get_Param_Double_Symbol(set.Kz, symbol2, false);
-                parameters.Rz = Get_Param_Double_Symbol(set.Rz, symbol2, false);
-                parameters.ConcKindCFT = Get_Param_String_Symbol(set.ConcKindCFT, symbol2, ref paramExist);
+                parameters.Ky = Get_Param_Double_Symbol(set.Ky, symbol, false);
+                parameters.Ry = Get_Param_Double_Symbol(set.Ry, symbol, false);
+                parameters.Kz = Get_Param_Double_Symbol(set.Kz, symbol, false);
+                parameters.Rz = Get_Param_Double_Symbol(set.Rz, symbol, false);
+                parameters.ConcKindCFT = Get_Param_String_Symbol(set.ConcKindCFT, symbol, ref paramExist);
                 // Get_Param_String_Symbol clears paramExist at the start of every read, so here it
                 // tells only whether a ConcKindCFT parameter was found.
                 if (paramExist)
@@ -60,43 +59,43 @@ namespace SectionListCommand.CS
             }
             if (mode == 1 || mode == 3)
             {
-                parameters.BDy = Get_Param_Double_Symbol(set.BDy, symbol2, false);
-                parameters.BDz = Get_Param_Double_Symbol(set.BDz, symbol2, false);
-                parameters.BMainKei_F = Get_Param_String_Symbol(set.BMainKei_F, symbol2, ref paramExist);
-                parameters.BMainKei_H = Get_Param_String_Symbol(set.BMainKei_H, symbol2, ref paramExist);
-                parameters.BMainnyNum_F1 = Get_Param_Integer_Symbol(set.BMainnyNum_F1, symbol2);
-                parameters.BMainnyNum_H1 = Get_Param_Integer_Symbol(set.BMainnyNum_H1, symbol2);
-                parameters.BMainnyNum_F2 = Get_Param_Integer_Symbol(set.BMainnyNum_F2, symbol2);
-                parameters.BMainnyNum_H2 = Get_Param_Integer_Symbol(set.BMainnyNum_H2, symbol2);
-                parameters.BMainnzNum_F1 = Get_Param_Integer_Symbol(set.BMainnzNum_F1, symbol2);
-                parameters.BMainnzNum_H1 = Get_Param_Integer_Symbol(set.BMainnzNum_H1, symbol2);
-                parameters.BMainnzNum_F2 = Get_Param_Integer_Symbol(set.BMainnzNum_F2, symbol2);
-                parameters.BMainnzNum_H2 = Get_Param_Integer_Symbol(set.BMainnzNum_H2, symbol2);
-                parameters.BHoopKei = Get_Param_String_Symbol(set.BHoopKei, symbol2, ref paramExist);
-                parameters.BHoopnyNum = Get_Param_Integer_Symbol(set.BHoopnyNum, symbol2);
-                parameters.BHoopnzNum = Get_Param_Integer_Symbol(set.BHoopnzNum, symbol2);
-                parameters.BHoopPich = Get_Param_Double_Symbol(set.BHoopPich, symbol2, false);
-                parameters.BHoopKIGO = Get_Param_String_Symbol(set.BHoopKIGO, symbol2, ref paramExist);
+                parameters.BDy = Get_Param_Double_Symbol(set.BDy, symbol, false);
+                parameters.BDz = Get_Param_Double_Symbol(set.BDz, symbol, false);
+                parameters.BMainKei_F = Get_Param_String_Symbol(set.BMainKei_F, symbol, ref paramExist);
+                parameters.BMainKei_H = Get_Param_String_Symbol(set.BMainKei_H, symbol, ref paramExist);
+                parameters.BMainnyNum_F1 = Get_Param_Integer_Symbol(set.BMainnyNum_F1, symbol);
+                parameters.BMainnyNum_H1 = Get_Param_Integer_Symbol(set.BMainnyNum_H1, symbol);
+                parameters.BMainnyNum_F2 = Get_Param_Integer_Symbol(set.BMainnyNum_F2, symbol);
+                parameters.BMainnyNum_H2 = Get_Param_Integer_Symbol(set.BMainnyNum_H2, symbol);
+                parameters.BMainnzNum_F1 = Get_Param_Integer_Symbol(set.BMainnzNum_F1, symbol);
+                parameters.BMainnzNum_H1 = Get_Param_Integer_Symbol(set.BMainnzNum_H1, symbol);
+                parameters.BMainnzNum_F2 = Get_Param_Integer_Symbol(set.BMainnzNum_F2, symbol);
+                parameters.BMainnzNum_H2 = Get_Param_Integer_Symbol(set.BMainnzNum_H2, symbol);
+                parameters.BHoopKei = Get_Param_String_Symbol(set.BHoopKei, symbol, ref paramExist);
+                parameters.BHoopnyNum = Get_Param_Integer_Symbol(set.BHoopnyNum, symbol);
+                parameters.BHoopnzNum = Get_Param_Integer_Symbol(set.BHoopnzNum, symbol);
+                parameters.BHoopPich = Get_Param_Double_Symbol(set.BHoopPich, symbol, false);
+                parameters.BHoopKIGO = Get_Param_String_Symbol(set.BHoopKIGO, symbol, ref paramExist);
             }
             if (mode == 2 || mode == 3)
             {
-                parameters.BYA = Get_Param_Double_Symbol(set.BYA, symbol2, false);
-                parameters.BYB = Get_Param_Double_Symbol(set.BYB, symbol2, false);
-                parameters.BYt1 = Get_Param_Double_Symbol(set.BYt1, symbol2, false);
-                parameters.BYt2 = Get_Param_Double_Symbol(set.BYt2, symbol2, false);
-                parameters.BYShape = Get_Param_String_Symbol(set.BYShape, symbol2, ref paramExist);
-                parameters.BZA = Get_Param_Double_Symbol(set.BZA, symbol2, false);
-                parameters.BZB = Get_Param_Double_Symbol(set.BZB, symbol2, false);
-                parameters.BZt1 = Get_Param_Double_Symbol(set.BZt1, symbol2, false);
-                parameters.BZt2 = Get_Param_Double_Symbol(set.BZt2, symbol2, false);
-                parameters.BZShape = Get_Param_String_Symbol(set.BZShape, symbol2, ref paramExist);
-                parameters.BSKind = Get_Param_String_Symbol(set.BSKind, symbol2, ref paramExist);
+                parameters.BYA = Get_Param_Double_Symbol(set.BYA, symbol, false);
+                parameters.BYB = Get_Param_Double_Symbol(set.BYB, symbol, false);
+                parameters.BYt1 = Get_Param_Double_Symbol(set.BYt1, symbol, false);
+                parameters.BYt2 = Get_Param_Double_Symbol(set.BYt2, symbol, false);
+                parameters.BYShape = Get_Param_String_Symbol(set.BYShape, symbol, ref paramExist);
+                parameters.BZA = Get_Param_Double_Symbol(set.BZA, symbol, false);
+                parameters.BZB = Get_Param_Double_Symbol(set.BZB, symbol, false);
+                parameters.BZt1 = Get_Param_Double_Symbol(set.BZt1, symbol, false);
+                parameters.BZt2 = Get_Param_Double_Symbol(set.BZt2, symbol, false);
+                parameters.BZShape = Get_Param_String_Symbol(set.BZShape, symbol, ref paramExist);
+                parameters.BSKind = Get_Param_String_Symbol(set.BSKind, symbol, ref paramExist);
                 // When no steel kind is set, the name of the first material id that resolves to an
                 // element is used. The order is whatever GetMaterialIds returns. If no id
                 // resolves, the value stays "".
                 if (parameters.BSKind == "")
                 {
-                    ICollection<ElementId> materialIds = symbol2.GetMaterialIds(false);
+                    ICollection<ElementId> materialIds = symbol.GetMaterialIds(false);
                     foreach (ElementId material_id in materialIds)
                     {
                         Element element = doc.GetElement(material_id);
@@ -134,42 +133,42 @@ namespace SectionListCommand.CS
             }
             if (mode == 1 || mode == 3)
             {
-                parameters.TDy = Get_Param_Double_Symbol(set.TDy, symbol2, false);
-                parameters.TDz = Get_Param_Double_Symbol(set.TDz, symbol2, false);
-                parameters.TMainKei_F = Get_Param_String_Symbol(set.TMainKei_F, symbol2, ref paramExist);
-                parameters.TMainKei_H = Get_Param_String_Symbol(set.TMainKei_H, symbol2, ref paramExist);
-                parameters.TMainnyNum_F1 = Get_Param_Integer_Symbol(set.TMainnyNum_F1, symbol2);
-                parameters.TMainnyNum_H1 = Get_Param_Integer_Symbol(set.TMainnyNum_H1, symbol2);
-                parameters.TMainnyNum_F2 = Get_Param_Integer_Symbol(set.TMainnyNum_F2, symbol2);
-                parameters.TMainnyNum_H2 = Get_Param_Integer_Symbol(set.TMainnyNum_H2, symbol2);
-                parameters.TMainnzNum_F1 = Get_Param_Integer_Symbol(set.TMainnzNum_F1, symbol2);
-                parameters.TMainnzNum_H1 = Get_Param_Integer_Symbol(set.TMainnzNum_H1, symbol2);
-                parameters.TMainnzNum_F2 = Get_Param_Integer_Symbol(set.TMainnzNum_F2, symbol2);
-                parameters.TMainnzNum_H2 = Get_Param_Integer_Symbol(set.TMainnzNum_H2, symbol2);
-                parameters.THoopKei = Get_Param_String_Symbol(set.THoopKei, symbol2, ref paramExist);
-                parameters.THoopnyNum = Get_Param_Integer_Symbol(set.THoopnyNum, symbol2);
-                parameters.THoopnzNum = Get_Param_Integer_Symbol(set.THoopnzNum, symbol2);
-                parameters.THoopPich = Get_Param_Double_Symbol(set.THoopPich, symbol2, false);
-                parameters.THoopKIGO = Get_Param_String_Symbol(set.THoopKIGO, symbol2, ref paramExist);
+                parameters.TDy = Get_Param_Double_Symbol(set.TDy, symbol, false);
+                parameters.TDz = Get_Param_Double_Symbol(set.TDz, symbol, false);
+                parameters.TMainKei_F = Get_Param_String_Symbol(set.TMainKei_F, symbol, ref paramExist);
+                parameters.TMainKei_H = Get_Param_String_Symbol(set.TMainKei_H, symbol, ref paramExist);
+                parameters.TMainnyNum_F1 = Get_Param_Integer_Symbol(set.TMainnyNum_F1, symbol);
+                parameters.TMainnyNum_H1 = Get_Param_Integer_Symbol(set.TMainnyNum_H1, symbol);
+                parameters.TMainnyNum_F2 = Get_Param_Integer_Symbol(set.TMainnyNum_F2, symbol);
+                parameters.TMainnyNum_H2 = Get_Param_Integer_Symbol(set.TMainnyNum_H2, symbol);
+                parameters.TMainnzNum_F1 = Get_Param_Integer_Symbol(set.TMainnzNum_F1, symbol);
+                parameters.TMainnzNum_H1 = Get_Param_Integer_Symbol(set.TMainnzNum_H1, symbol);
+                parameters.TMainnzNum_F2 = Get_Param_Integer_Symbol(set.TMainnzNum_F2, symbol);
+                parameters.TMainnzNum_H2 = Get_Param_Integer_Symbol(set.TMainnzNum_H2, symbol);
+                parameters.THoopKei = Get_Param_String_Symbol(set.THoopKei, symbol, ref paramExist);
+                parameters.THoopnyNum = Get_Param_Integer_Symbol(set.THoopnyNum, symbol);
+                parameters.THoopnzNum = Get_Param_Integer_Symbol(set.THoopnzNum, symbol);
+                parameters.THoopPich = Get_Param_Double_Symbol(set.THoopPich, symbol, false);
+                parameters.THoopKIGO = Get_Param_String_Symbol(set.THoopKIGO, symbol, ref paramExist);
             }
             if (mode == 2 || mode == 3)
             {
-                parameters.TYA = Get_Param_Double_Symbol(set.TYA, symbol2, false);
-                parameters.TYB = Get_Param_Double_Symbol(set.TYB, symbol2, false);
-                parameters.TYt1 = Get_Param_Double_Symbol(set.TYt1, symbol2, false);
-                parameters.TYt2 = Get_Param_Double_Symbol(set.TYt2, symbol2, false);
-                parameters.TYShape = Get_Param_String_Symbol(set.TYShape, symbol2, ref paramExist);
-                parameters.TZA = Get_Param_Double_Symbol(set.TZA, symbol2, false);
-                parameters.TZB = Get_Param_Double_Symbol(set.TZB, symbol2, false);
-                parameters.TZt1 = Get_Param_Double_Symbol(set.TZt1, symbol2, false);
-                parameters.TZt2 = Get_Param_Double_Symbol(set.TZt2, symbol2, false);
-                parameters.TZShape = Get_Param_String_Symbol(set.TZShape, symbol2, ref paramExist);
-                parameters.TSKind = Get_Param_String_Symbol(set.TSKind, symbol2, ref paramExist);
+                parameters.TYA = Get_Param_Double_Symbol(set.TYA, symbol, false);
+                parameters.TYB = Get_Param_Double_Symbol(set.TYB, symbol, false);
+                parameters.TYt1 = Get_Param_Double_Symbol(set.TYt1, symbol, false);
+                parameters.TYt2 = Get_Param_Double_Symbol(set.TYt2, symbol, false);
+                parameters.TYShape = Get_Param_String_Symbol(set.TYShape, symbol, ref paramExist);
+                parameters.TZA = Get_Param_Double_Symbol(set.TZA, symbol, false);
+                parameters.TZB = Get_Param_Double_Symbol(set.TZB, symbol, false);
+                parameters.TZt1 = Get_Param_Double_Symbol(set.TZt1, symbol, false);
+                parameters.TZt2 = Get_Param_Double_Symbol(set.TZt2, symbol, false);
+                parameters.TZShape = Get_Param_String_Symbol(set.TZShape, symbol, ref paramExist);
+                parameters.TSKind = Get_Param_String_Symbol(set.TSKind, symbol, ref paramExist);
                 // This is the same material-name fallback as for BSKind, applied to the top steel
                 // kind.
                 if (parameters.TSKind == "")
                 {
-                    ICollection<ElementId> materialIds = symbol2.GetMaterialIds(false);
+                    ICollection<ElementId> materialIds = symbol.GetMaterialIds(false);
                     foreach (ElementId material_id in materialIds)
                     {
                         Element element = doc.GetElement(material_id);
@@ -321,10 +320,10 @@ namespace SectionListCommand.CS
                     list.Add("HOOPタイプ");
                     // Hoop type names are looked up by these literal parameter names, not through
                     // set. A one-item list is built so the same list-based reader can be reused.
-                    parameters.HoopType = Get_Param_String_Symbol(list, symbol2, ref paramExist);
+                    parameters.HoopType = Get_Param_String_Symbol(list, symbol, ref paramExist);
                     list.Clear();
                     list.Add("T_HOOPタイプ");
-                    parameters.THoopType = Get_Param_String_Symbol(list, symbol2, ref paramExist);
+                    parameters.THoopType = Get_Param_String_Symbol(list, symbol, ref paramExist);
                 }
             }
             if (SCNPData.OptionFlag3)
@@ -333,85 +332,85 @@ namespace SectionListCommand.CS
                 {
                     // StructKind is read only under OptionFlag3 with mode 1 or 3. The RCST
                     // override below therefore never applies in mode 2.
-                    parameters.StructKind = Get_Param_String_Symbol(set.StructKind, symbol2, ref paramExist);
+                    parameters.StructKind = Get_Param_String_Symbol(set.StructKind, symbol, ref paramExist);
                     // For RCST the y-direction bar counts are read again, and the main-bar totals
                     // are rebuilt from the y counts alone. This replaces the square-column formula
                     // used earlier. It must stay after both total blocks, or those blocks would
                     // overwrite it.
                     if (parameters.StructKind == "RCST")
                     {
-                        parameters.TMainnyNum_F1 = Get_Param_Integer_Symbol(set.TMainnyNum_F1, symbol2);
-                        parameters.TMainnyNum_H1 = Get_Param_Integer_Symbol(set.TMainnyNum_H1, symbol2);
+                        parameters.TMainnyNum_F1 = Get_Param_Integer_Symbol(set.TMainnyNum_F1, symbol);
+                        parameters.TMainnyNum_H1 = Get_Param_Integer_Symbol(set.TMainnyNum_H1, symbol);
                         parameters.TMainNum_F = parameters.TMainnyNum_F1 + parameters.TMainnyNum_F2;
                         parameters.TMainNum_H = parameters.TMainnyNum_H1 + parameters.TMainnyNum_H2;
-                        parameters.BMainnyNum_F1 = Get_Param_Integer_Symbol(set.BMainnyNum_F1, symbol2);
-                        parameters.BMainnyNum_H1 = Get_Param_Integer_Symbol(set.BMainnyNum_H1, symbol2);
+                        parameters.BMainnyNum_F1 = Get_Param_Integer_Symbol(set.BMainnyNum_F1, symbol);
+                        parameters.BMainnyNum_H1 = Get_Param_Integer_Symbol(set.BMainnyNum_H1, symbol);
                         parameters.BMainNum_F = parameters.BMainnyNum_F1 + parameters.BMainnyNum_F2;
                         parameters.BMainNum_H = parameters.BMainnyNum_H1 + parameters.BMainnyNum_H2;
                     }
-                    parameters.MatKind = Get_Param_String_Symbol(set.MatKind, symbol2, ref paramExist);
-                    parameters.TMatKind = Get_Param_String_Symbol(set.TMatKind, symbol2, ref paramExist);
-                    parameters.BMatKind = Get_Param_String_Symbol(set.BMatKind, symbol2, ref paramExist);
-                    parameters.HojoTekkinKei = Get_Param_String_Symbol(set.HojoTekkinKei, symbol2, ref paramExist);
-                    parameters.HusagiAthu = Get_Param_Double_Symbol(set.HusagiAthu, symbol2, false);
-                    parameters.HusagiMatRCSS = Get_Param_String_Symbol(set.HusagiMatRCSS, symbol2, ref paramExist);
-                    parameters.HusagiAthuRCST = Get_Param_Double_Symbol(set.HusagiAthuRCST, symbol2, false);
-                    parameters.PAthuRCST = Get_Param_Double_Symbol(set.PAthuRCST, symbol2, false);
-                    parameters.HusagiMatRCST = Get_Param_String_Symbol(set.HusagiMatRCST, symbol2, ref paramExist);
-                    parameters.PMatRCST = Get_Param_String_Symbol(set.PMatRCST, symbol2, ref paramExist);
-                    parameters.MainRebarKind_2nd = Get_Param_String_Symbol(set.MainRebarKind_2nd, symbol2, ref paramExist);
-                    parameters.MainRebarKind = Get_Param_String_Symbol(set.MainRebarKind, symbol2, ref paramExist);
-                    parameters.HoopRebarKind = Get_Param_String_Symbol(set.HoopRebarKind, symbol2, ref paramExist);
-                    parameters.BMainRebarKind_2nd = Get_Param_String_Symbol(set.BMainRebarKind_2nd, symbol2, ref paramExist);
-                    parameters.BMainRebarKind = Get_Param_String_Symbol(set.BMainRebarKind, symbol2, ref paramExist);
-                    parameters.TMainRebarKind_2nd = Get_Param_String_Symbol(set.TMainRebarKind_2nd, symbol2, ref paramExist);
-                    parameters.TMainRebarKind = Get_Param_String_Symbol(set.TMainRebarKind, symbol2, ref paramExist);
-                    parameters.TPanelHoopKei = Get_Param_String_Symbol(set.TPanelHoopKei, symbol2, ref paramExist);
-                    parameters.TPanelHoopXNum = Get_Param_Integer_Symbol(set.TPanelHoopXNum, symbol2);
-                    parameters.TPanelHoopYNum = Get_Param_Integer_Symbol(set.TPanelHoopYNum, symbol2);
-                    parameters.TPanelHoopPitch = Get_Param_Double_Symbol(set.TPanelHoopPitch, symbol2, false);
-                    parameters.TPanelHoopKind = Get_Param_String_Symbol(set.TPanelHoopKind, symbol2, ref paramExist);
-                    parameters.AxialKei_Top_X = Get_Param_String_Symbol(set.AxialKei_Top_X, symbol2, ref paramExist);
-                    parameters.AxialNum_Top_X = Get_Param_Integer_Symbol(set.AxialNum_Top_X, symbol2);
-                    parameters.AxialKind_Top_X = Get_Param_String_Symbol(set.AxialKind_Top_X, symbol2, ref paramExist);
-                    parameters.AxialPos_Top_X = Get_Param_Double_Symbol(set.AxialPos_Top_X, symbol2, false);
-                    parameters.AxialKei_Top_Y = Get_Param_String_Symbol(set.AxialKei_Top_Y, symbol2, ref paramExist);
-                    parameters.AxialNum_Top_Y = Get_Param_Integer_Symbol(set.AxialNum_Top_Y, symbol2);
-                    parameters.AxialKind_Top_Y = Get_Param_String_Symbol(set.AxialKind_Top_Y, symbol2, ref paramExist);
-                    parameters.AxialPos_Top_Y = Get_Param_Double_Symbol(set.AxialPos_Top_Y, symbol2, false);
-                    parameters.AxialKei_Bottom_X = Get_Param_String_Symbol(set.AxialKei_Bottom_X, symbol2, ref paramExist);
-                    parameters.AxialNum_Bottom_X = Get_Param_Integer_Symbol(set.AxialNum_Bottom_X, symbol2);
-                    parameters.AxialKind_Bottom_X = Get_Param_String_Symbol(set.AxialKind_Bottom_X, symbol2, ref paramExist);
-                    parameters.AxialPos_Bottom_X = Get_Param_Double_Symbol(set.AxialPos_Bottom_X, symbol2, false);
-                    parameters.AxialKei_Bottom_Y = Get_Param_String_Symbol(set.AxialKei_Bottom_Y, symbol2, ref paramExist);
-                    parameters.AxialNum_Bottom_Y = Get_Param_Integer_Symbol(set.AxialNum_Bottom_Y, symbol2);
-                    parameters.AxialKind_Bottom_Y = Get_Param_String_Symbol(set.AxialKind_Bottom_Y, symbol2, ref paramExist);
-                    parameters.AxialPos_Bottom_Y = Get_Param_Double_Symbol(set.AxialPos_Bottom_Y, symbol2, false);
-                    parameters.YoseX = Get_Param_bool_Symbol(set.YoseX, symbol2);
-                    parameters.YoseY = Get_Param_bool_Symbol(set.YoseY, symbol2);
-                    parameters.TopHoopKei = Get_Param_String_Symbol(set.TopHoopKei, symbol2, ref paramExist);
-                    parameters.TopHoopNum = Get_Param_Integer_Symbol(set.TopHoopNum, symbol2);
-                    parameters.TopHoopKind = Get_Param_String_Symbol(set.TopHoopKind, symbol2, ref paramExist);
-                    parameters.BPanelHoopKei = Get_Param_String_Symbol(set.BPanelHoopKei, symbol2, ref paramExist);
-                    parameters.BPanelHoopXNum = Get_Param_Integer_Symbol(set.BPanelHoopXNum, symbol2);
-                    parameters.BPanelHoopYNum = Get_Param_Integer_Symbol(set.BPanelHoopYNum, symbol2);
-                    parameters.BPanelHoopPitch = Get_Param_Double_Symbol(set.BPanelHoopPitch, symbol2, false);
-                    parameters.BPanelHoopKind = Get_Param_String_Symbol(set.BPanelHoopKind, symbol2, ref paramExist);
-                    parameters.HasHookTop = Get_Param_bool_Symbol(set.HasHookTop, symbol2);
-                    parameters.TugiteKeisu = Get_Param_Double_Symbol(set.TugiteKeisu, symbol2, false);
-                    parameters.L2_Keisu = Get_Param_Integer_Symbol(set.L2_Keisu, symbol2);
+                    parameters.MatKind = Get_Param_String_Symbol(set.MatKind, symbol, ref paramExist);
+                    parameters.TMatKind = Get_Param_String_Symbol(set.TMatKind, symbol, ref paramExist);
+                    parameters.BMatKind = Get_Param_String_Symbol(set.BMatKind, symbol, ref paramExist);
+                    parameters.HojoTekkinKei = Get_Param_String_Symbol(set.HojoTekkinKei, symbol, ref paramExist);
+                    parameters.HusagiAthu = Get_Param_Double_Symbol(set.HusagiAthu, symbol, false);
+                    parameters.HusagiMatRCSS = Get_Param_String_Symbol(set.HusagiMatRCSS, symbol, ref paramExist);
+                    parameters.HusagiAthuRCST = Get_Param_Double_Symbol(set.HusagiAthuRCST, symbol, false);
+                    parameters.PAthuRCST = Get_Param_Double_Symbol(set.PAthuRCST, symbol, false);
+                    parameters.HusagiMatRCST = Get_Param_String_Symbol(set.HusagiMatRCST, symbol, ref paramExist);
+                    parameters.PMatRCST = Get_Param_String_Symbol(set.PMatRCST, symbol, ref paramExist);
+                    parameters.MainRebarKind_2nd = Get_Param_String_Symbol(set.MainRebarKind_2nd, symbol, ref paramExist);
+                    parameters.MainRebarKind = Get_Param_String_Symbol(set.MainRebarKind, symbol, ref paramExist);
+                    parameters.HoopRebarKind = Get_Param_String_Symbol(set.HoopRebarKind, symbol, ref paramExist);
+                    parameters.BMainRebarKind_2nd = Get_Param_String_Symbol(set.BMainRebarKind_2nd, symbol, ref paramExist);
+                    parameters.BMainRebarKind = Get_Param_String_Symbol(set.BMainRebarKind, symbol, ref paramExist);
+                    parameters.TMainRebarKind_2nd = Get_Param_String_Symbol(set.TMainRebarKind_2nd, symbol, ref paramExist);
+                    parameters.TMainRebarKind = Get_Param_String_Symbol(set.TMainRebarKind, symbol, ref paramExist);
+                    parameters.TPanelHoopKei = Get_Param_String_Symbol(set.TPanelHoopKei, symbol, ref paramExist);
+                    parameters.TPanelHoopXNum = Get_Param_Integer_Symbol(set.TPanelHoopXNum, symbol);
+                    parameters.TPanelHoopYNum = Get_Param_Integer_Symbol(set.TPanelHoopYNum, symbol);
+                    parameters.TPanelHoopPitch = Get_Param_Double_Symbol(set.TPanelHoopPitch, symbol, false);
+                    parameters.TPanelHoopKind = Get_Param_String_Symbol(set.TPanelHoopKind, symbol, ref paramExist);
+                    parameters.AxialKei_Top_X = Get_Param_String_Symbol(set.AxialKei_Top_X, symbol, ref paramExist);
+                    parameters.AxialNum_Top_X = Get_Param_Integer_Symbol(set.AxialNum_Top_X, symbol);
+                    parameters.AxialKind_Top_X = Get_Param_String_Symbol(set.AxialKind_Top_X, symbol, ref paramExist);
+                    parameters.AxialPos_Top_X = Get_Param_Double_Symbol(set.AxialPos_Top_X, symbol, false);
+                    parameters.AxialKei_Top_Y = Get_Param_String_Symbol(set.AxialKei_Top_Y, symbol, ref paramExist);
+                    parameters.AxialNum_Top_Y = Get_Param_Integer_Symbol(set.AxialNum_Top_Y, symbol);
+                    parameters.AxialKind_Top_Y = Get_Param_String_Symbol(set.AxialKind_Top_Y, symbol, ref paramExist);
+                    parameters.AxialPos_Top_Y = Get_Param_Double_Symbol(set.AxialPos_Top_Y, symbol, false);
+                    parameters.AxialKei_Bottom_X = Get_Param_String_Symbol(set.AxialKei_Bottom_X, symbol, ref paramExist);
+                    parameters.AxialNum_Bottom_X = Get_Param_Integer_Symbol(set.AxialNum_Bottom_X, symbol);
+                    parameters.AxialKind_Bottom_X = Get_Param_String_Symbol(set.AxialKind_Bottom_X, symbol, ref paramExist);
+                    parameters.AxialPos_Bottom_X = Get_Param_Double_Symbol(set.AxialPos_Bottom_X, symbol, false);
+                    parameters.AxialKei_Bottom_Y = Get_Param_String_Symbol(set.AxialKei_Bottom_Y, symbol, ref paramExist);
+                    parameters.AxialNum_Bottom_Y = Get_Param_Integer_Symbol(set.AxialNum_Bottom_Y, symbol);
+                    parameters.AxialKind_Bottom_Y = Get_Param_String_Symbol(set.AxialKind_Bottom_Y, symbol, ref paramExist);
+                    parameters.AxialPos_Bottom_Y = Get_Param_Double_Symbol(set.AxialPos_Bottom_Y, symbol, false);
+                    parameters.YoseX = Get_Param_bool_Symbol(set.YoseX, symbol);
+                    parameters.YoseY = Get_Param_bool_Symbol(set.YoseY, symbol);
+                    parameters.TopHoopKei = Get_Param_String_Symbol(set.TopHoopKei, symbol, ref paramExist);
+                    parameters.TopHoopNum = Get_Param_Integer_Symbol(set.TopHoopNum, symbol);
+                    parameters.TopHoopKind = Get_Param_String_Symbol(set.TopHoopKind, symbol, ref paramExist);
+                    parameters.BPanelHoopKei = Get_Param_String_Symbol(set.BPanelHoopKei, symbol, ref paramExist);
+                    parameters.BPanelHoopXNum = Get_Param_Integer_Symbol(set.BPanelHoopXNum, symbol);
+                    parameters.BPanelHoopYNum = Get_Param_Integer_Symbol(set.BPanelHoopYNum, symbol);
+                    parameters.BPanelHoopPitch = Get_Param_Double_Symbol(set.BPanelHoopPitch, symbol, false);
+                    parameters.BPanelHoopKind = Get_Param_String_Symbol(set.BPanelHoopKind, symbol, ref paramExist);
+                    parameters.HasHookTop = Get_Param_bool_Symbol(set.HasHookTop, symbol);
+                    parameters.TugiteKeisu = Get_Param_Double_Symbol(set.TugiteKeisu, symbol, false);
+                    parameters.L2_Keisu = Get_Param_Integer_Symbol(set.L2_Keisu, symbol);
                 }
                 if (mode == 2 || mode == 3)
                 {
                     // The steel shape, base plate, anchor bolt and note fields are read only when
                     // OptionFlag3 is set.
-                    parameters.SteelShape = Get_Param_String_Symbol(set.SteelShape, symbol2, ref paramExist);
-                    parameters.BPLName = Get_Param_String_Symbol(set.BPLName, symbol2, ref paramExist);
-                    parameters.ABoltName = Get_Param_String_Symbol(set.ABoltName, symbol2, ref paramExist);
-                    parameters.BottomBikou = Get_Param_String_Symbol(set.BottomBikou, symbol2, ref paramExist);
-                    parameters.BPL_D = Get_Param_Double_Symbol(set.BPL_D, symbol2, false);
-                    parameters.BPL_B = Get_Param_Double_Symbol(set.BPL_B, symbol2, false);
-                    parameters.BPL_H = Get_Param_Double_Symbol(set.BPL_H, symbol2, false);
+                    parameters.SteelShape = Get_Param_String_Symbol(set.SteelShape, symbol, ref paramExist);
+                    parameters.BPLName = Get_Param_String_Symbol(set.BPLName, symbol, ref paramExist);
+                    parameters.ABoltName = Get_Param_String_Symbol(set.ABoltName, symbol, ref paramExist);
+                    parameters.BottomBikou = Get_Param_String_Symbol(set.BottomBikou, symbol, ref paramExist);
+                    parameters.BPL_D = Get_Param_Double_Symbol(set.BPL_D, symbol, false);
+                    parameters.BPL_B = Get_Param_Double_Symbol(set.BPL_B, symbol, false);
+                    parameters.BPL_H = Get_Param_Double_Symbol(set.BPL_H, symbol, false);
                     // The list is rebuilt on every call and filled from every family instance in
                     // the document, not only from instances of this symbol.
                     parameters.JointLevelList = new List<double>();
@@ -427,8 +426,7 @@ namespace SectionListCommand.CS
                                   } into c
                                   where c.E.Category.Id.Value == -2008035
                                   select c;
-                    var enumerable = source2;
-                    foreach (var item in enumerable)
+                    foreach (var item in source2)
                     {
                         // Reset for each instance, so a mark from the previous iteration cannot
                         // carry over when no Fugo parameter has a value.
