@@ -17,8 +17,8 @@ namespace SectionListCommand
             // Selects the sheet family whose list text equals the saved name. There is no break,
             // so if the name appears more than once the last match wins. If nothing matches, the
             // current selection is left alone.
-            int num = (cmb_List.Items.Count) - 1;
-            for (int i = 0; i <= num; i++)
+            int lastListIndex = (cmb_List.Items.Count) - 1;
+            for (int i = 0; i <= lastListIndex; i++)
             {
                 // Items[i].ToString() returns the display text of each item. A null
                 // SheetFamilyName matches nothing.
@@ -1086,8 +1086,8 @@ namespace SectionListCommand
             // Selects the combo entry equal to TopLevel and forces rb_top2 on. The last matching
             // entry wins. A non-empty TopLevel that is not in the list leaves rb_top2 checked
             // without changing the combo selection.
-            int num2 = (cmb_top_SCC.Items.Count) - 1;
-            for (int i = 0; i <= num2; i++)
+            int lastTopIndex = (cmb_top_SCC.Items.Count) - 1;
+            for (int i = 0; i <= lastTopIndex; i++)
             {
                 // Items[i].ToString() is compared ordinally with ==, so the match is
                 // case-sensitive.
