@@ -807,17 +807,17 @@ namespace SectionListCommand.CS
                         kai2 = "";
                         Level1 = 0;
                         Level2 = 0;
-                        bool flag = false;
+                        bool found = false;
                         for (int i = 0; i < Info.Count; i++)
                         {
                             if (DrawList[r, c] != null && Info[i].eID != null && DrawList[r, c] == Info[i].eID)
                             {
                                 fugo = Info[i].Name;
-                                flag = true;
+                                found = true;
                                 break;
                             }
                         }
-                        if (flag == false)
+                        if (found == false)
                         {
                             cnt_KaimiHukoshi++;
                             // Placeholders here carry no sheet prefix. Uniqueness comes from
