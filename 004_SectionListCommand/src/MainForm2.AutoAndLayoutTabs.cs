@@ -422,7 +422,7 @@ namespace SectionListCommand
         private bool CheckChbState_Auto()
         {
             // Without the option, only the twelve base boxes count toward "at least one selected".
-            bool flag = true;
+            bool anyChecked = true;
 
             if (
                 this.chb_Draw_FGG.Checked == false &&
@@ -439,13 +439,13 @@ namespace SectionListCommand
                 this.chb_Draw_SSS.Checked == false
                 )
             {
-                flag = false;
+                anyChecked = false;
             }
             // With the option on, the result above is discarded and recomputed over all sixteen
             // boxes, including FF1, FF2, RCSS and HyECOS.
             if (SCNPData.OptionFlag3 == true)
             {
-                flag = true;
+                anyChecked = true;
                 if (
                     this.chb_Draw_FGG.Checked == false &&
                     this.chb_Draw_FBB.Checked == false &&
@@ -465,11 +465,11 @@ namespace SectionListCommand
                     this.chb_Draw_HyECOS.Checked == false
                     )
                 {
-                    flag = false;
+                    anyChecked = false;
                 }
             }
 
-            if (flag == false)
+            if (anyChecked == false)
             {
                 MessageBox.Show("作図するリストを選択してください。", "自動作図", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return false;
@@ -542,7 +542,7 @@ namespace SectionListCommand
             // The checks run in this order: the grid is empty; a sheet number already exists in
             // the document; sheet numbers clash between rows; no row is ticked. The first failure
             // shows a message and returns false.
-            bool flag = false;
+            bool anyChecked = false;
 
             // 現状、レイアウトの情報が何もない場合
             if (DGV_Layout.RowCount == 0)
@@ -628,11 +628,11 @@ namespace SectionListCommand
             {
                 if ((bool)((DataGridViewCheckBoxCell)DGV_Layout.Rows[i].Cells[0]).Value == true)
                 {
-                    flag = true;
+                    anyChecked = true;
                     break;
                 }
             }
-            if (flag == false)
+            if (anyChecked == false)
             {
                 MessageBox.Show("作図するシートを選択してください。", "シートレイアウト作図", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return false;
