@@ -129,7 +129,7 @@ namespace SectionListCommand
                                              out string label, bool first)
         {
             label = str ?? "";
-            string num = "";
+            string countText = "";
             if (offsetX > 0)
             {
                 int k = 0;
@@ -137,7 +137,7 @@ namespace SectionListCommand
                 {
                     k++;
                 }
-                num = label.Substring(0, k);
+                countText = label.Substring(0, k);
                 label = label.Substring(k);
             }
             double stepW = mm2ft(pitchW, 0) * scale;
@@ -163,9 +163,9 @@ namespace SectionListCommand
                     ca.Append(CreateCurve(new XYZ(left, topY, 0), new XYZ(left + hookLen * 0.7, topY - hookLen * 0.7, 0), doc));
                 }
             }
-            if (first && num != "")
+            if (first && countText != "")
             {
-                CreateText(doc, view, new XYZ(x + offsetX / 2, (topY + bottomY) / 2, 0), new XYZ(1, 0, 0), new XYZ(0, 0, 0), offsetX / scale, num, TextAlign.center, tnt);
+                CreateText(doc, view, new XYZ(x + offsetX / 2, (topY + bottomY) / 2, 0), new XYZ(1, 0, 0), new XYZ(0, 0, 0), offsetX / scale, countText, TextAlign.center, tnt);
             }
         }
         #endregion
