@@ -704,12 +704,12 @@ namespace SectionListCommand.CS
                             if (returnValue == 0 && param.AsString() != null)
                             {
                                 MatchCollection matches = Regex.Matches(param.AsString(), "\\d");
-                                string val = "";
+                                string digits = "";
                                 foreach (Match m in matches)
                                 {
-                                    val += m.Value;
+                                    digits += m.Value;
                                 }
-                                int.TryParse(val, out returnValue);
+                                int.TryParse(digits, out returnValue);
                             }
                         }
                         else if (param.StorageType == StorageType.Integer)
@@ -1031,7 +1031,6 @@ namespace SectionListCommand.CS
                         str = rebar.Substring(rebar.IndexOf("@") + 1);
                         double.TryParse(str, out reinforcment.Pitch);
 
-                        str = rebar;
                         str = rebar.Substring(0, rebar.IndexOf("@"));
                         if (!str.StartsWith("D"))
                         {
