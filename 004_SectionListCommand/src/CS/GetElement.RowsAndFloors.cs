@@ -855,7 +855,7 @@ namespace SectionListCommand.CS
             {
                 string buff1 = "";
                 string buff2 = "";
-                bool num = false;
+                bool digitSeen = false;
                 int res = 0;
 
                 var chars = namelist[i].ToCharArray();
@@ -867,11 +867,11 @@ namespace SectionListCommand.CS
                     if (chars[j] >= '0' && chars[j] <= '9')
                     {
                         buff1 += chars[j];
-                        num = true;
+                        digitSeen = true;
                     }
                     else
                     {
-                        if (num)
+                        if (digitSeen)
                         {
                             break;
                         }
