@@ -199,8 +199,8 @@ namespace SectionListCommand.CS
                     BZA_2 = (H_Danmen12 - BZA) / 2;
                     BDy_2 = (W_Danmen2 / majuuCount - BYA) / 2;
                     BDy_1 = W_Danmen2 / majuuCount / 2;
-                    BZA_2 -= Common.mm2ft((double)(Common.DrawSetting_Common.SumpoLength_4 * scale), 0) / 2;
-                    BDz_2 -= Common.mm2ft((double)(Common.DrawSetting_Common.SumpoLength_4 * scale), 0) / 2;
+                    BZA_2 -= Common.mm2ft(Common.DrawSetting_Common.SumpoLength_4 * scale, 0) / 2;
+                    BDz_2 -= Common.mm2ft(Common.DrawSetting_Common.SumpoLength_4 * scale, 0) / 2;
                 }
                 else if (majuuCount == 1)
                 {
@@ -209,15 +209,15 @@ namespace SectionListCommand.CS
                     // 200, type 113 gives (800 - 500) / 2 = 150 mm before conversion.
                     if (Info[Infoind].Type == 112 || Info[Infoind].Type == 212)
                     {
-                        BDy_2 = Common.mm2ft((double)param.BDy - ((double)param.BDy - ((double)param.BYA + (double)param.BZB / 2)) / 2, 0);
+                        BDy_2 = Common.mm2ft(param.BDy - (param.BDy - (param.BYA + param.BZB / 2)) / 2, 0);
                     }
                     else if (Info[Infoind].Type == 113 || Info[Infoind].Type == 213)
                     {
-                        BDy_2 = Common.mm2ft(((double)param.BDy - ((double)param.BYA + (double)param.BZB / 2)) / 2, 0);
+                        BDy_2 = Common.mm2ft((param.BDy - (param.BYA + param.BZB / 2)) / 2, 0);
                     }
                     else
                     {
-                        BDy_2 = Common.mm2ft(((double)param.BDy - (double)param.BYA) / 2, 0);
+                        BDy_2 = Common.mm2ft((param.BDy - param.BYA) / 2, 0);
                     }
 
                     // Round columns have a single diameter, so the Z size is taken from the Y size
@@ -232,15 +232,15 @@ namespace SectionListCommand.CS
                     // branches do.
                     if (Info[Infoind].Type == 106 || Info[Infoind].Type == 206)
                     {
-                        BZA_2 = Common.mm2ft((double)param.BDz - ((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
+                        BZA_2 = Common.mm2ft(param.BDz - (param.BDz - (param.BZA + param.BYB / 2)) / 2, 0);
                     }
                     else if (Info[Infoind].Type == 107 || Info[Infoind].Type == 207)
                     {
-                        BZA_2 = Common.mm2ft(((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
+                        BZA_2 = Common.mm2ft((param.BDz - (param.BZA + param.BYB / 2)) / 2, 0);
                     }
                     else
                     {
-                        BZA_2 = Common.mm2ft(((double)param.BDz - (double)param.BZA) / 2, 0);
+                        BZA_2 = Common.mm2ft((param.BDz - param.BZA) / 2, 0);
                     }
 
                     BDy_1 = Common.mm2ft(param.BDy / 2, 0);
@@ -249,15 +249,15 @@ namespace SectionListCommand.CS
                 {
                     if (Info[Infoind].Type == 112 || Info[Infoind].Type == 212)
                     {
-                        BDy_2 = Common.mm2ft((double)param.BDy - ((double)param.BDy - ((double)param.BYA + (double)param.BZB / 2)) / 2, 0);
+                        BDy_2 = Common.mm2ft(param.BDy - (param.BDy - (param.BYA + param.BZB / 2)) / 2, 0);
                     }
                     else if (Info[Infoind].Type == 113 || Info[Infoind].Type == 213)
                     {
-                        BDy_2 = Common.mm2ft(((double)param.BDy - ((double)param.BYA + (double)param.BZB / 2)) / 2, 0);
+                        BDy_2 = Common.mm2ft((param.BDy - (param.BYA + param.BZB / 2)) / 2, 0);
                     }
                     else
                     {
-                        BDy_2 = Common.mm2ft(((double)param.BDy - (double)param.BYA) / 2, 0);
+                        BDy_2 = Common.mm2ft((param.BDy - param.BYA) / 2, 0);
                     }
 
                     if (JudgeType.IsColumn_Sylinder(Info[Infoind].Type))
@@ -268,15 +268,15 @@ namespace SectionListCommand.CS
                     BDz_2 = Common.mm2ft(param.BDz / 2, 0);
                     if (Info[Infoind].Type == 106 || Info[Infoind].Type == 206)
                     {
-                        BZA_2 = Common.mm2ft((double)param.BDz - ((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
+                        BZA_2 = Common.mm2ft(param.BDz - (param.BDz - (param.BZA + param.BYB / 2)) / 2, 0);
                     }
                     else if (Info[Infoind].Type == 107 || Info[Infoind].Type == 207)
                     {
-                        BZA_2 = Common.mm2ft(((double)param.BDz - ((double)param.BZA + (double)param.BYB / 2)) / 2, 0);
+                        BZA_2 = Common.mm2ft((param.BDz - (param.BZA + param.BYB / 2)) / 2, 0);
                     }
                     else
                     {
-                        BZA_2 = Common.mm2ft(((double)param.BDz - (double)param.BZA) / 2, 0);
+                        BZA_2 = Common.mm2ft((param.BDz - param.BZA) / 2, 0);
                     }
 
                     BDy_1 = Common.mm2ft(param.BDy / 2, 0);
@@ -287,15 +287,15 @@ namespace SectionListCommand.CS
                     // which the lower-section formulas do not include.
                     if (Info[Infoind].Type == 112 || Info[Infoind].Type == 212)
                     {
-                        BDy_2 = Common.mm2ft(((double)param.TDy - ((double)param.TDy - ((double)param.TYA + (double)param.TZB / 2)) / 2 - (double)param.TYt2 / 2), 0);
+                        BDy_2 = Common.mm2ft((param.TDy - (param.TDy - (param.TYA + param.TZB / 2)) / 2 - param.TYt2 / 2), 0);
                     }
                     else if (Info[Infoind].Type == 113 || Info[Infoind].Type == 213)
                     {
-                        BDy_2 = Common.mm2ft((((double)param.TDy - ((double)param.TYA + (double)param.TZB / 2)) / 2 + (double)param.TYt2 / 2), 0);
+                        BDy_2 = Common.mm2ft(((param.TDy - (param.TYA + param.TZB / 2)) / 2 + param.TYt2 / 2), 0);
                     }
                     else
                     {
-                        BDy_2 = Common.mm2ft(((double)param.TDy - (double)param.TYA + (double)param.TYt2) / 2, 0);
+                        BDy_2 = Common.mm2ft((param.TDy - param.TYA + param.TYt2) / 2, 0);
                     }
 
                     if (JudgeType.IsColumn_Sylinder(Info[Infoind].Type))
@@ -306,15 +306,15 @@ namespace SectionListCommand.CS
                     BDz_2 = Common.mm2ft(param.TDz / 2, 0);
                     if (Info[Infoind].Type == 106 || Info[Infoind].Type == 206)
                     {
-                        BZA_2 = Common.mm2ft((double)param.TDz - ((double)param.TDz - ((double)param.TZA + (double)param.TYB / 2)) / 2 - (double)param.TZt2 / 2, 0);
+                        BZA_2 = Common.mm2ft(param.TDz - (param.TDz - (param.TZA + param.TYB / 2)) / 2 - param.TZt2 / 2, 0);
                     }
                     else if (Info[Infoind].Type == 107 || Info[Infoind].Type == 207)
                     {
-                        BZA_2 = Common.mm2ft((((double)param.TDz - ((double)param.TZA + (double)param.TYB / 2)) / 2 + (double)param.TZt2 / 2), 0);
+                        BZA_2 = Common.mm2ft(((param.TDz - (param.TZA + param.TYB / 2)) / 2 + param.TZt2 / 2), 0);
                     }
                     else
                     {
-                        BZA_2 = Common.mm2ft(((double)param.TDz - (double)param.TZA + (double)param.TZt2) / 2, 0);
+                        BZA_2 = Common.mm2ft((param.TDz - param.TZA + param.TZt2) / 2, 0);
                     }
                     BDy_1 = Common.mm2ft(param.TDy / 2, 0);
                 }
@@ -326,7 +326,7 @@ namespace SectionListCommand.CS
                     if (JudgeType.IsS_Column(Info[Infoind].Type))
                     {
                         BDz_1 = sp.Y;
-                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft((double)(Common.DrawSetting_Common.SumpoLength_4 * scale), 0);
+                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft(Common.DrawSetting_Common.SumpoLength_4 * scale, 0);
                         BDy_1_1 = sp.X;
                         BDy_1_2 = ep.X;
                     }
@@ -335,37 +335,37 @@ namespace SectionListCommand.CS
                         // The outline is centred vertically in the frame height, with
                         // DimensionCorrection added to the section depth so the dimension band is
                         // included in the centring.
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BDz + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BDz + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BDz, 0);
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.BDy, 0)) / 2;
-                        BDy_1_2 = BDy_1_1 + Common.mm2ft((double)param.BDy, 0);
+                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BDy, 0)) / 2;
+                        BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BDy, 0);
                     }
                     else if (JudgeType.IsColumn_Sylinder(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BDy + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BDy + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BDy, 0);
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.BDy, 0)) / 2;
-                        BDy_1_2 = BDy_1_1 + Common.mm2ft((double)param.BDy, 0);
+                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BDy, 0)) / 2;
+                        BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BDy, 0);
                     }
                     else if (Info[Infoind].Type == 4)
                     {
                         // Type 4 is sized from BZA by BZB; other non-RC types fall through to the
                         // P-column or final BYA by BYB branches.
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BZA + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BZA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BZA, 0);
                         BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BZB, 0)) / 2;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BZB, 0);
                     }
                     else if (JudgeType.IsP_Column(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BYA + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BYA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BYA, 0);
                         BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BYA, 0)) / 2;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BYA, 0);
                     }
                     else
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BYA + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BYA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BYA, 0);
                         BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BYB, 0)) / 2;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BYB, 0);
@@ -376,33 +376,33 @@ namespace SectionListCommand.CS
                     if (JudgeType.IsS_Column(Info[Infoind].Type))
                     {
                         BDz_1 = sp.Y;
-                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft((double)(Common.DrawSetting_Common.SumpoLength_4 * scale), 0);
+                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft(Common.DrawSetting_Common.SumpoLength_4 * scale, 0);
                         BDy_1_1 = sp.X;
                         BDy_1_2 = (sp.X + ep.X) / 2;
                     }
                     else if (JudgeType.IsColumn_Square(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BDz + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BDz + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BDz, 0);
                         // With two sections, the spare width W minus (lower + upper width) is
                         // split in quarters, with one quarter left of the lower section. For
                         // example W 3000, BDy 800, TDy 600 gives a 400 mm left margin.
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.BDy + param.TDy, 0)) * 1 / 4;
-                        BDy_1_2 = BDy_1_1 + Common.mm2ft((double)param.BDy, 0);
+                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BDy + param.TDy, 0)) * 1 / 4;
+                        BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BDy, 0);
                     }
                     else if (JudgeType.IsColumn_Sylinder(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BDy + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BDy + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BDy, 0);
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.BDy + param.TDy, 0)) * 1 / 4;
-                        BDy_1_2 = BDy_1_1 + Common.mm2ft((double)param.BDy, 0);
+                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BDy + param.TDy, 0)) * 1 / 4;
+                        BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BDy, 0);
                     }
                     else
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.BYA + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.BYA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.BYA, 0);
-                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft((double)param.BYB + param.TYB, 0)) * 1 / 4;
-                        BDy_1_2 = BDy_1_1 + Common.mm2ft((double)param.BYB, 0);
+                        BDy_1_1 = sp.X + (W_Danmen2 - Common.mm2ft(param.BYB + param.TYB, 0)) * 1 / 4;
+                        BDy_1_2 = BDy_1_1 + Common.mm2ft(param.BYB, 0);
                     }
                 }
                 else
@@ -410,34 +410,34 @@ namespace SectionListCommand.CS
                     if (JudgeType.IsS_Column(Info[Infoind].Type))
                     {
                         BDz_1 = sp.Y;
-                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft((double)(Common.DrawSetting_Common.SumpoLength_4 * scale), 0);
+                        BDz_1_2 = sp.Y - H_Danmen12 + Common.mm2ft(Common.DrawSetting_Common.SumpoLength_4 * scale, 0);
                         BDy_1_1 = (sp.X + ep.X) / 2;
                         BDy_1_2 = ep.X;
                     }
                     else if (JudgeType.IsColumn_Square(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.TDz + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.TDz + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.TDz, 0);
                         // The upper section starts after the lower width plus three quarters of
                         // the spare width, which leaves a two-quarter gap between the two sections
                         // and one quarter on the right.
-                        BDy_1_1 = sp.X + Common.mm2ft((double)param.BDy, 0) + (W_Danmen2 - Common.mm2ft((double)param.BDy + param.TDy, 0)) * 3 / 4;
+                        BDy_1_1 = sp.X + Common.mm2ft(param.BDy, 0) + (W_Danmen2 - Common.mm2ft(param.BDy + param.TDy, 0)) * 3 / 4;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.TDy, 0);
                     }
                     else if (JudgeType.IsColumn_Sylinder(Info[Infoind].Type))
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.TDy + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.TDy + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.TDy, 0);
-                        BDy_1_1 = sp.X + Common.mm2ft((double)param.BDy, 0) + (W_Danmen2 - Common.mm2ft((double)param.BDy + param.TDy, 0)) * 3 / 4;
+                        BDy_1_1 = sp.X + Common.mm2ft(param.BDy, 0) + (W_Danmen2 - Common.mm2ft(param.BDy + param.TDy, 0)) * 3 / 4;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.TDy, 0);
                     }
                     else
                     {
-                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft((double)param.TYA + DimensionCorrection, 0)) / 2;
+                        BDz_1 = sp.Y - (H_Danmen12 - Common.mm2ft(param.TYA + DimensionCorrection, 0)) / 2;
                         BDz_1_2 = BDz_1 - Common.mm2ft(param.TYA, 0);
                         // This branch uses BYB + TYB, so its spacing matches the square and round
                         // branches.
-                        BDy_1_1 = sp.X + Common.mm2ft((double)param.BYB, 0) + (W_Danmen2 - Common.mm2ft((double)param.BYB + param.TYB, 0)) * 3 / 4;
+                        BDy_1_1 = sp.X + Common.mm2ft(param.BYB, 0) + (W_Danmen2 - Common.mm2ft(param.BYB + param.TYB, 0)) * 3 / 4;
                         BDy_1_2 = BDy_1_1 + Common.mm2ft(param.TYB, 0);
                     }
                 }
