@@ -772,9 +772,9 @@ namespace SectionListCommand.CS
                                                             // embedment is added.
                                                             double top = mm2ft(ps.D, 0);
 
-                                                            double levelDistance = mm2ft((double)(set.SunpoRitumenFLDistance * ss), 0);
+                                                            double levelDistance = mm2ft(set.SunpoRitumenFLDistance * ss, 0);
 
-                                                            double burySum = mm2ft((double)set.SuteConDepth, 0) + mm2ft((double)set.WariishiDepth, 0);
+                                                            double burySum = mm2ft(set.SuteConDepth, 0) + mm2ft(set.WariishiDepth, 0);
 
                                                             double CalcLength = levelDistance + top + burySum + 2.5;
 
@@ -935,7 +935,7 @@ namespace SectionListCommand.CS
                                                                 if (icWstart)
                                                                 {
                                                                     double FLOffset = mm2ft(0 - Info[Infoi].TopLevel, 0); // 杭天端レベル基準で作図するため、床レベルを補正する。
-                                                                    double fl_Dist = mm2ft((double)(set.SunpoRitumenFLDistance * ss), 0);
+                                                                    double fl_Dist = mm2ft(set.SunpoRitumenFLDistance * ss, 0);
 
                                                                     start = new XYZ(p1.X, p1.Y - RitumenHeightScaled + FLOffset + fl_Dist, p1.Z);
                                                                     checkheight = start.Y;
