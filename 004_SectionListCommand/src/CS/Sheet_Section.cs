@@ -686,12 +686,12 @@ namespace SectionListCommand.CS
                                 if (Level1 > Info[i].Level1)
                                 {
                                     kai1 = Info[i].Kai1;
-                                    Level1 = (int)Info[i].Level1;
+                                    Level1 = Info[i].Level1;
                                 }
                                 if (Level2 < Info[i].Level2)
                                 {
                                     kai2 = Info[i].Kai2;
-                                    Level2 = (int)Info[i].Level2;
+                                    Level2 = Info[i].Level2;
                                 }
                                 break;
                             }
@@ -744,8 +744,8 @@ namespace SectionListCommand.CS
                             {
                                 kai1 = Info[i].Kai1;
                                 kai2 = Info[i].Kai2;
-                                Level1 = (int)Info[i].Level1;
-                                Level2 = (int)Info[i].Level2;
+                                Level1 = Info[i].Level1;
+                                Level2 = Info[i].Level2;
                                 break;
                             }
                         }
