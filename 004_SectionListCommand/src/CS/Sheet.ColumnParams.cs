@@ -315,15 +315,15 @@ namespace SectionListCommand.CS
             {
                 if (mode == 1 || mode == 3)
                 {
-                    List<string> list = new List<string>();
-                    list.Clear();
-                    list.Add("HOOPタイプ");
+                    List<string> paramNames = new List<string>();
+                    paramNames.Clear();
+                    paramNames.Add("HOOPタイプ");
                     // Hoop type names are looked up by these literal parameter names, not through
                     // set. A one-item list is built so the same list-based reader can be reused.
-                    parameters.HoopType = Get_Param_String_Symbol(list, symbol, ref paramExist);
-                    list.Clear();
-                    list.Add("T_HOOPタイプ");
-                    parameters.THoopType = Get_Param_String_Symbol(list, symbol, ref paramExist);
+                    parameters.HoopType = Get_Param_String_Symbol(paramNames, symbol, ref paramExist);
+                    paramNames.Clear();
+                    paramNames.Add("T_HOOPタイプ");
+                    parameters.THoopType = Get_Param_String_Symbol(paramNames, symbol, ref paramExist);
                 }
             }
             if (SCNPData.OptionFlag3)
