@@ -388,7 +388,7 @@ namespace SectionListCommand.CS
 				{
 					continue;
 				}
-				for (int i = 0; i < Common.DeleteViewDraftingstrings.Length; i = checked(i + 1))
+				for (int i = 0; i < Common.DeleteViewDraftingstrings.Length; i++)
 				{
 					// Only names starting with one of the listed prefixes are deleted. The first
 					// matching prefix is enough.
