@@ -279,15 +279,7 @@ namespace SectionListCommand.CS
                 {
                     continue;
                 }
-                for (var i = 0; i < FamilySetting_Common.Fugo.Count; i++)
-                {
-                    var param = symbol.LookupParameter(FamilySetting_Common.Fugo[i]);
-                    if (param != null && param.AsString() != null && param.AsString() != "")
-                    {
-                        Clm.Name = param.AsString();
-                        break;
-                    }
-                }
+                Clm.Name = GetFugo(symbol);
                 if (Clm.Name == null || Clm.Name == "")
                 {
                     continue;
