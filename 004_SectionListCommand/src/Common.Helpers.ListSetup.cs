@@ -152,13 +152,13 @@ namespace SectionListCommand
             _param = tnt.get_Parameter(BuiltInParameter.TEXT_BACKGROUND);
             if (_param != null)
             {
-                _param.Set(boundary);
+                _param.Set(transmission);
             }
 
             _param = tnt.get_Parameter(BuiltInParameter.TEXT_BOX_VISIBILITY);
             if (_param != null)
             {
-                _param.Set(transmission);
+                _param.Set(boundary);
             }
 
             _param = tnt.get_Parameter(BuiltInParameter.TEXT_WIDTH_SCALE);

@@ -142,6 +142,10 @@ namespace SectionListCommand.Tests
                 Assert.Equal(new[] { "F1" }, Common.NameList_FF1);
                 Assert.Empty(Common.NameList_FF2);
                 Assert.Contains("F1", Drawn(doc, Texts.Category_FF1).texts);
+                // plain text types are drawn without a box, the framed ones with one
+                Func<string, int> box = name => All<TextNoteType>(doc).Single(t => t.Name == Common.DrawSetting_Common.KeyString_Text + name)
+                    .get_Parameter(BuiltInParameter.TEXT_BOX_VISIBILITY).AsInteger();
+                Assert.Equal(new[] { 0, 1, 0, 1 }, new[] { box(" 3"), box(" 3 囲み有"), box(" 4.0"), box(" 4.0 境界線あり") });
             }
             finally
             {
