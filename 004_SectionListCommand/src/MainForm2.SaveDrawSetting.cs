@@ -28,8 +28,8 @@ namespace SectionListCommand
         /// FilePath in Shift_JIS. Section order: shared settings, the automatic drawing choices,
         /// the per-category loop, and, only when SCNPData.OptionFlag3 is set, the FF1/FF2, RCSS and
         /// HECOS blocks. Layout settings come last. meesFlg only controls the confirmation message
-        /// box. Any exception ends the method silently, so nothing is written and the caller gets
-        /// no signal.
+        /// box. Any exception ends the method with a failure message box (shown whatever meesFlg
+        /// is); the caller still gets no return value telling it the save failed.
         /// </summary>
         private void SaveDrawSetting(string FilePath, bool meesFlg)
         {
@@ -1815,7 +1815,8 @@ namespace SectionListCommand
             catch
             {
                 // Any failure, including when building the text, encoding it or the file I/O, ends
-                // the save here. No file is written and no message is shown.
+                // the save here with a failure message, whatever meesFlg is.
+                MessageBox.Show("設定ファイルの保存に失敗しました。 \r\nファイル名 = " + FilePath, "エラー");
                 return;
             }
         

@@ -315,6 +315,17 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void SaveAs_IntoAFolderThatDoesNotExist_SaysTheSaveFailed()
+        {
+            Start();
+            string file = Path.Combine(dir, "無い", "別名.txt");
+            string said = null;
+            Drive(("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(file)),
+                ("MessageBoxForm", f => { said = Field<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
+            Assert.StartsWith("設定ファイルの保存に失敗しました。", said);
+        }
+
+        [Fact]
         public void CommonSettings_DecidedValuesReachTheCommonSettings()
         {
             Start();
