@@ -117,10 +117,9 @@ namespace SectionListCommand
             //ダイアログを表示する
             if (sfd.ShowDialog() == DialogResult.OK)
             {
-                // The file is written before the stored names and the project parameter change. A
-                // failed write shows its error message but does not stop them, so they are set to
-                // the chosen file even when it was not saved.
-                SaveDrawSetting(sfd.FileName, true);
+                // The file is written before the stored names and the project parameter change, so
+                // those only point to a file that was saved.
+                if (!SaveDrawSetting(sfd.FileName, true)) return;
                 Common.SettingFileDir = sfd.FileName;//取得したフォルダを確保しておく
                 Common.SettingFileName = sfd.FileName;//取得したファイルを確保しておく
 

@@ -29,9 +29,9 @@ namespace SectionListCommand
         /// the per-category loop, and, only when SCNPData.OptionFlag3 is set, the FF1/FF2, RCSS and
         /// HECOS blocks. Layout settings come last. meesFlg only controls the confirmation message
         /// box. Any exception ends the method with a failure message box (shown whatever meesFlg
-        /// is); the caller still gets no return value telling it the save failed.
+        /// is) and a false result.
         /// </summary>
-        private void SaveDrawSetting(string FilePath, bool meesFlg)
+        private bool SaveDrawSetting(string FilePath, bool meesFlg)
         {
             // The grid and list edits are pushed into the stored settings first, so the file
             // reflects what is currently on screen rather than the last committed values.
@@ -1817,8 +1817,9 @@ namespace SectionListCommand
                 // Any failure, including when building the text, encoding it or the file I/O, ends
                 // the save here with a failure message, whatever meesFlg is.
                 MessageBox.Show("設定ファイルの保存に失敗しました。 \r\nファイル名 = " + FilePath, "エラー");
-                return;
+                return false;
             }
+            return true;
         
     }
 

@@ -323,6 +323,7 @@ namespace SectionListCommand.Tests
             Drive(("MainForm2", f => Click(f, "名前を付けて保存AToolStripMenuItem")), ("DialogForm", ChooseFile(file)),
                 ("MessageBoxForm", f => { said = Field<string>(f, "msgbox_text"); Answer("Ok")(f); }), CloseMain);
             Assert.StartsWith("設定ファイルの保存に失敗しました。", said);
+            Assert.Equal("", Common.SettingFileName);
         }
 
         [Fact]
