@@ -119,7 +119,7 @@ namespace SectionListCommand
             {
                 // The file is written before the stored names and the project parameter change, so
                 // those only point to a file that was saved.
-                SaveDrawSetting(sfd.FileName, true);
+                if (!SaveDrawSetting(sfd.FileName, true)) return;
                 Common.SettingFileDir = sfd.FileName;//取得したフォルダを確保しておく
                 Common.SettingFileName = sfd.FileName;//取得したファイルを確保しておく
 

@@ -28,10 +28,10 @@ namespace SectionListCommand
         /// FilePath in Shift_JIS. Section order: shared settings, the automatic drawing choices,
         /// the per-category loop, and, only when SCNPData.OptionFlag3 is set, the FF1/FF2, RCSS and
         /// HECOS blocks. Layout settings come last. meesFlg only controls the confirmation message
-        /// box. Any exception ends the method silently, so nothing is written and the caller gets
-        /// no signal.
+        /// box. Any exception ends the method with a failure message box (shown whatever meesFlg
+        /// is) and a false result.
         /// </summary>
-        private void SaveDrawSetting(string FilePath, bool meesFlg)
+        private bool SaveDrawSetting(string FilePath, bool meesFlg)
         {
             // The grid and list edits are pushed into the stored settings first, so the file
             // reflects what is currently on screen rather than the last committed values.
@@ -1815,9 +1815,11 @@ namespace SectionListCommand
             catch
             {
                 // Any failure, including when building the text, encoding it or the file I/O, ends
-                // the save here. No file is written and no message is shown.
-                return;
+                // the save here with a failure message, whatever meesFlg is.
+                MessageBox.Show("設定ファイルの保存に失敗しました。 \r\nファイル名 = " + FilePath, "エラー");
+                return false;
             }
+            return true;
         
     }
 
