@@ -180,6 +180,18 @@ namespace SectionListCommand.Tests
         }
 
         [Fact]
+        public void GirderOfACurrentVersionModel_DrawsItsWebBarCountAsEntered()
+        {
+            // G1 has 4 web bars at each end and the centre, in a model converted by a current version.
+            string model = SampleModel().Replace("変換バージョン = \"1.0.0\"", "変換バージョン = \"25.0.0\"").Replace("  符号 = G1\n",
+                "  符号 = G1\n  左腹筋本数 = 4\n  左腹筋径 = D10\n  中央腹筋本数 = 4\n  中央腹筋径 = D10\n  右腹筋本数 = 4\n  右腹筋径 = D10\n");
+            Document doc = AutoDraw(model, Texts.Category_GGG);
+            List<string> texts = Drawn(doc, Texts.Category_GGG).texts;
+            Assert.Contains("4-D10", texts);
+            Assert.DoesNotContain("2-D10", texts);
+        }
+
+        [Fact]
         public void SlabMarks_AreOrderedByNumberWithinTheirLetters()
         {
             string model = SampleModel();

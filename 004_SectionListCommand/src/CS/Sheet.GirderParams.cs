@@ -225,11 +225,11 @@ internal partial class Sheet
             // Ver.24.3未満で多段の取扱オプション「肋筋本数を2倍にして入力する」を使用していた場合の補正
             if (mode == 1 || mode == 3)
             {
-                // The stirrup counts are halved, using integer division, when the major version is
-                // 24 or later or when OptionFlag3 is set. An odd count loses its remainder, so 5
+                // The web-bar counts are halved, using integer division, only when the version is
+                // below 24.3 and OptionFlag3 is set. An odd count loses its remainder, so 5
                 // becomes 2. The halving runs once per call and must not be repeated on the same
                 // struct.
-                if (ProgramVersion.Major >= 24 || SCNPData.OptionFlag3)
+                if ((ProgramVersion.Major < 24 || ProgramVersion.Major == 24 && ProgramVersion.Minor < 3) && SCNPData.OptionFlag3)
                 {
                     parameters.LHaraNum /= 2;
                     parameters.CHaraNum /= 2;

@@ -346,11 +346,11 @@ namespace SectionListCommand.CS
             }
             if (mode == 1 || mode == 3)
             {
-                // The three web-bar counts are halved by integer division when the version major
-                // is 24 or higher, or when OptionFlag3 is set. An odd count such as 5 becomes 2.
+                // The three web-bar counts are halved by integer division only when the version
+                // is below 24.3 and OptionFlag3 is set. An odd count such as 5 becomes 2.
                 // This runs once per call, so calling again on the same record halves the stored
                 // values again.
-                if (Common.ProgramVersion.Major >= 24 || SCNPData.OptionFlag3)
+                if ((Common.ProgramVersion.Major < 24 || Common.ProgramVersion.Major == 24 && Common.ProgramVersion.Minor < 3) && SCNPData.OptionFlag3)
                 {
                     parameters.LHaraNum /= 2;
                     parameters.CHaraNum /= 2;
