@@ -68,6 +68,7 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
                 Common.DrawSetting_AutoDraw.DrawBBB = categories.Contains(Texts.Category_BBB);
                 Common.DrawSetting_AutoDraw.DrawFF2 = categories.Contains(Texts.Category_FF2);
+                Common.DrawSetting_AutoDraw.DrawSSS = categories.Contains(Texts.Category_SSS);
                 Common.InitLayoutMode(0);
                 Common.InitListFile();
                 Common.SetListFile();
@@ -89,11 +90,16 @@ namespace SectionListCommand.Tests
             return doc;
         }
 
-        /// <summary>The settings table shipped with the add-in, put where MainForm2's Init reads the family settings from.</summary>
+        /// <summary>Lines that the next AutoDraw adds to the settings table.</summary>
+        private static string tableLines = "";
+
+        /// <summary>The settings table shipped with the add-in (plus tableLines), put where MainForm2's Init reads the family settings from.</summary>
         private static void FamilySettings()
         {
             Directory.CreateDirectory(Common.dllFolderPath + "Configuration");
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuration", "Setting for SEIN.stb"), Common.dllFolderPath + Texts.Path_SettingFile1);
+            File.AppendAllText(Common.dllFolderPath + Texts.Path_SettingFile1, "\n" + tableLines, System.Text.Encoding.GetEncoding(932));
+            tableLines = "";
         }
 
         private static List<T> All<T>(Document doc) where T : Element
@@ -189,6 +195,15 @@ namespace SectionListCommand.Tests
             List<string> texts = Drawn(doc, Texts.Category_GGG).texts;
             Assert.Contains("4-D10", texts);
             Assert.DoesNotContain("2-D10", texts);
+        }
+
+        [Fact]
+        public void SteelMemberList_KeepsTheBraceFamilysType()
+        {
+            tableLines = "FamilySetting_Bra_S_H.FamilyName = Hブレース.rfa\n";
+            AutoDraw(SampleModel() + "\nsymbol StructuralFraming Hブレース : V1\n  符号 = V1\n" +
+                "instance Hブレース : V1\n  at = 0,3000,4100\n  level = 2FL\n", Texts.Category_SSS);
+            Assert.Equal((int)Common.FamilyType.Bra_S_H, Common.Info_BRA.Single(i => i.Name == "V1").Type);
         }
 
         [Fact]

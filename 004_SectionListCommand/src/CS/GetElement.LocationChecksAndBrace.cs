@@ -270,10 +270,9 @@ namespace SectionListCommand.CS
                 Clm.sID = symbol.Id;
                 FamilyType ft = FamilyType.NoType;
 
-                // Type records NoType. The family type found on the next line is used only to skip
-                // non-brace families.
-                Clm.Type = (int)ft;
+                // Type records the brace family type; a non-brace family (NoType) is skipped below.
                 ft = GetBraceFamilyType(symbol.Family.Name);
+                Clm.Type = (int)ft;
 
                 if (ft == FamilyType.NoType)
                 {
