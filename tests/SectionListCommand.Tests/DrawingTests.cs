@@ -68,6 +68,7 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
                 Common.DrawSetting_AutoDraw.DrawBBB = categories.Contains(Texts.Category_BBB);
                 Common.DrawSetting_AutoDraw.DrawFF2 = categories.Contains(Texts.Category_FF2);
+                Common.DrawSetting_AutoDraw.DrawSSS = categories.Contains(Texts.Category_SSS);
                 Common.InitLayoutMode(0);
                 Common.InitListFile();
                 Common.SetListFile();
@@ -89,11 +90,16 @@ namespace SectionListCommand.Tests
             return doc;
         }
 
-        /// <summary>The settings table shipped with the add-in, put where MainForm2's Init reads the family settings from.</summary>
+        /// <summary>Lines that the next AutoDraw adds to the settings table.</summary>
+        private static string tableLines = "";
+
+        /// <summary>The settings table shipped with the add-in (plus tableLines), put where MainForm2's Init reads the family settings from.</summary>
         private static void FamilySettings()
         {
             Directory.CreateDirectory(Common.dllFolderPath + "Configuration");
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuration", "Setting for SEIN.stb"), Common.dllFolderPath + Texts.Path_SettingFile1);
+            File.AppendAllText(Common.dllFolderPath + Texts.Path_SettingFile1, "\n" + tableLines, System.Text.Encoding.GetEncoding(932));
+            tableLines = "";
         }
 
         private static List<T> All<T>(Document doc) where T : Element
@@ -181,6 +187,27 @@ namespace SectionListCommand.Tests
             AutoDraw(model, Texts.Category_GGG);
             Assert.Contains("G1", Common.NameList_GGG);
             Assert.DoesNotContain(Texts.WarningMessage_DrawRebar + "(G1)", Common.logs.message);
+        }
+
+        [Fact]
+        public void GirderOfACurrentVersionModel_DrawsItsWebBarCountAsEntered()
+        {
+            // G1 has 4 web bars at each end and the centre, in a model converted by a current version.
+            string model = SampleModel().Replace("変換バージョン = \"1.0.0\"", "変換バージョン = \"25.0.0\"").Replace("  符号 = G1\n",
+                "  符号 = G1\n  左腹筋本数 = 4\n  左腹筋径 = D10\n  中央腹筋本数 = 4\n  中央腹筋径 = D10\n  右腹筋本数 = 4\n  右腹筋径 = D10\n");
+            Document doc = AutoDraw(model, Texts.Category_GGG);
+            List<string> texts = Drawn(doc, Texts.Category_GGG).texts;
+            Assert.Contains("4-D10", texts);
+            Assert.DoesNotContain("2-D10", texts);
+        }
+
+        [Fact]
+        public void SteelMemberList_KeepsTheBraceFamilysType()
+        {
+            tableLines = "FamilySetting_Bra_S_H.FamilyName = Hブレース.rfa\n";
+            AutoDraw(SampleModel() + "\nsymbol StructuralFraming Hブレース : V1\n  符号 = V1\n" +
+                "instance Hブレース : V1\n  at = 0,3000,4100\n  level = 2FL\n", Texts.Category_SSS);
+            Assert.Equal((int)Common.FamilyType.Bra_S_H, Common.Info_BRA.Single(i => i.Name == "V1").Type);
         }
 
         [Fact]
