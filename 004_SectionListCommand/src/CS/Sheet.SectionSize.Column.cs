@@ -219,15 +219,15 @@ internal partial class Sheet
 
                                 // The highest row index has nothing above it, so nxID stays null.
                                 // The lower neighbour is read from rowInd - 1 only for steel
-                                // columns, which assumes there are at least two rows.
+                                // columns, and only when there is a row below.
                                 if ( rowInd == drawlist.GetUpperBound( 0 ) ) //最大値なら
                                 {
                                     nxID = null;
-                                    if ( category == Texts.Category_SCC )
+                                    if ( category == Texts.Category_SCC && rowInd > 0 )
                                     {
                                         // Only steel columns compare against the floor below. For
-                                        // the other categories prID stays null, so nothing is
-                                        // written back to the lower row.
+                                        // the other categories, and for a single row, prID stays
+                                        // null, so nothing is written back to the lower row.
                                         prID = drawlist[rowInd - 1, colInd];
                                         if ( prID != null )
                                         {
@@ -322,7 +322,7 @@ internal partial class Sheet
                                 if ( rowInd == drawlist.GetUpperBound( 0 ) ) //最後の行では
                                 {
                                     nxID = null;
-                                    if ( category == Texts.Category_SCC )
+                                    if ( category == Texts.Category_SCC && rowInd > 0 )
                                     {
                                         // Checking drawlist_InfoInd before the lookup avoids
                                         // indexing Info with -1 when the lower cell has no entry.
