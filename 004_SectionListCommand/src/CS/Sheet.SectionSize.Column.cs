@@ -265,8 +265,8 @@ internal partial class Sheet
                                         }
                                         else
                                         {
-                                            FDprCol = new();
-                                            Info_D = new();
+                                            FUprCol = new();
+                                            Info_U = new();
                                         }
                                     }
 
@@ -637,15 +637,15 @@ internal partial class Sheet
 
                         // Parameter data that Check_Param_Col wrote into the neighbour structs is
                         // stored back into the neighbours' Info entries. prID and nxID are
-                        // non-null only when the neighbour was looked up, so the index is valid
-                        // when that lookup was done in the same branch.
-                        if ( prID != null )
+                        // non-null only when the neighbour was looked up, and a neighbour cell
+                        // with a negative drawlist_InfoInd has no Info entry to store into.
+                        if ( prID != null && drawlist_InfoInd[rowInd - 1, colInd] >= 0 )
                         {
                             Info_D.ParamCol = FDprCol;
                             Info[drawlist_InfoInd[rowInd - 1, colInd]] = Info_D;
                         }
 
-                        if ( nxID != null )
+                        if ( nxID != null && drawlist_InfoInd[rowInd + 1, colInd] >= 0 )
                         {
                             Info_U.ParamCol = FUprCol;
                             Info[drawlist_InfoInd[rowInd + 1, colInd]] = Info_U;
