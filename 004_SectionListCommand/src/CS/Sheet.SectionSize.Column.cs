@@ -355,7 +355,7 @@ internal partial class Sheet
                                             ? null
                                             : Info[drawlist_InfoInd[rowInd + 1, colInd]].eID2;
 
-                                    if ( prID != null )
+                                    if ( nxID != null )
                                     {
                                         if ( drawlist_InfoInd[rowInd + 1, colInd] >= 0 )
                                         {
