@@ -577,7 +577,7 @@ internal partial class Sheet
                                 {
                                     // The upper-floor rebar comparison is skipped at JudgeLevel 2.
                                     // For two-pass columns only the pass-1 result survives,
-                                    // because pass 2 always sets it to false.
+                                    // because pass 2 leaves it unchanged.
                                     if ( JudgeLevel != 2 )
                                     {
                                         tInfoValue.IsMoreRebarThanUpperFloor = IsMoreRebarThanUpperFloor( nxElement, //現在の要素
@@ -585,7 +585,7 @@ internal partial class Sheet
                                                                                                    FprCol,
                                                                                                    FUprCol );
                                     }
-                                    else
+                                    else if ( k == 1 )
                                     {
                                         tInfoValue.IsMoreRebarThanUpperFloor = false;
                                     }
