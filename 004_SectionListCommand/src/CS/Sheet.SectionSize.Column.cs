@@ -902,6 +902,8 @@ internal partial class Sheet
         if ( category == Texts.Category_SCC )
         {
             Common.Sunpo_SCC = SunpoSCC;
+            Common.Sunpo_SCC_A = new string[drawlist.GetUpperBound( 1 ) + 1];
+            Common.Sunpo_SCC_B = new string[drawlist.GetUpperBound( 1 ) + 1];
             for ( int colInd = 0; colInd <= drawlist.GetUpperBound( 1 ); colInd++ )
             {
                 string s1;
