@@ -1024,6 +1024,7 @@ internal partial class Sheet
                 }
             }
 
+            Common.CFT_Exist_SCC = new bool[drawlist.GetUpperBound( 1 ) + 1];
             for ( int colInd = 0; colInd <= drawlist.GetUpperBound( 1 ); colInd++ )
             {
                 //CFTのフラグをセットする
