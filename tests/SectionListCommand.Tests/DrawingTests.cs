@@ -63,6 +63,7 @@ namespace SectionListCommand.Tests
                 Common.DrawSetting_AutoDraw.SheetFamilyName = Common.listNames[0];
                 Common.DrawSetting_AutoDraw.DrawGGG = categories.Contains(Texts.Category_GGG);
                 Common.DrawSetting_AutoDraw.DrawCCC = categories.Contains(Texts.Category_CCC);
+                Common.DrawSetting_AutoDraw.DrawSCC = categories.Contains(Texts.Category_SCC);
                 Common.DrawSetting_AutoDraw.DrawWWW = categories.Contains(Texts.Category_WWW);
                 Common.DrawSetting_AutoDraw.DrawSLA = categories.Contains(Texts.Category_SLA);
                 Common.DrawSetting_AutoDraw.DrawFF1 = categories.Contains(Texts.Category_FF1);
@@ -89,11 +90,15 @@ namespace SectionListCommand.Tests
             return doc;
         }
 
+        /// <summary>Lines a test adds to the copied settings table (e.g. a family the shipped table lacks).</summary>
+        private static string extraFamilySettings = "";
+
         /// <summary>The settings table shipped with the add-in, put where MainForm2's Init reads the family settings from.</summary>
         private static void FamilySettings()
         {
             Directory.CreateDirectory(Common.dllFolderPath + "Configuration");
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuration", "Setting for SEIN.stb"), Common.dllFolderPath + Texts.Path_SettingFile1);
+            File.AppendAllText(Common.dllFolderPath + Texts.Path_SettingFile1, extraFamilySettings);
         }
 
         private static List<T> All<T>(Document doc) where T : Element
@@ -123,6 +128,33 @@ namespace SectionListCommand.Tests
             Assert.Contains("C1", texts);
             Assert.Contains("C2", texts);
             Assert.True(curves > 0);
+        }
+
+        [Fact]
+        public void SteelColumns_AreDrawnOnTheirOwnSheet()
+        {
+            // A box steel column: its family is listed as a steel (BOX) column family in the settings table.
+            string model = SampleModel() + "\nsymbol StructuralColumns SBOX : SC1\n  符号 = SC1\n  階1 = 1FL\n  階2 = 2FL\n"
+                + "  柱頭YA = 400mm\n  柱頭YB = 400mm\n  柱頭Yt1 = 19mm\n  柱脚YA = 400mm\n  柱脚YB = 400mm\n  柱脚Yt1 = 19mm\n"
+                + "instance SBOX : SC1\n  at = 0,6000\n  level = 1FL\n  参照レベル [FAMILY_BASE_LEVEL_PARAM] = @1FL\n  [FAMILY_TOP_LEVEL_PARAM] = @2FL\n";
+            extraFamilySettings = "\nFamilySetting_Col_S_BX.FamilyName = SBOX.rfa\n";
+            // Drawn with OptionFlag3: without it the steel-column title asks for a text type the list passes as null.
+            SCNPData.OptionFlag3 = true;
+            try
+            {
+                Document doc = AutoDraw(model, Texts.Category_SCC);
+                Assert.Equal(new[] { "SC1" }, Common.NameList_SCC);
+                Assert.DoesNotContain(Common.logs.message, m => m.StartsWith(Texts.Category_SCC + Texts.WarningMessage_NotDraw_Error));
+                var (sheet, texts, curves) = Drawn(doc, Texts.Category_SCC);
+                Assert.NotNull(sheet);
+                Assert.Contains("SC1", texts);
+                Assert.True(curves > 0);
+            }
+            finally
+            {
+                extraFamilySettings = "";
+                SCNPData.OptionFlag3 = false;
+            }
         }
 
         [Fact]
