@@ -219,15 +219,15 @@ internal partial class Sheet
 
                                 // The highest row index has nothing above it, so nxID stays null.
                                 // The lower neighbour is read from rowInd - 1 only for steel
-                                // columns, which assumes there are at least two rows.
+                                // columns, and only when there is a row below.
                                 if ( rowInd == drawlist.GetUpperBound( 0 ) ) //最大値なら
                                 {
                                     nxID = null;
-                                    if ( category == Texts.Category_SCC )
+                                    if ( category == Texts.Category_SCC && rowInd > 0 )
                                     {
                                         // Only steel columns compare against the floor below. For
-                                        // the other categories prID stays null, so nothing is
-                                        // written back to the lower row.
+                                        // the other categories, and for a single row, prID stays
+                                        // null, so nothing is written back to the lower row.
                                         prID = drawlist[rowInd - 1, colInd];
                                         if ( prID != null )
                                         {
@@ -265,8 +265,8 @@ internal partial class Sheet
                                         }
                                         else
                                         {
-                                            FDprCol = new();
-                                            Info_D = new();
+                                            FUprCol = new();
+                                            Info_U = new();
                                         }
                                     }
 
@@ -322,7 +322,7 @@ internal partial class Sheet
                                 if ( rowInd == drawlist.GetUpperBound( 0 ) ) //最後の行では
                                 {
                                     nxID = null;
-                                    if ( category == Texts.Category_SCC )
+                                    if ( category == Texts.Category_SCC && rowInd > 0 )
                                     {
                                         // Checking drawlist_InfoInd before the lookup avoids
                                         // indexing Info with -1 when the lower cell has no entry.
@@ -355,7 +355,7 @@ internal partial class Sheet
                                             ? null
                                             : Info[drawlist_InfoInd[rowInd + 1, colInd]].eID2;
 
-                                    if ( prID != null )
+                                    if ( nxID != null )
                                     {
                                         if ( drawlist_InfoInd[rowInd + 1, colInd] >= 0 )
                                         {
@@ -577,7 +577,7 @@ internal partial class Sheet
                                 {
                                     // The upper-floor rebar comparison is skipped at JudgeLevel 2.
                                     // For two-pass columns only the pass-1 result survives,
-                                    // because pass 2 always sets it to false.
+                                    // because pass 2 leaves it unchanged.
                                     if ( JudgeLevel != 2 )
                                     {
                                         tInfoValue.IsMoreRebarThanUpperFloor = IsMoreRebarThanUpperFloor( nxElement, //現在の要素
@@ -585,7 +585,7 @@ internal partial class Sheet
                                                                                                    FprCol,
                                                                                                    FUprCol );
                                     }
-                                    else
+                                    else if ( k == 1 )
                                     {
                                         tInfoValue.IsMoreRebarThanUpperFloor = false;
                                     }
@@ -637,15 +637,15 @@ internal partial class Sheet
 
                         // Parameter data that Check_Param_Col wrote into the neighbour structs is
                         // stored back into the neighbours' Info entries. prID and nxID are
-                        // non-null only when the neighbour was looked up, so the index is valid
-                        // when that lookup was done in the same branch.
-                        if ( prID != null )
+                        // non-null only when the neighbour was looked up, and a neighbour cell
+                        // with a negative drawlist_InfoInd has no Info entry to store into.
+                        if ( prID != null && drawlist_InfoInd[rowInd - 1, colInd] >= 0 )
                         {
                             Info_D.ParamCol = FDprCol;
                             Info[drawlist_InfoInd[rowInd - 1, colInd]] = Info_D;
                         }
 
-                        if ( nxID != null )
+                        if ( nxID != null && drawlist_InfoInd[rowInd + 1, colInd] >= 0 )
                         {
                             Info_U.ParamCol = FUprCol;
                             Info[drawlist_InfoInd[rowInd + 1, colInd]] = Info_U;
@@ -902,6 +902,8 @@ internal partial class Sheet
         if ( category == Texts.Category_SCC )
         {
             Common.Sunpo_SCC = SunpoSCC;
+            Common.Sunpo_SCC_A = new string[drawlist.GetUpperBound( 1 ) + 1];
+            Common.Sunpo_SCC_B = new string[drawlist.GetUpperBound( 1 ) + 1];
             for ( int colInd = 0; colInd <= drawlist.GetUpperBound( 1 ); colInd++ )
             {
                 string s1;
@@ -1022,6 +1024,7 @@ internal partial class Sheet
                 }
             }
 
+            Common.CFT_Exist_SCC = new bool[drawlist.GetUpperBound( 1 ) + 1];
             for ( int colInd = 0; colInd <= drawlist.GetUpperBound( 1 ); colInd++ )
             {
                 //CFTのフラグをセットする
